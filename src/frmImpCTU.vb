@@ -82,7 +82,7 @@ Public Class frmImpCTU
             Case 10
                 ' Chr(10) also confirms: store and close first, then insert the active item.
                 Label3_Click(Me, Nothing)
-                Esegui_macro("inserisci argomento """ & BELLANIX.Lavoro.argomento_attivo & """ ")
+                Esegui_macro("inserisci argomento """ & Lavoro.argomento_attivo & """ ")
             Case 27
                 Close()
         End Select

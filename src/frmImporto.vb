@@ -101,7 +101,7 @@ Friend Class frmImporto
         End Select
     End Sub
     Private Sub frmImporto_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ora2 = GetTickCount()
+        ora2 = Environment.TickCount
 
         ' Zero means amount mode. Setting text2 fires Text2_TextChanged, which rewrites Text1, so
         ' the stored amount has to be written after it.

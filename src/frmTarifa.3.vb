@@ -3,8 +3,6 @@ Imports C1.C1Pdf
 Partial Public Class frmTarifa
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function GetTickCount Lib "kernel32" () As Long
-
     Private Sub frmTarifa_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim argomenti() As String
         Dim cancella As Boolean
@@ -182,7 +180,7 @@ Partial Public Class frmTarifa
 
     End Sub
     Private Sub lista_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lista.MouseDown
-        ora = GetTickCount()
+        ora = Environment.TickCount
         ' This is a second click within the system double-click time after an earlier click. Only
         ' items not yet inserted in the active statement react.
         If ora2 > 0 And ora - ora2 < doubleclicktime Then

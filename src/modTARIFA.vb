@@ -71,6 +71,32 @@ Module modTARIFA
     Public Const suEXCEL As Integer = 4
     Public Const suRTF As Integer = 5
 
+    'destinazione del disegno (dove): foglio, stampa, word, corrispondenza, ponte RTF
+    Public Const POSTARIFA As Integer = suFRMTARIFA
+    Public Const POSPRINT As Integer = suFRMPRINT
+    Public Const POSWORD As Integer = suWORD
+    Public Const POSCORRI As Integer = suEXCEL
+    Public Const POSPONTE As Integer = suRTF
+    Public Enum TIPO_DOCUMENTO
+        T_PARCELLA = 1
+        T_CORR = 2
+    End Enum
+
+    'tipo del valore di una riga (DrawRow); 1 è euro
+    Public Const DESCRI As Integer = 0
+    Public Const EURO0 As Integer = 2
+    Public Const INPER As Integer = 3
+    Public Const DESCR0 As Integer = 4
+    Public Const NEGEUR As Integer = 5
+    Public Const NEGPER As Integer = 6
+    Public Const PerC As Integer = 7
+
+    'tipo di intervento (0 = nuova costruzione)
+    Public Enum Tipo_art_sopra_soglia
+        softw = 0
+    End Enum
+    Public temp As Integer
+
 
     'tipi di operazioni per ogni argomento
     'verificare che fra Tariffa e Movimenta siano uguali!!!

@@ -2,12 +2,12 @@ Partial Module modTExec
     Public Sub T_Aggiorna_parcella_misura(ByVal dove As Integer, ByVal l As clsLavoro, ByVal num_parcella As Integer)
         ' The bellanix target draws into the print form's document. The parcel target is
         ' opened first and closed at the end.
-        Dim document As Object = BELLANIX.frmTarifa.c1p.Document
+        Dim document As Object = frmTarifa.c1p.Document
         Select Case dove
             Case TIPO_DOCUMENTO.T_PARCELLA
                 OpenDoc(dove, False)
             Case TIPO_DOCUMENTO.T_CORR
-                document = BELLANIX.frmPrint.c1p.Document
+                document = frmPrint.c1p.Document
         End Select
 
         Dim oggetto = l.parcelle(1)

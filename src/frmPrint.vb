@@ -1,4 +1,4 @@
-Public Class frmFoglio
+Public Class frmPrint
     Private f As String
     Private arg_selezionato As Integer = 0
 

@@ -1,0 +1,4 @@
+' PLACEHOLDER: to be written
+Public Class frmTipoMisura
+    Inherits System.Windows.Forms.Form
+End Class

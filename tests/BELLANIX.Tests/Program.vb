@@ -1,0 +1,97 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program once, as its users do (My.Application with frmTarifa as main form), on its own
+''' UI thread, and lets the tests act on it there. Dialogs the program opens are answered by the
+''' actions a test queues with Answer; any other dialog is recorded and closed.
+''' </summary>
+Public Module Program
+    Private uiThread As Thread
+    Private ReadOnly ready As New ManualResetEvent(False)
+    Private ReadOnly answers As New Queue(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly handled As New HashSet(Of Form)
+    ''' <summary>Text of every message box (frmMsg, frmSiNo) closed without an answer queued.</summary>
+    Public ReadOnly Messages As New List(Of String)
+
+    ''' <summary>The program's main window (default instances belong to the UI thread, so it is kept here).</summary>
+    Public Main As frmTarifa
+
+    ''' <summary>Starts the program if it is not running yet.</summary>
+    Public Sub Start()
+        If uiThread IsNot Nothing Then Exit Sub
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
+        uiThread = New Thread(
+            Sub()
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+                Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+                AddHandler timer.Tick, AddressOf AnswerDialogs
+                timer.Start()
+                Dim f = Global.BELLANIX.My.MyProject.Forms.frmTarifa
+                AddHandler f.Shown,
+                    Sub()
+                        Main = f
+                        ready.Set()
+                    End Sub
+                Global.BELLANIX.My.MyProject.Application.Run(New String() {})
+            End Sub)
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.IsBackground = True
+        uiThread.Start()
+        If Not ready.WaitOne(60000) Then Throw New TimeoutException("the program did not start")
+    End Sub
+
+    ''' <summary>Runs action on the UI thread and waits for it, dialogs included.</summary>
+    Public Sub [Do](ByVal action As Action)
+        Start()
+        Dim failure As Exception = Nothing
+        Main.Invoke(New MethodInvoker(
+            Sub()
+                Try
+                    action()
+                Catch ex As Exception
+                    failure = ex
+                End Try
+            End Sub))
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>Runs a command of the program's command language, as the menus do.</summary>
+    Public Sub Macro(ByVal command As String)
+        [Do](Sub() Esegui_macro(command))
+    End Sub
+
+    ''' <summary>The next dialog of type T that opens gets this action (fill it, then click OK).</summary>
+    Public Sub Answer(Of T As Form)(ByVal action As Action(Of T))
+        SyncLock answers
+            answers.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(DirectCast(f, T))))
+        End SyncLock
+    End Sub
+
+    ''' <summary>Clicks a control as the user does (its Click event).</summary>
+    Public Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible OrElse Not f.Modal OrElse handled.Contains(f) Then Continue For
+            Dim action As Action(Of Form) = Nothing
+            SyncLock answers
+                If answers.Count > 0 AndAlso answers.Peek().Key Is f.GetType() Then action = answers.Dequeue().Value
+            End SyncLock
+            handled.Add(f)
+            AddHandler f.VisibleChanged, Sub() handled.Remove(f)
+            If action IsNot Nothing Then
+                action(f)
+            Else
+                Dim label = f.Controls.Find("Label1", True).FirstOrDefault()
+                Messages.Add(f.GetType().Name & ": " & If(label Is Nothing, "", label.Text))
+                f.Close()
+            End If
+        Next
+    End Sub
+End Module
