@@ -15,7 +15,7 @@ Partial Module modTExec
         ' no services yet.
         For i As Integer = 2 To l.parcelle.Count
             Select Case l.parcelle(i).tipo
-                Case "GIUDIZIALI"
+                Case "GIUDIZIALI", "OPE_GIUDIZIALI"
                     ' The active item is set before each macro call, because the macro text does
                     ' not name an item.
                     l.parcella_attiva = i
@@ -67,7 +67,7 @@ Partial Module modTExec
         For i As Integer = 2 To l.parcelle.Count
             Select Case l.parcelle(i).tipo
 
-                Case "GIUDIZIALI"
+                Case "GIUDIZIALI", "OPE_GIUDIZIALI"
 
                     l.parcelle(i).argomenti("GIU_INARCASSA").vuoto = False
                     l.parcelle(i).argomenti("GIU_INARCASSA").inserito = True
