@@ -86,7 +86,8 @@ Public Module Program
             handled.Add(f)
             AddHandler f.VisibleChanged, Sub() handled.Remove(f)
             If action IsNot Nothing Then
-                action(f)
+                ' After this tick, so that dialogs the action opens are answered or recorded too.
+                f.BeginInvoke(action, f)
             Else
                 Dim label = f.Controls.Find("Label1", True).FirstOrDefault()
                 Messages.Add(f.GetType().Name & ": " & If(label Is Nothing, "", label.Text))
