@@ -75,9 +75,11 @@ Public Class GiudizialiTest
     <Fact>
     Public Sub TheFeeFollowsDm140()
         Dim p = Crea()
-        For Each chiave In {"GIU_4", "GIU_INARCASSA", "GIU_IVA", "GIU_RITENUTA"}
-            Inserisci(chiave)
-        Next
+        Inserisci("GIU_4")
+        Inserisci("GIU_RITENUTA")
+        ' The list's IVA row: VAT and INARCASSA on every statement, then the summary.
+        Program.Macro("ins iva")
+        Program.Macro("mostra parcella 2")
         ' V = 200,000 x 50 % = 100,000; V^0.4 = 10^2 = 100, so P = 0.03 + 10 / 100 = 13 %.
         ' G = 0.7 + (1.3 - 0.7) x 0.75 = 1.15. Q: 0.04 + 0.08 + 2 x 0.1 = 0.32.
         ' CP = 100,000 x 0.13 x 1.15 x 0.32 = 4,784.00, of which QaII 0.12 -> 1,794.00 and
