@@ -1,4 +1,52 @@
-' PLACEHOLDER: to be written
+''' <summary>
+''' Subject of the active statement (the .oggetto printed at the top of its sheet); one dialog for
+''' every prefix, the row being Lavoro.argomento_attivo.
+''' </summary>
 Public Class frmOggetto
-    Inherits System.Windows.Forms.Form
+
+    Private Sub frmOggetto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Text1.Text = Lavoro.parcelle(Lavoro.parcella_attiva).oggetto
+        Text1.SelectAll()
+    End Sub
+
+    Private Sub Label3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label3.Click
+        Lavoro.parcelle(Lavoro.parcella_attiva).oggetto = Text1.Text
+        ' An empty text leaves nothing to print, so the row is emptied and taken off the sheet.
+        If Trim(Text1.Text) <> "" Then
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = False
+        Else
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = True
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = False
+        End If
+        sessione_modificata = True
+        sessione_autosalvata = False
+        If Auto_insert Then
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
+        End If
+        If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
+            Esegui_macro(".mostra parcella attiva")
+        End If
+        Esegui_macro(".mostra lista")
+        Me.Close()
+    End Sub
+
+    Private Sub Label5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label5.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Enter starts a new line of the text, Esc closes.
+    ''' </summary>
+    Private Sub frmOggetto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+        If e.KeyChar = Chr(27) Then Me.Close()
+    End Sub
+
+    Private Sub frmOggetto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        ' Ctrl+Enter saves and inserts the row (caught here: under Mono it types no line feed).
+        If e.KeyCode = Keys.Enter And e.Control Then
+            e.SuppressKeyPress = True
+            Label3_Click(Me, Nothing)
+            Esegui_macro("inserisci argomento """ & Lavoro.argomento_attivo & """ ")
+        End If
+    End Sub
 End Class
