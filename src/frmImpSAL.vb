@@ -1,4 +1,91 @@
-' PLACEHOLDER: to be written
+''' <summary>
+''' Partial amount of the works of the active statement (eImporto_parziale) and what it stands for
+''' (motivo_importo_parziale: 0 SAL, 1 works designed and not built, 2 works of this phase).
+''' </summary>
 Public Class frmImpSAL
-    Inherits System.Windows.Forms.Form
+
+    Private Function Motivi() As RadioButton()
+        Return New RadioButton() {_Option1_0, _Option1_1, _Option1_2}
+    End Function
+
+    Private Sub frmImpSAL_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        With Lavoro.parcelle(Lavoro.parcella_attiva)
+            Label1.Text = "Importo parziale delle opere, su un importo totale di € " & Format(.eImporto_delle_opere, "#,##0.00")
+            Text1.Text = Format(.eImporto_parziale, "#,##0.00")
+            Motivi()(.motivo_importo_parziale).Checked = True
+        End With
+        Text1.Select()
+        Text1.SelectAll()
+    End Sub
+
+    Private Sub Label3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label3.Click
+        Dim a As Decimal
+
+        Text1.Text = Substr(".", "", Text1.Text)
+        a = EvalExpression(CompileExpression(Text1.Text))
+        If demo = True Then
+            frmMsg.Label1.Text = "In modalità DEMO l'importo delle opere è stabilito casualmente dal programma"
+            frmMsg.ShowDialog()
+            a = Euro(2500000 * Rnd())
+        End If
+
+        Lavoro.parcelle(Lavoro.parcella_attiva).eImporto_parziale = a
+        For i As Integer = 0 To 2
+            If Motivi()(i).Checked Then Lavoro.parcelle(Lavoro.parcella_attiva).motivo_importo_parziale = i
+        Next
+        If a > 0 Then
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = False
+        Else
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = True
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = False
+        End If
+        sessione_modificata = True
+        sessione_autosalvata = False
+        If Auto_insert Then
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
+        End If
+        If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
+            Esegui_macro(".mostra parcella attiva")
+        End If
+        Esegui_macro(".mostra lista")
+        Me.Close()
+    End Sub
+
+    Private Sub Label5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label5.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Text1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Text1.KeyPress
+        ' A typed dot is the decimal comma: dots are stripped as grouping marks before evaluating.
+        If e.KeyChar = "." Then e.KeyChar = ","c
+    End Sub
+
+    ''' <summary>
+    ''' Enter evaluates the expression in the box, Esc closes.
+    ''' </summary>
+    Private Sub frmImpSAL_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+        Select Case e.KeyChar
+            Case Chr(13)
+                Text1.Text = Substr(".", "", Text1.Text)
+                Text1.Text = Format(EvalExpression(CompileExpression(Text1.Text)), "#,##0.00")
+                If dd(Text1.Text) < 0 Then
+                    frmMsg.Label1.Text = "Importo negativo non ammissibile"
+                    frmMsg.ShowDialog()
+                    Text1.Text = "0,00"
+                End If
+                Text1.SelectAll()
+                e.Handled = True
+            Case Chr(27)
+                Me.Close()
+        End Select
+    End Sub
+
+    Private Sub frmImpSAL_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        ' Ctrl+Enter saves and inserts the row (caught here: under Mono it types no line feed).
+        If e.KeyCode = Keys.Enter And e.Control Then
+            e.SuppressKeyPress = True
+            Label3_Click(Me, Nothing)
+            Esegui_macro("inserisci argomento """ & Lavoro.argomento_attivo & """ ")
+        End If
+    End Sub
 End Class

@@ -1,4 +1,70 @@
-' PLACEHOLDER: to be written
+''' <summary>
+''' Documented expenses of the active statement (eSpese_documentate); none is an empty row.
+''' </summary>
 Public Class frmSpeDoc
-    Inherits System.Windows.Forms.Form
+
+    Private Sub frmSpeDoc_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Text1.Text = Format(Lavoro.parcelle(Lavoro.parcella_attiva).eSpese_documentate, "#,##0.00")
+        Text1.Select()
+        Text1.SelectAll()
+    End Sub
+
+    Private Sub Label3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label3.Click
+        Text1.Text = Substr(".", "", Text1.Text)
+        Lavoro.parcelle(Lavoro.parcella_attiva).eSpese_documentate = EvalExpression(CompileExpression(Text1.Text))
+        If Lavoro.parcelle(Lavoro.parcella_attiva).eSpese_documentate > 0 Then
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = False
+        Else
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = True
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = False
+        End If
+        sessione_modificata = True
+        sessione_autosalvata = False
+        If Auto_insert Then
+            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
+        End If
+        If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
+            Esegui_macro(".mostra parcella attiva")
+        End If
+        Esegui_macro(".mostra lista")
+        Me.Close()
+    End Sub
+
+    Private Sub Label5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label5.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Text1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Text1.KeyPress
+        ' A typed dot is the decimal comma: dots are stripped as grouping marks before evaluating.
+        If e.KeyChar = "." Then e.KeyChar = ","c
+    End Sub
+
+    ''' <summary>
+    ''' Enter evaluates the expression in the box, Esc closes.
+    ''' </summary>
+    Private Sub frmSpeDoc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+        Select Case e.KeyChar
+            Case Chr(13)
+                Text1.Text = Substr(".", "", Text1.Text)
+                Text1.Text = Format(EvalExpression(CompileExpression(Text1.Text)), "#,##0.00")
+                If dd(Text1.Text) < 0 Then
+                    frmMsg.Label1.Text = "Importo negativo non ammissibile"
+                    frmMsg.ShowDialog()
+                    Text1.Text = "0,00"
+                End If
+                Text1.SelectAll()
+                e.Handled = True
+            Case Chr(27)
+                Me.Close()
+        End Select
+    End Sub
+
+    Private Sub frmSpeDoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        ' Ctrl+Enter saves and inserts the row (caught here: under Mono it types no line feed).
+        If e.KeyCode = Keys.Enter And e.Control Then
+            e.SuppressKeyPress = True
+            Label3_Click(Me, Nothing)
+            Esegui_macro("inserisci argomento """ & Lavoro.argomento_attivo & """ ")
+        End If
+    End Sub
 End Class
