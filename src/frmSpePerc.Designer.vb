@@ -1,0 +1,158 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmSpePerc
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me._Label2_0 = New System.Windows.Forms.Label
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.HScrollBar1 = New System.Windows.Forms.HScrollBar
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.SuspendLayout()
+        '
+        '_Label2_0
+        '
+        Me._Label2_0.BackColor = System.Drawing.Color.Black
+        Me._Label2_0.Font = New System.Drawing.Font("Trebuchet MS", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._Label2_0.ForeColor = System.Drawing.Color.White
+        Me._Label2_0.Location = New System.Drawing.Point(63, -1)
+        Me._Label2_0.Size = New System.Drawing.Size(393, 25)
+        Me._Label2_0.Text = " Spese a percentuale"
+        Me._Label2_0.Name = "_Label2_0"
+        Me._Label2_0.TabIndex = 0
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(64, 209)
+        Me.Label5.Size = New System.Drawing.Size(80, 25)
+        Me.Label5.Text = " Annulla"
+        Me.Label5.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.Label5.ForeColor = System.Drawing.Color.White
+        Me.Label5.Font = New System.Drawing.Font("Trebuchet MS", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.Name = "Label5"
+        Me.Label5.TabIndex = 1
+        '
+        'Label6
+        '
+        Me.Label6.Location = New System.Drawing.Point(144, 209)
+        Me.Label6.Size = New System.Drawing.Size(264, 25)
+        Me.Label6.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.Label6.ForeColor = System.Drawing.Color.White
+        Me.Label6.Font = New System.Drawing.Font("Trebuchet MS", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.Name = "Label6"
+        Me.Label6.TabIndex = 2
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(408, 209)
+        Me.Label3.Size = New System.Drawing.Size(48, 25)
+        Me.Label3.Text = "OK   "
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.TopRight
+        Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.Label3.ForeColor = System.Drawing.Color.White
+        Me.Label3.Font = New System.Drawing.Font("Trebuchet MS", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Name = "Label3"
+        Me.Label3.TabIndex = 3
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(64, 40)
+        Me.Label1.Size = New System.Drawing.Size(384, 32)
+        Me.Label1.Text = "Rimborso delle spese e dei compensi accessori, in percentuale, vedi art.13 comma 2 della legge 143/1949"
+        Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label1.Name = "Label1"
+        Me.Label1.TabIndex = 4
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(64, 90)
+        Me.Label8.Size = New System.Drawing.Size(384, 20)
+        Me.Label8.Text = ""
+        Me.Label8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.Label8.Name = "Label8"
+        Me.Label8.TabIndex = 5
+        '
+        'HScrollBar1
+        '
+        Me.HScrollBar1.LargeChange = 500
+        Me.HScrollBar1.SmallChange = 50
+        Me.HScrollBar1.Maximum = 6499
+        Me.HScrollBar1.Location = New System.Drawing.Point(64, 115)
+        Me.HScrollBar1.Size = New System.Drawing.Size(384, 17)
+        Me.HScrollBar1.Name = "HScrollBar1"
+        Me.HScrollBar1.TabIndex = 6
+        '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(64, 137)
+        Me.Label7.Size = New System.Drawing.Size(60, 13)
+        Me.Label7.Text = "0 %"
+        Me.Label7.Name = "Label7"
+        Me.Label7.TabIndex = 7
+        '
+        'Label9
+        '
+        Me.Label9.Location = New System.Drawing.Point(388, 137)
+        Me.Label9.Size = New System.Drawing.Size(60, 13)
+        Me.Label9.Text = "60 %"
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.TopRight
+        Me.Label9.Name = "Label9"
+        Me.Label9.TabIndex = 8
+        '
+        'frmSpePerc
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(456, 233)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.HScrollBar1)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me._Label2_0)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmSpePerc"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Public WithEvents _Label2_0 As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents HScrollBar1 As System.Windows.Forms.HScrollBar
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+End Class
