@@ -41,7 +41,7 @@ Public Class frmTipoMisura
     End Sub
 
     Private Sub frmTipoMisura_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' Ctrl+Enter saves and inserts the row (caught here: under Mono it types no line feed).
+        ' Ctrl+Enter saves and inserts the row; read here, as under Mono it types Enter, not a line feed.
         If e.KeyCode = Keys.Enter And e.Control Then
             e.SuppressKeyPress = True
             Label3_Click(Me, Nothing)
