@@ -204,9 +204,21 @@ Namespace C1.C1Preview
     End Class
 
     Public Class TableCol
-        Public Property Width As Unit = CType(0.0, Unit)
-        Public Property WidthSet As Boolean
+        Private _width As Unit
+
+        ''' <summary>True once a width is given; a column without one takes the width left over.</summary>
+        Friend Property WidthSet As Boolean
         Public ReadOnly Property Style As New Style
+
+        Public Property Width As Unit
+            Get
+                Return _width
+            End Get
+            Set(ByVal value As Unit)
+                _width = value
+                WidthSet = True
+            End Set
+        End Property
     End Class
 
     Public Class TableCell
@@ -243,7 +255,7 @@ Namespace C1.C1Preview
 
     Public Class TableCells
         Private ReadOnly owner As RenderTable
-        Friend ReadOnly Items As New Dictionary(Of Point, TableCell)
+        Private ReadOnly items As New Dictionary(Of Point, TableCell)
 
         Friend Sub New(ByVal owner As RenderTable)
             Me.owner = owner
@@ -255,10 +267,17 @@ Namespace C1.C1Preview
                 If row >= owner.Rows.Count Then owner.Rows.Count = row + 1
                 If col >= owner.Cols.Count Then owner.Cols.Count = col + 1
                 Dim key As New Point(col, row)
-                If Not Items.ContainsKey(key) Then Items(key) = New TableCell
-                Return Items(key)
+                If Not items.ContainsKey(key) Then items(key) = New TableCell
+                Return items(key)
             End Get
         End Property
+
+        ''' <summary>The cell if it was ever touched, else Nothing (the table does not grow).</summary>
+        Friend Function Find(ByVal row As Integer, ByVal col As Integer) As TableCell
+            Dim c As TableCell = Nothing
+            items.TryGetValue(New Point(col, row), c)
+            Return c
+        End Function
     End Class
 
     Public Class RenderTable
@@ -274,9 +293,76 @@ Namespace C1.C1Preview
         End Sub
     End Class
 
+    Friend Enum ItemKind
+        Text
+        Rectangle
+        Line
+    End Enum
+
+    ''' <summary>One thing drawn on a page, in millimetres from the paper's top-left corner. A text
+    ''' item is one line of text aligned in its box; a line runs from Box.Location to (Right, Bottom).</summary>
+    Friend Class PageItem
+        Public Kind As ItemKind
+        Public Box As RectangleF
+        Public Text As String
+        Public Font As Font
+        Public Align As AlignHorzEnum
+        Public Color As Color
+        Public Fill As Color
+        Public LineWidth As Single
+    End Class
+
+    Friend Class DocPage
+        Public ReadOnly Size As SizeF
+        Public ReadOnly Items As New List(Of PageItem)
+
+        Public Sub New(ByVal size As SizeF)
+            Me.Size = size
+        End Sub
+    End Class
+
+    ''' <summary>Text measuring shared by the layout and the painters (millimetres).</summary>
+    Friend Module TextMeasure
+        Private ReadOnly measurer As Graphics = Graphics.FromImage(New Bitmap(1, 1))
+        Friend ReadOnly Typographic As StringFormat = New StringFormat(StringFormat.GenericTypographic) With {.FormatFlags = StringFormatFlags.NoWrap Or StringFormatFlags.MeasureTrailingSpaces}
+
+        Friend Function TextWidth(ByVal s As String, ByVal f As Font) As Single
+            Return measurer.MeasureString(s, f, PointF.Empty, Typographic).Width * 25.4F / measurer.DpiX
+        End Function
+
+        Friend Function LineHeight(ByVal f As Font) As Single
+            Return f.GetHeight(96) * 25.4F / 96
+        End Function
+
+        ''' <summary>The text split at its line breaks and, when wrap is on, at the spaces that keep each line within width.</summary>
+        Friend Function WrapText(ByVal text As String, ByVal f As Font, ByVal width As Single, ByVal wrap As Boolean) As List(Of String)
+            Dim lines As New List(Of String)
+            For Each para In If(text, "").Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(CChar(vbLf))
+                Dim words = para.Split(" "c)
+                Dim cur = words(0)
+                For i = 1 To words.Length - 1
+                    Dim cand = cur & " " & words(i)
+                    If wrap AndAlso cur.Trim() <> "" AndAlso TextWidth(cand.TrimEnd(), f) > width Then
+                        lines.Add(cur)
+                        cur = words(i)
+                    Else
+                        cur = cand
+                    End If
+                Next
+                lines.Add(cur)
+            Next
+            Return lines
+        End Function
+    End Module
+
     ''' <summary>The print document: blocks laid out in flow into pages, plus shapes drawn at fixed places.</summary>
     Public Class C1PrintDocument
         Inherits Component
+
+        Friend ReadOnly Pages As New List(Of DocPage)
+        ''' <summary>Space between a cell's edges and its text, in millimetres.</summary>
+        Private Const Pad As Single = 0.5
+        Private flowY As Single
 
         Public Property DefaultUnit As UnitTypeEnum = UnitTypeEnum.Mm
         Public Property AllowNonReflowableDocs As Boolean
@@ -285,23 +371,51 @@ Namespace C1.C1Preview
         Public ReadOnly Property Style As New Style With {.Font = New Font("Arial", 10)}
         Public ReadOnly Property PageLayouts As New PageLayouts
 
+        ''' <summary>Raised by EndDoc, so that the panes showing the document repaint.</summary>
+        Friend Event DocumentChanged As EventHandler
+
         Public ReadOnly Property PageLayout As PageLayout
             Get
                 Return PageLayouts.Default
             End Get
         End Property
 
-        Public ReadOnly Property CurrentPage As New PageInfo With {.PageNo = 1}
-
-        Public ReadOnly Property AvailableBlockFlowHeight As Double
+        ''' <summary>The page the flow is on, numbered from 1.</summary>
+        Public ReadOnly Property CurrentPage As PageInfo
             Get
-                Return 0
+                Return New PageInfo With {.PageNo = Math.Max(1, Pages.Count)}
             End Get
         End Property
 
-        Public Event DocumentChanged As EventHandler
+        ''' <summary>Height left for blocks on the current page, in 1/300 inch.</summary>
+        Public ReadOnly Property AvailableBlockFlowHeight As Double
+            Get
+                Dim ps = PageLayout.PageSettings
+                Dim y = If(Pages.Count = 0, Mm(ps.TopMargin), flowY)
+                Return (Mm(ps.Height) - Mm(ps.BottomMargin) - y) * 300 / 25.4
+            End Get
+        End Property
+
+        Private Function Mm(ByVal u As Unit) As Single
+            Return CSng(u.ToMm(DefaultUnit))
+        End Function
+
+        Private Sub AddPage()
+            Dim ps = PageLayout.PageSettings
+            Pages.Add(New DocPage(New SizeF(Mm(ps.Width), Mm(ps.Height))))
+            flowY = Mm(ps.TopMargin)
+        End Sub
+
+        Private ReadOnly Property Page As DocPage
+            Get
+                If Pages.Count = 0 Then AddPage()
+                Return Pages(Pages.Count - 1)
+            End Get
+        End Property
 
         Public Sub StartDoc()
+            Pages.Clear()
+            AddPage()
         End Sub
 
         Public Sub EndDoc()
@@ -309,59 +423,108 @@ Namespace C1.C1Preview
         End Sub
 
         Public Sub NewPage()
+            AddPage()
         End Sub
 
+        Private Sub AddLine(ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal l As LineDef)
+            Page.Items.Add(New PageItem With {.Kind = ItemKind.Line, .Box = RectangleF.FromLTRB(x1, y1, x2, y2), .Color = l.Color, .LineWidth = Mm(l.Width)})
+        End Sub
+
+        ''' <summary>Lays the table out row by row below the previous block; a row that does not fit
+        ''' the page goes to a new one. Columns without a width share what the others leave of the
+        ''' width between the margins; when the widths given exceed it, they are all narrowed to fit.</summary>
         Public Sub RenderBlock(ByVal table As RenderTable)
+            Dim ps = PageLayout.PageSettings
+            Dim left = Mm(ps.LeftMargin)
+            Dim avail = Mm(ps.Width) - left - Mm(ps.RightMargin)
+            Dim n = table.Cols.Count
+            Dim w(n) As Single, x(n) As Single
+            Dim fixedW As Single = 0, autoCols = 0
+            For c = 0 To n - 1
+                If table.Cols(c).WidthSet Then w(c) = Mm(table.Cols(c).Width) : fixedW += w(c) Else autoCols += 1
+            Next
+            For c = 0 To n - 1
+                If fixedW > avail Then
+                    w(c) = If(table.Cols(c).WidthSet, w(c) * avail / fixedW, 0)
+                ElseIf Not table.Cols(c).WidthSet Then
+                    w(c) = (avail - fixedW) / autoCols
+                End If
+                x(c + 1) = x(c) + w(c)
+            Next
+            Dim top = Mm(ps.TopMargin), bottom = Mm(ps.Height) - Mm(ps.BottomMargin)
+            Dim first = True
+            For r = 0 To table.Rows.Count - 1
+                ' A row is a run of line slots: each cell's text, wrapped to the cell's width, fills
+                ' the slots from the top, middle or bottom as it is aligned.
+                Dim texts(n) As List(Of String), fonts(n) As Font, cellW(n) As Single, firstSlot(n) As Integer
+                Dim slots = 0
+                For c = 0 To n - 1
+                    Dim cell = table.Cells.Find(r, c)
+                    If cell Is Nothing Then Continue For
+                    Dim col = table.Cols(c)
+                    Dim last = Math.Min(n, c + Math.Max(1, cell.SpanCols))
+                    cellW(c) = x(last) - x(c)
+                    fonts(c) = If(cell.Style.Font, If(col.Style.Font, If(table.Style.Font, Style.Font)))
+                    Dim wrap = If(cell.Style.WordWrap, If(col.Style.WordWrap, If(table.Style.WordWrap, True)))
+                    texts(c) = WrapText(cell.Text, fonts(c), cellW(c) - 2 * Pad, wrap AndAlso cellW(c) > 2 * Pad)
+                    slots = Math.Max(slots, texts(c).Count)
+                    c = last - 1
+                Next
+                If slots = 0 Then Continue For
+                Dim slotH(slots - 1) As Single
+                For c = 0 To n - 1
+                    If texts(c) Is Nothing Then Continue For
+                    Dim cs = table.Cols(c).Style, cell = table.Cells.Find(r, c)
+                    Select Case If(cell.Style.TextAlignVert, If(cs.TextAlignVert, If(table.Style.TextAlignVert, AlignVertEnum.Top)))
+                        Case AlignVertEnum.Center : firstSlot(c) = (slots - texts(c).Count) \ 2
+                        Case AlignVertEnum.Bottom : firstSlot(c) = slots - texts(c).Count
+                    End Select
+                    For i = 0 To texts(c).Count - 1
+                        slotH(firstSlot(c) + i) = Math.Max(slotH(firstSlot(c) + i), LineHeight(fonts(c)))
+                    Next
+                Next
+                ' A row that fits a page is kept whole; a taller one breaks between its lines.
+                Dim whole = slotH.Sum() <= bottom - top
+                If whole AndAlso flowY + slotH.Sum() > bottom AndAlso flowY > top + 0.01 Then AddPage()
+                For j = 0 To slots - 1
+                    If Not whole AndAlso flowY + slotH(j) > bottom AndAlso flowY > top + 0.01 Then AddPage()
+                    If first AndAlso table.Style.GridLines.Top IsNot Nothing Then AddLine(left, flowY, left + x(n), flowY, table.Style.GridLines.Top)
+                    first = False
+                    For c = 0 To n - 1
+                        If texts(c) Is Nothing Then Continue For
+                        Dim cell = table.Cells.Find(r, c), cs = table.Cols(c).Style
+                        Dim box As New RectangleF(left + x(c), flowY, cellW(c), slotH(j))
+                        Dim back = If(cell.Style.BackColor.IsEmpty, cs.BackColor, cell.Style.BackColor)
+                        If Not back.IsEmpty Then Page.Items.Add(New PageItem With {.Kind = ItemKind.Rectangle, .Box = box, .Fill = back, .Color = Color.Empty})
+                        Dim i = j - firstSlot(c)
+                        If i >= 0 AndAlso i < texts(c).Count AndAlso texts(c)(i).Trim() <> "" Then
+                            Page.Items.Add(New PageItem With {.Kind = ItemKind.Text, .Box = New RectangleF(box.X + Pad, box.Y, box.Width - 2 * Pad, LineHeight(fonts(c))), .Text = texts(c)(i), .Font = fonts(c),
+                                           .Align = If(cell.Style.TextAlignHorz, If(cs.TextAlignHorz, If(table.Style.TextAlignHorz, AlignHorzEnum.Left))), .Color = Color.Black})
+                        End If
+                        With cell.Style.Borders
+                            If .Top IsNot Nothing AndAlso j = 0 Then AddLine(box.Left, box.Top, box.Right, box.Top, .Top)
+                            If .Bottom IsNot Nothing AndAlso j = slots - 1 Then AddLine(box.Left, box.Bottom, box.Right, box.Bottom, .Bottom)
+                            If .Left IsNot Nothing Then AddLine(box.Left, box.Top, box.Left, box.Bottom, .Left)
+                            If .Right IsNot Nothing Then AddLine(box.Right, box.Top, box.Right, box.Bottom, .Right)
+                        End With
+                    Next
+                    flowY += slotH(j)
+                Next
+            Next
         End Sub
 
+        ''' <summary>A rectangle on the current page, placed from the paper's top-left corner.</summary>
         Public Sub RenderDirectRectangle(ByVal x As Unit, ByVal y As Unit, ByVal width As Unit, ByVal height As Unit, ByVal lineColor As Color, ByVal lineThickness As Unit, ByVal fillColor As Color)
+            Page.Items.Add(New PageItem With {.Kind = ItemKind.Rectangle, .Box = New RectangleF(Mm(x), Mm(y), Mm(width), Mm(height)),
+                           .Color = lineColor, .LineWidth = Mm(lineThickness), .Fill = fillColor})
         End Sub
 
         Public Sub RenderDirectLine(ByVal x1 As Unit, ByVal y1 As Unit, ByVal x2 As Unit, ByVal y2 As Unit, ByVal color As Color, ByVal thickness As Unit)
+            AddLine(Mm(x1), Mm(y1), Mm(x2), Mm(y2), New LineDef(thickness, color))
         End Sub
 
         Public Sub Export(ByVal fileName As String, ByVal provider As Export.ExportProvider, ByVal range As OutputRange, ByVal showOptions As Boolean)
             provider.Write(Me, fileName, range)
-        End Sub
-    End Class
-
-End Namespace
-
-Namespace C1.C1Preview.Export
-
-    Public MustInherit Class ExportProvider
-        Friend MustOverride Sub Write(ByVal doc As C1PrintDocument, ByVal fileName As String, ByVal range As OutputRange)
-    End Class
-
-    Public Class ExportProviders
-        Public Shared ReadOnly Property PdfExportProvider As ExportProvider = New PdfExporter
-        Public Shared ReadOnly Property RtfExportProvider As ExportProvider = New RtfExporter
-        Public Shared ReadOnly Property DocxExportProvider As ExportProvider = New DocxExporter
-        Public Shared ReadOnly Property XlsExportProvider As ExportProvider = New XlsExporter
-    End Class
-
-    Friend Class PdfExporter
-        Inherits ExportProvider
-        Friend Overrides Sub Write(ByVal doc As C1PrintDocument, ByVal fileName As String, ByVal range As OutputRange)
-        End Sub
-    End Class
-
-    Friend Class RtfExporter
-        Inherits ExportProvider
-        Friend Overrides Sub Write(ByVal doc As C1PrintDocument, ByVal fileName As String, ByVal range As OutputRange)
-        End Sub
-    End Class
-
-    Friend Class DocxExporter
-        Inherits ExportProvider
-        Friend Overrides Sub Write(ByVal doc As C1PrintDocument, ByVal fileName As String, ByVal range As OutputRange)
-        End Sub
-    End Class
-
-    Friend Class XlsExporter
-        Inherits ExportProvider
-        Friend Overrides Sub Write(ByVal doc As C1PrintDocument, ByVal fileName As String, ByVal range As OutputRange)
-            Throw New NotSupportedException("XLS export is not part of this stand-in.")
         End Sub
     End Class
 
