@@ -129,31 +129,31 @@ Partial Module modCOMPENSI
         ' above, for example KPREINT11 maps to Inte_M and KPREINT17 maps to Inte_O5. Reordering
         ' the Add calls without reordering these lines mixes up the flags.
         If ww.fasi(1) Then
-            f.Nodes(0).ExpandAll()
-            f.Nodes(0).Nodes(0).Checked = a.Inte_M
-            f.Nodes(0).Nodes(1).Checked = a.Inte_N
-            f.Nodes(0).Nodes(2).Checked = a.Inte_O1
-            f.Nodes(0).Nodes(3).Checked = a.Inte_O2
-            f.Nodes(0).Nodes(4).Checked = a.Inte_O3
-            f.Nodes(0).Nodes(5).Checked = a.Inte_O4
-            f.Nodes(0).Nodes(6).Checked = a.Inte_O5
+            f.Nodes("KPREINT10").ExpandAll()
+            f.Nodes("KPREINT10").Nodes(0).Checked = a.Inte_M
+            f.Nodes("KPREINT10").Nodes(1).Checked = a.Inte_N
+            f.Nodes("KPREINT10").Nodes(2).Checked = a.Inte_O1
+            f.Nodes("KPREINT10").Nodes(3).Checked = a.Inte_O2
+            f.Nodes("KPREINT10").Nodes(4).Checked = a.Inte_O3
+            f.Nodes("KPREINT10").Nodes(5).Checked = a.Inte_O4
+            f.Nodes("KPREINT10").Nodes(6).Checked = a.Inte_O5
         End If
         If ww.fasi(2) Then
-            f.Nodes(1).ExpandAll()
-            f.Nodes(1).Nodes(0).Checked = a.Inte_P
-            f.Nodes(1).Nodes(1).Checked = a.Inte_Q
-            f.Nodes(1).Nodes(2).Checked = a.Inte_R1
-            f.Nodes(1).Nodes(3).Checked = a.Inte_R2
-            f.Nodes(1).Nodes(4).Checked = a.Inte_R3
-            f.Nodes(1).Nodes(5).Checked = a.Inte_R4
+            f.Nodes("KPREINT20").ExpandAll()
+            f.Nodes("KPREINT20").Nodes(0).Checked = a.Inte_P
+            f.Nodes("KPREINT20").Nodes(1).Checked = a.Inte_Q
+            f.Nodes("KPREINT20").Nodes(2).Checked = a.Inte_R1
+            f.Nodes("KPREINT20").Nodes(3).Checked = a.Inte_R2
+            f.Nodes("KPREINT20").Nodes(4).Checked = a.Inte_R3
+            f.Nodes("KPREINT20").Nodes(5).Checked = a.Inte_R4
         End If
         If ww.fasi(3) Then
-            f.Nodes(2).ExpandAll()
-            f.Nodes(2).Nodes(0).Checked = a.Inte_S
+            f.Nodes("KPREINT30").ExpandAll()
+            f.Nodes("KPREINT30").Nodes(0).Checked = a.Inte_S
         End If
         If ww.fasi(4) Then
-            f.Nodes(3).ExpandAll()
-            f.Nodes(3).Nodes(0).Checked = a.Inte_L2
+            f.Nodes("KPREINT40").ExpandAll()
+            f.Nodes("KPREINT40").Nodes(0).Checked = a.Inte_L2
             ' For sotto_versione 2 or 3, the first parcella (indice 0) always gets Inte_L3 set.
             ' This writes into the parcella itself, not only into the checkbox, so the value stays
             ' after the form closes.
@@ -161,10 +161,10 @@ Partial Module modCOMPENSI
                 Case 2, 3
                     If ww.indice = 0 Then a.Inte_L3 = True
             End Select
-            f.Nodes(3).Nodes(1).Checked = a.Inte_L3
-            f.Nodes(3).Nodes(2).Checked = a.Inte_L4_1
-            f.Nodes(3).Nodes(3).Checked = a.Inte_L4_2
-            f.Nodes(3).Nodes(4).Checked = a.Inte_L4_5
+            f.Nodes("KPREINT40").Nodes(1).Checked = a.Inte_L3
+            f.Nodes("KPREINT40").Nodes(2).Checked = a.Inte_L4_1
+            f.Nodes("KPREINT40").Nodes(3).Checked = a.Inte_L4_2
+            f.Nodes("KPREINT40").Nodes(4).Checked = a.Inte_L4_5
         End If
         a = Nothing
     End Sub

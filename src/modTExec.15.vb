@@ -377,6 +377,8 @@ Partial Module modTExec
             Select Case sotto_versione
                 Case 2, 3
                 Case 0, 1
+                    ' Crea_Pro_Int writes into statement 2: the statements already there are replaced.
+                    Esegui_macro(".togli tutto")
                     Crea_Pro_Int()
             End Select
 

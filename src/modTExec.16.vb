@@ -47,6 +47,7 @@ Partial Module modTExec
         'Chiamata a seconda del tipo di lavoro
         Select Case sotto_versione
             Case 0, 1
+                Esegui_macro(".togli tutto")
                 Crea_Pro_Int_privati()
             Case 2
             Case 3
