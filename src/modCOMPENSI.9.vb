@@ -85,7 +85,7 @@ Partial Module modCOMPENSI
 
             Else
                 'P R I V A T I    2020
-                If .tipo = "PRIVATI" Then
+                If .tipo = "PRIVATI" OrElse .tipo = "OPE_PRIVATI" Then
                     ' The phase mapping differs from PROGETTO. Here Parz_D belongs to execution
                     ' and Parz_G1/G2 to works direction, so letters cannot be copied between the
                     ' two types.
@@ -132,7 +132,7 @@ Partial Module modCOMPENSI
                     ' M I S U R A
                     '*********************************************
                 Else
-                    If .tipo = "MISURA" Then
+                    If .tipo = "MISURA" OrElse .tipo = "OPE_MISURA" Then
 
 
                         ' For MISURA only dl matters. The two checks are exclusive on togli, so an
@@ -219,7 +219,7 @@ Partial Module modCOMPENSI
 
                                     Else
                                         'C O L L A U D O
-                                        If .tipo = "COLLAUDO" OrElse .tipo = "TECNICO" OrElse .tipo = "TECNICOPRIVATI" OrElse .tipo = "CTU" Then
+                                        If .tipo = "COLLAUDO" OrElse .tipo = "TECNICO" OrElse .tipo = "TECNICOPRIVATI" OrElse .tipo = "CTU" OrElse .tipo = "OPE_CTU" Then
                                             ' With togli False nothing is unmarked for these
                                             ' types, so an excluded entry stays as it is.
                                             If (togli = True) And (alt = 0) Then
@@ -232,7 +232,7 @@ Partial Module modCOMPENSI
                                             '**************************************************
                                             '*           D E C R E T O    494/96
                                             '**************************************************
-                                            If .tipo = "494" Then
+                                            If .tipo = "494" OrElse .tipo = "OPE_494" Then
 
 
 
