@@ -1,0 +1,94 @@
+Imports System.Reflection
+
+''' <summary>J20 integrated-design wizard, J22 extract by phase, J23 engagement letter.</summary>
+Public Class WizardTest
+    Private Shared Function Tipi() As String
+        Dim t As String = ""
+        Program.Do(Sub()
+                       For i = 2 To Lavoro.parcelle.Count
+                           t &= Lavoro.parcelle(i).tipo & " "
+                       Next
+                   End Sub)
+        Return Trim(t)
+    End Function
+
+    ''' <summary>A job with its works amount and a statement already made, then the wizard run to its end.</summary>
+    Private Shared Sub Coordinata()
+        Program.Macro("cancella tutto auto")
+        Program.Do(Sub()
+                       Lavoro.eImporto_delle_opere = 1000000
+                       Lavoro.parcelle(1).argomenti("OPE_OGGETTO").inserito = True
+                   End Sub)
+        Program.Macro("crea parcella OPE_GIUDIZIALI")
+        ' Phases from the final design on: the preliminary design is left out.
+        Program.Answer(Of frmPROINT00)(Sub(f)
+                                           Program.Click(f._Label1_4)
+                                           f._Check1_0.Checked = False
+                                           Program.Click(f.Label3)
+                                       End Sub)
+        Program.Answer(Of frmPROINT01)(Sub(f)
+                                           f.Combo2.Text = "Scuola"
+                                           f.Combo1.Text = f.Combo1.Items(1).ToString()
+                                           Program.Click(f.Label3)
+                                       End Sub)
+        Program.Answer(Of frmPROINT01)(Sub(f) Program.Click(f.Label3))
+        Program.Answer(Of frmPROINT02)(Sub(f)
+                                           f._Check1_2.Checked = True
+                                           Program.Click(f.Label3)
+                                       End Sub)
+        Program.Macro("crea coordinata pubblico")
+    End Sub
+
+    <Fact>
+    Public Sub TheWizardReplacesTheStatementsWithTheIntegratedOnes()
+        Coordinata()
+        Assert.Equal("PROGETTO PROGETTO OPE_MISURA OPE_494", Tipi())
+        Program.Do(Sub()
+                       Assert.Equal("IDEAZIONE E COORDINAMENTO GENERALE", Lavoro.parcelle(2).oggetto)
+                       Assert.Equal("Scuola", Lavoro.parcelle(3).oggetto)
+                       Assert.True(Lavoro.parcelle(2).Parz_C = 1 And Lavoro.parcelle(2).Parz_A = 0)
+                       Assert.True(Lavoro.parcelle(2).eimponibile > 0)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExtractByPhaseKeepsTheChosenPhases()
+        Coordinata()
+        Program.Answer(Of frmCategorieOpere)(Sub(f)
+                                                 f._Check1_2.Checked = True
+                                                 Program.Click(f.Label3)
+                                             End Sub)
+        ' The summary takes the drop of OPE_WIZ_ESTRAI_PER_FASI.
+        Program.Do(Sub()
+                       Dim drop As New DragEventArgs(New DataObject(DataFormats.Text, "OPE_WIZ_ESTRAI_PER_FASI"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+                       GetType(frmTarifa).GetMethod("c1p_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Program.Main, New Object() {Program.Main.c1p, drop})
+                   End Sub)
+        Assert.Equal("PROGETTO PROGETTO", Tipi())
+        Program.Do(Sub()
+                       Assert.Contains("eliminate : 2", Global.BELLANIX.My.MyProject.Forms.frmMsg.Label1.Text)
+                       Assert.True(Lavoro.parcelle(2).Parz_C = 1 And Lavoro.parcelle(2).Parz_F = 0)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheLetterIsFilledWithTheJobData()
+        Program.Macro("cancella tutto auto")
+        Program.Do(Sub()
+                       Lavoro.Cliente.denominazione = "Mario Rossi"
+                       Lavoro.Professionista.denominazione = "Ing. Anna Bianchi"
+                       Lavoro.città = "Pavia"
+                       Lavoro.eImporto_delle_opere = 250000
+                   End Sub)
+        Dim lettera = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Disciplinare compilato.txt")
+        File.Delete(lettera)
+        Program.Answer(Of frmDisciplinare2)(Sub(f) Program.Click(f.Label3))
+        Program.Macro("crea disciplinare")
+        Dim testo = File.ReadAllText(lettera)
+        Assert.Contains("Mario Rossi, in qualità", testo)
+        Assert.Contains("Ing. Anna Bianchi, iscritto", testo)
+        Assert.Contains("Comune di Pavia", testo)
+        Assert.Contains("euro 250.000;", testo)
+        Assert.DoesNotContain("[inserire", testo)
+        Program.Do(Sub() Application.OpenForms.Cast(Of Form).Last(Function(f) f.Text = lettera).Close())
+    End Sub
+End Class
