@@ -32,6 +32,14 @@ Partial Class frmPrint
         Me.ToolStripContainer1_rightSplitter = New System.Windows.Forms.Splitter()
         Me.C1PdfDocument1 = New C1.C1Pdf.C1PdfDocument()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.tsbStampa = New System.Windows.Forms.ToolStripButton()
+        Me.tsbWord = New System.Windows.Forms.ToolStripButton()
+        Me.tsbPdf = New System.Windows.Forms.ToolStripButton()
+        Me.tsbChiudi = New System.Windows.Forms.ToolStripButton()
+        Me.sfd1 = New System.Windows.Forms.SaveFileDialog()
+        Me.pd1 = New System.Windows.Forms.PrintDialog()
+        Me.pdoc = New System.Drawing.Printing.PrintDocument()
         Me.ToolStripContainer1.ContentPanel.SuspendLayout()
         Me.ToolStripContainer1.SuspendLayout()
         CType(Me.c1p, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -96,11 +104,37 @@ Partial Class frmPrint
         Me.ToolStripContainer1.TopToolStripPanel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.ToolStripContainer1.TopToolStripPanel.ForeColor = System.Drawing.Color.Black
         Me.ToolStripContainer1.TopToolStripPanel.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStripContainer1.TopToolStripPanel.Controls.Add(Me.ToolStrip1)
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
+        Me.ToolStrip1.Font = New System.Drawing.Font("Trebuchet MS", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbStampa, Me.tsbWord, Me.tsbPdf, Me.tsbChiudi})
+        Me.ToolStrip1.Location = New System.Drawing.Point(3, 0)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.tsbStampa.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tsbStampa.Name = "tsbStampa"
+        Me.tsbStampa.Text = "Stampa"
+        Me.tsbWord.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tsbWord.Name = "tsbWord"
+        Me.tsbWord.Text = "MS Word"
+        Me.tsbPdf.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tsbPdf.Name = "tsbPdf"
+        Me.tsbPdf.Text = "Adobe PDF"
+        Me.tsbChiudi.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tsbChiudi.Name = "tsbChiudi"
+        Me.tsbChiudi.Text = "Chiudi"
+        '
+        'pd1
+        '
+        Me.pd1.Document = Me.pdoc
+        Me.pd1.UseEXDialog = True
         '
         'c1p
         '
         Me.c1p.AllowDrop = True
-        Me.c1p.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.c1p.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c1p.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.c1p.Document = Me.foglio
         Me.c1p.HideMargins = CType(0, C1.Win.C1Preview.HideMarginsFlags)
@@ -144,13 +178,15 @@ Partial Class frmPrint
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.Gray
         Me.ClientSize = New System.Drawing.Size(800, 800)
-        Me.ControlBox = False
         Me.Controls.Add(Me.ToolStripContainer1)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmPrint"
-        Me.Opacity = 0.1R
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Stampa ed esportazione"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.ToolStripContainer1.ContentPanel.ResumeLayout(False)
         Me.ToolStripContainer1.ResumeLayout(False)
         Me.ToolStripContainer1.PerformLayout()
@@ -170,5 +206,13 @@ Partial Class frmPrint
     Friend WithEvents ContentPanel As System.Windows.Forms.ToolStripContentPanel
     Friend WithEvents c1p As C1.Win.C1Preview.C1PreviewPane
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbStampa As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbWord As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbPdf As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbChiudi As System.Windows.Forms.ToolStripButton
+    Friend WithEvents sfd1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents pd1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents pdoc As System.Drawing.Printing.PrintDocument
 
 End Class

@@ -15,8 +15,59 @@ Public Class frmPrint
     End Sub
 
     Private Sub frmFoglio_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The callers have already filled foglio: it is only shown here.
+        c1p.Visible = True
+    End Sub
 
+    Private Sub frmPrint_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Close()
+    End Sub
 
+    Private Sub tsbChiudi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbChiudi.Click
+        Close()
+    End Sub
+
+    Private Sub tsbStampa_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbStampa.Click
+        If pd1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Try
+            pdoc.Print()
+        Catch ex As System.Drawing.Printing.InvalidPrinterException
+            frmMsg.Label1.Text = "Non è installata alcuna stampante."
+            frmMsg.ShowDialog()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The sheet is printed as the pane paints it, fitted into the printer's margins.
+    ''' </summary>
+    Private Sub pdoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdoc.PrintPage
+        Using bmp As New Bitmap(Math.Max(c1p.ClientSize.Width, 1), Math.Max(c1p.ClientSize.Height, 1))
+            c1p.DrawToBitmap(bmp, New Rectangle(Point.Empty, bmp.Size))
+            Dim scala As Double = Math.Min(e.MarginBounds.Width / bmp.Width, e.MarginBounds.Height / bmp.Height)
+            e.Graphics.DrawImage(bmp, e.MarginBounds.Left, e.MarginBounds.Top, CInt(bmp.Width * scala), CInt(bmp.Height * scala))
+        End Using
+    End Sub
+
+    Private Sub tsbWord_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbWord.Click
+        If Scegli_file("Documento RTF (*.rtf)|*.rtf") Then Esporta(AddressOf ExportAll2Word)
+    End Sub
+
+    Private Sub tsbPdf_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbPdf.Click
+        If Scegli_file("Documento Adobe pdf (*.pdf)|*.pdf") Then Esporta(AddressOf ExportAll2Pdf)
+    End Sub
+
+    Private Function Scegli_file(ByVal filtro As String) As Boolean
+        sfd1.Filter = filtro
+        sfd1.FileName = ""
+        Return sfd1.ShowDialog() = DialogResult.OK AndAlso sfd1.FileName <> ""
+    End Function
+
+    Private Sub Esporta(ByVal esporta_in As Action(Of C1.C1Preview.C1PrintDocument, String))
+        Try
+            esporta_in(foglio, sfd1.FileName)
+        Catch ex As System.ComponentModel.Win32Exception
+            ' The file is written; only opening it failed, as no program is registered for it.
+        End Try
     End Sub
 
 
