@@ -1,4 +1,9 @@
-' PLACEHOLDER: to be written
+''' <summary>
+''' The plainest window: it closes on a click.
+''' </summary>
 Public Class frmEaster
-    Inherits System.Windows.Forms.Form
+
+    Private Sub frmEaster_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click, Label1.Click
+        Close()
+    End Sub
 End Class
