@@ -170,6 +170,8 @@ Partial Module modTExec
                 ' Removing empty statements can shrink the list, so the count is checked again
                 ' below.
                 Elimina_parcelle_vuote(Lavoro)
+                ' A removal shows the summary, which is then the selection to restore.
+                index = Lavoro.parcella_attiva
 
 
                 If Lavoro.parcelle.Count > 1 Then

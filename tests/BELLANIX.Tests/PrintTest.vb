@@ -1,0 +1,30 @@
+Public Class PrintTest
+    ''' <summary>Stampa/Esporta shows every statement in frmPrint, which exports them to PDF and RTF.</summary>
+    <Fact>
+    Public Sub PrintingShowsTheStatementsAndExportsThem()
+        Dim pdf = Path.Combine(Path.GetTempPath(), "bellanix-stampa.pdf"), rtf = Path.ChangeExtension(pdf, ".rtf")
+        File.Delete(pdf) : File.Delete(rtf)
+        Program.Macro("cancella tutto auto")
+        Program.Macro("crea parcella OPE_CTU")
+        Program.Macro("inserisci argomento CTU_IMPORTO_RIF auto")
+        Program.Macro("crea parcella OPE_MISURA") ' empty: left out, and removed
+        Program.Answer(Of frmPrint)(
+            Sub(f)
+                For Each export As Action In {Sub() ExportAll2Pdf(f.foglio, pdf), Sub() ExportAll2Word(f.foglio, rtf)}
+                    Try
+                        export()
+                    Catch ex As ComponentModel.Win32Exception ' no viewer to open the file with
+                    End Try
+                Next
+                f.tsbChiudi.PerformClick()
+            End Sub)
+        Program.Do(Sub()
+                       Program.Main.StampaTuttoToolStripMenuItem.PerformClick()
+                       Assert.InRange(Lavoro.parcella_attiva, 1, Lavoro.parcelle.Count)
+                   End Sub)
+        Assert.StartsWith("%PDF", File.ReadAllText(pdf))
+        Dim text = File.ReadAllText(rtf)
+        Assert.Contains("RIEPILOGO DEGLI ONORARI", text)
+        Assert.Contains("Valore del bene o della controversia", text)
+    End Sub
+End Class
