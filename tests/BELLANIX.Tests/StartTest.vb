@@ -7,4 +7,15 @@ Public Class StartTest
                        Assert.Equal("R000", Lavoro.parcelle(1).tipo)
                    End Sub)
     End Sub
+
+    ''' <summary>The start window shows the licensee (here the demo) and goes by itself.</summary>
+    <Fact>
+    Public Sub TheIntroShowsTheLicenseeAndClosesByItself()
+        Dim shown As String = Nothing
+        Program.Answer(Of frmIntro)(Sub(f) shown = f.Label3.Text & " " & f.Label4.Text)
+        Dim t0 = Environment.TickCount
+        Program.Do(Sub() Global.BELLANIX.My.MyProject.Forms.frmIntro.ShowDialog(Program.Main))
+        Assert.Equal("Programma BELLANIX Versione dimostrativa", Left(shown, 40))
+        Assert.InRange(Environment.TickCount - t0, 1000, 20000)
+    End Sub
 End Class
