@@ -5,9 +5,9 @@ Public Class PrintTest
         Dim pdf = Path.Combine(Path.GetTempPath(), "bellanix-stampa.pdf"), rtf = Path.ChangeExtension(pdf, ".rtf")
         File.Delete(pdf) : File.Delete(rtf)
         Program.Macro("cancella tutto auto")
-        Program.Macro("crea parcella OPE_CTU")
-        Program.Macro("inserisci argomento CTU_IMPORTO_RIF auto")
-        Program.Macro("crea parcella OPE_MISURA") ' empty: left out, and removed
+        Program.Macro("crea parcella OPE_MISURA")
+        Program.Macro("inserisci argomento MIS_IMPORTO_DELLE_OPERE auto")
+        Program.Macro("crea parcella OPE_GARA") ' empty: left out, and removed
         Program.Answer(Of frmPrint)(
             Sub(f)
                 For Each export As Action In {Sub() ExportAll2Pdf(f.foglio, pdf), Sub() ExportAll2Word(f.foglio, rtf)}
@@ -25,6 +25,6 @@ Public Class PrintTest
         Assert.StartsWith("%PDF", File.ReadAllText(pdf))
         Dim text = File.ReadAllText(rtf)
         Assert.Contains("RIEPILOGO DEGLI ONORARI", text)
-        Assert.Contains("Valore del bene o della controversia", text)
+        Assert.Contains("Importo delle opere utilizzato per il calcolo", text)
     End Sub
 End Class
