@@ -12,10 +12,17 @@ Public Class StartTest
     <Fact>
     Public Sub TheIntroShowsTheLicenseeAndClosesByItself()
         Dim shown As String = Nothing
-        Program.Answer(Of frmIntro)(Sub(f) shown = f.Label3.Text & " " & f.Label4.Text)
+        Program.Answer(Of frmIntro)(Sub(f)
+                                        shown = f.Label3.Text & " " & f.Label4.Text
+                                        Dim late As New Timer With {.Interval = 5000, .Enabled = True}
+                                        AddHandler late.Tick, Sub()
+                                                                  late.Dispose()
+                                                                  f.Close()
+                                                              End Sub
+                                    End Sub)
         Dim t0 = Environment.TickCount
         Program.Do(Sub() Global.BELLANIX.My.MyProject.Forms.frmIntro.ShowDialog(Program.Main))
         Assert.Equal("Programma BELLANIX Versione dimostrativa", Left(shown, 40))
-        Assert.InRange(Environment.TickCount - t0, 1000, 20000)
+        Assert.InRange(Environment.TickCount - t0, 1000, 4500)
     End Sub
 End Class
