@@ -11,7 +11,7 @@ Imports System.Threading
 Public Module Program
     Private uiThread As Thread
     Private ReadOnly ready As New ManualResetEvent(False)
-    Private ReadOnly answers As New Queue(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly answers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private ReadOnly handled As New HashSet(Of Form)
     ''' <summary>Text of every message box (frmMsg, frmSiNo) closed without an answer queued.</summary>
     Public ReadOnly Messages As New List(Of String)
@@ -67,7 +67,7 @@ Public Module Program
     ''' <summary>The next dialog of type T that opens gets this action (fill it, then click OK).</summary>
     Public Sub Answer(Of T As Form)(ByVal action As Action(Of T))
         SyncLock answers
-            answers.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(DirectCast(f, T))))
+            answers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(DirectCast(f, T))))
         End SyncLock
     End Sub
 
@@ -81,7 +81,8 @@ Public Module Program
             If Not f.Visible OrElse Not f.Modal OrElse handled.Contains(f) Then Continue For
             Dim action As Action(Of Form) = Nothing
             SyncLock answers
-                If answers.Count > 0 AndAlso answers.Peek().Key Is f.GetType() Then action = answers.Dequeue().Value
+                Dim i = answers.FindIndex(Function(a) a.Key Is f.GetType())
+                If i >= 0 Then action = answers(i).Value : answers.RemoveAt(i)
             End SyncLock
             handled.Add(f)
             AddHandler f.VisibleChanged, Sub() handled.Remove(f)

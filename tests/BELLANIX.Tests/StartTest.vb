@@ -21,7 +21,7 @@ Public Class StartTest
                                                               End Sub
                                     End Sub)
         Dim t0 = Environment.TickCount
-        Program.Do(Sub() Global.BELLANIX.My.MyProject.Forms.frmIntro.ShowDialog(Program.Main))
+        Program.Do(Sub() Call New frmIntro().ShowDialog(Program.Main))
         Assert.Equal("Programma BELLANIX Versione dimostrativa", Left(shown, 40))
         Assert.InRange(Environment.TickCount - t0, 1000, 4500)
     End Sub
