@@ -43,8 +43,9 @@ Module modC1
         ps = pd.PageLayout.PageSettings
         ps.PaperKind = Printing.PaperKind.A4
         ps.Landscape = land
-        ' Only POSWORD gets a 25.4mm left margin. Every other target starts at zero.
-        If dove = POSWORD Then 'bordo sinistro transfer word
+        ' Paper (POSWORD, POSPRINT) gets a 25.4mm left margin; the sheet starts at zero, its first
+        ' column standing for the margin.
+        If dove = POSWORD Or dove = POSPRINT Then 'bordo sinistro transfer word e stampa
             ps.LeftMargin = CType("25.4mm", C1.C1Preview.Unit)
         Else
             ps.LeftMargin = CType("0", C1.C1Preview.Unit)
@@ -337,7 +338,7 @@ Module modC1
             Dim ps As C1.C1Preview.C1PageSettings = sb.PageLayout.PageSettings
             ps.PaperKind = Printing.PaperKind.A4
             ps.Landscape = False
-            If dove = POSWORD Then
+            If dove = POSWORD Or dove = POSPRINT Then
                 ps.LeftMargin = CType("25.4mm", C1.C1Preview.Unit)
             Else
                 ps.LeftMargin = CType("0", C1.C1Preview.Unit)
@@ -418,9 +419,9 @@ Module modC1
                     Case POSPRINT
                         .Rows.Count = 1
                         .Cols.Count = 4
-                        ' Column 1 spans the full width between the margins and columns 2 to 4 add
-                        ' 40 more on top of it.
-                        .Cols(1).Width = CType(sb.PageLayout.PageSettings.Width.Value - sb.PageLayout.PageSettings.LeftMargin.Value - sb.PageLayout.PageSettings.RightMargin.Value, C1.C1Preview.Unit)
+                        ' Column 1 takes the width between the margins less the 5 + 30 + 5 of
+                        ' columns 2 to 4.
+                        .Cols(1).Width = CType(sb.PageLayout.PageSettings.Width.Value - sb.PageLayout.PageSettings.LeftMargin.Value - sb.PageLayout.PageSettings.RightMargin.Value - 40, C1.C1Preview.Unit)
                         .Cols(1).Style.TextAlignVert = C1.C1Preview.AlignVertEnum.Top
                         .Cols(1).Style.TextAlignHorz = C1.C1Preview.AlignHorzEnum.Left
                         .Cols(1).Style.WordWrap = True
