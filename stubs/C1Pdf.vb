@@ -6,14 +6,3 @@ Namespace C1.C1Pdf
         Inherits Component
     End Class
 End Namespace
-
-' C1.C1Report and C1.C1Excel are only imported by the project, never used.
-Namespace C1.C1Report
-    Friend Module Unused
-    End Module
-End Namespace
-
-Namespace C1.C1Excel
-    Friend Module Unused
-    End Module
-End Namespace
