@@ -348,7 +348,7 @@ Partial Module modTExec
             End If
 
             If .argomenti("SIC_SPESE_DOC").inserito = True Then
-                DrawHandle(dove, 10, mmY(Y_foglio_attuale), l, "PRO_SPESE_DOC")
+                DrawHandle(dove, 10, mmY(Y_foglio_attuale), l, "SIC_SPESE_DOC")
                 DrawRow(False, 0, dove, "Rimborso delle spese e dei compensi accessori, come da documentazione allegata.", "", False)
             End If
 
