@@ -204,6 +204,9 @@ Partial Module modTExec
                         ElseIf (tipo = "494") OrElse (tipo = "OPE_494") Then '494 criteri DM 19.4.01
                             T_Aggiorna_parcella_494(2, Lavoro, Lavoro.parcella_attiva)
 
+                        ElseIf (tipo = "CTU") OrElse (tipo = "OPE_CTU") Then
+                            T_Aggiorna_parcella_CTU(2, Lavoro, Lavoro.parcella_attiva)
+
                         End If
 
                         ' A page break goes only between statements, so no blank page is left at
@@ -277,6 +280,9 @@ Partial Module modTExec
 
                         ElseIf (tipo = "494") OrElse (tipo = "OPE_494") Then '494 criteri DM 19.4.01
                             T_Aggiorna_parcella_494(5, Lavoro, Lavoro.parcella_attiva)
+
+                        ElseIf (tipo = "CTU") OrElse (tipo = "OPE_CTU") Then
+                            T_Aggiorna_parcella_CTU(5, Lavoro, Lavoro.parcella_attiva)
 
                         End If
 

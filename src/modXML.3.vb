@@ -66,6 +66,10 @@ Partial Module modXML
             PrintLine(1, "      inserito=""" & .argomenti("CTU_TIPO_PREST").inserito & """>")
             PrintLine(1, "    </tipo>")
 
+            PrintLine(1, "    <spese ")
+            PrintLine(1, "      inserito=""" & .argomenti("CTU_SPESE_DM2001").inserito & """>")
+            PrintLine(1, "    </spese>")
+
             PrintLine(1, "    <spese_doc ")
             PrintLine(1, "      euro=""" & .espese_documentate & """")
             PrintLine(1, "      vuoto=""" & .argomenti("CTU_SPESE_DOC").vuoto & """")

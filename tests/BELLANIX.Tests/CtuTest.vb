@@ -1,0 +1,65 @@
+''' <summary>
+''' The court expert statement (kind CTU, T_Aggiorna_parcella_CTU), made by the command language and
+''' filled through its row dialogs. The first commit has no fee rule for it: the statement shows
+''' the value and the kind of appraisal, is printed with the others and saved.
+''' </summary>
+Public Class CtuTest
+
+    ''' <summary>Opens the dialog of a row, as a double-click on it in the list does.</summary>
+    Private Shared Sub Apri(ByVal chiave As String)
+        Program.Do(Sub()
+                       Lavoro.argomento_attivo = chiave
+                       Esegui_macro("form """ & chiave & """")
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ValueAndKindArePrintedAndReadBack()
+        Dim file = Path.Combine(Path.GetTempPath(), "bellanix-ctu.tp6"), rtf = Path.ChangeExtension(file, ".rtf")
+        System.IO.File.Delete(rtf)
+        Program.Macro("cancella tutto auto")
+        Program.Macro("crea parcella OPE_CTU")
+        Program.Macro("mostra parcella 2")
+        ' Demo mode: the value typed is replaced by a random one.
+        Program.Answer(Of frmImpCTU)(Sub(f)
+                                         f.Text1.Text = "80000"
+                                         Program.Click(f.Label3)
+                                     End Sub)
+        Apri("CTU_IMPORTO_RIF")
+        Program.Answer(Of frmTipoCTU)(Sub(f)
+                                          f._Option1_3.Checked = True
+                                          Program.Click(f.Label3)
+                                      End Sub)
+        Apri("CTU_TIPO_PREST")
+        Program.Macro("inserisci argomento CTU_SPESE_DM2001")
+        Program.Macro("inserisci argomento CTU_4")
+        Dim p As clsParcella = Nothing
+        Program.Do(Sub() p = Lavoro.parcelle(2))
+        Dim valore = p.eImporto_delle_opere
+        Assert.InRange(valore, 0.01D, 2500000D)
+        Assert.Equal(3, p.tipo_Ctu)
+
+        ' Stampa/Esporta prints the statement after the summary.
+        Program.Answer(Of frmPrint)(Sub(f)
+                                        f.foglio.Export(rtf, C1.C1Preview.Export.ExportProviders.RtfExportProvider, C1.C1Preview.OutputRange.All, False)
+                                        f.tsbChiudi.PerformClick()
+                                    End Sub)
+        Program.Do(Sub() Program.Main.StampaTuttoToolStripMenuItem.PerformClick())
+        Dim text = System.IO.File.ReadAllText(rtf)
+        Assert.Contains("Valore del bene o della controversia", text)
+        Assert.Contains(Format(valore, "#,##0.00"), text)
+        Assert.Contains("(art.11)", text)
+
+        ' Saved and read back, the statement (now of type "CTU") keeps its value, kind and rows.
+        Program.Macro("salva tutto """ & file & """")
+        Program.Macro("cancella tutto auto")
+        Program.Macro("leggi """ & file & """")
+        Program.Do(Sub() p = Lavoro.parcelle(2))
+        Assert.Equal("CTU", p.tipo)
+        Assert.Equal(valore, p.eImporto_delle_opere)
+        Assert.Equal(3, p.tipo_Ctu)
+        For Each riga In {"CTU_IMPORTO_RIF", "CTU_TIPO_PREST", "CTU_SPESE_DM2001", "CTU_4"}
+            Assert.True(p.argomenti(riga).inserito, riga)
+        Next
+    End Sub
+End Class
