@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Dialog that lists one tender-service category as checkboxes in FlowLayoutPanel1. Each checkbox
-''' Tag holds the service number j, which indexes both prestazioni_gara and Z2_gara. Services 84, 85
-''' and 86 also get a label and a staff-count textbox.
+''' Tag holds the service number j, which indexes both prestazioni_gara and Z2_gara. Services 106, 107
+''' and 113 also get a label and a staff-count textbox (txt84, txt85, txt86).
 ''' </summary>
 Public Class frmZ2_Prest_Gara
 
@@ -188,8 +188,6 @@ Public Class frmZ2_Prest_Gara
                 Next
             Case Is = "GAR_PREST07"
                 Label2.Text = "PROGETTAZIONE DEFINITIVA"
-                ' This block is the only one that contains 84–86, so it is the only list with
-                ' staff-count textboxes.
                 For Box_attuale As Integer = 55 To 90
                     Carica_prestazione_Gara(Box_attuale)
                 Next
@@ -246,7 +244,7 @@ Public Class frmZ2_Prest_Gara
         End If
 
         ' Controls.Count counts every panel control, including the label and textbox added for
-        ' 84–86, not only checkboxes.
+        ' 106, 107 and 113, not only checkboxes.
         If somma = FlowLayoutPanel1.Controls.Count Then
             CheckBox1.Visible = False
         End If
@@ -266,19 +264,23 @@ Public Class frmZ2_Prest_Gara
         txt1.BorderStyle = BorderStyle.FixedSingle
         lbl.AutoSize = True
 
-        If j = 84 Then lbl.Text = "Numero direttori operativi "
-        If j = 85 Then lbl.Text = "Numero direttori operativi geologi "
-        If j = 86 Then lbl.Text = "Numero ispettori di cantiere"
+        ' The staff counts num_addetti84, 85 and 86 go with the site office services 106, 107 and
+        ' 113, whose shares the statement multiplies by them.
+        Dim a As Integer = If(j = 106, 84, If(j = 107, 85, If(j = 113, 86, 0)))
+        If a = 84 Then lbl.Text = "Numero direttori operativi "
+        If a = 85 Then lbl.Text = "Numero direttori operativi geologi "
+        If a = 86 Then lbl.Text = "Numero ispettori di cantiere"
 
-        ' Controls are named prefix plus Format(j, "00"), for example 85 gives "lbl85".
-        ' CheckBox1_CheckedChanged and the save code find them by these exact names. Numbers from
-        ' 100 upward get three digits, for example "btn102".
-        lbl.Name = "lbl" & Format(j, "00")
+        ' Controls are named prefix plus Format(j, "00"), for example "btn26"; numbers from 100
+        ' upward get three digits, for example "btn102". The label and textbox take the staff
+        ' number instead ("lbl85", "txt85" for service 107): CheckBox1_CheckedChanged and the save
+        ' code find them by these exact names.
+        lbl.Name = "lbl" & Format(a, "00")
 
 
-        If j = 84 Then txt1.Text = Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti84
-        If j = 85 Then txt1.Text = Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti85
-        If j = 86 Then txt1.Text = Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti86
+        If a = 84 Then txt1.Text = Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti84
+        If a = 85 Then txt1.Text = Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti85
+        If a = 86 Then txt1.Text = Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti86
         ' A stored count of 0 is shown as 1, the same rule applied on save.
         If txt1.Text = "0" Then txt1.Text = "1"
 
@@ -287,7 +289,7 @@ Public Class frmZ2_Prest_Gara
         btn.Location = New Point(200, y)
         y += 1
         ' At 590 px wide in a 622 px panel, each checkbox takes a row of its own, and the label
-        ' and textbox for 84–86 flow onto the row below. The FlowLayoutPanel places its children
+        ' and textbox for 106, 107 and 113 flow onto the row below. The FlowLayoutPanel places its children
         ' itself, so the Location above does not decide position.
         btn.Size = New Size(590, 45)
         btn.Font = New Font("Tahoma", 8)
@@ -315,9 +317,9 @@ Public Class frmZ2_Prest_Gara
         Numero_box = Numero_box + 1
 
         FlowLayoutPanel1.Controls.Add(btn)
-        If j = 84 Or j = 85 Or j = 86 Then
+        If a > 0 Then
             FlowLayoutPanel1.Controls.Add(lbl)
-            txt1.Name = "txt" & Format(j, "00")
+            txt1.Name = "txt" & Format(a, "00")
             FlowLayoutPanel1.Controls.Add(txt1)
         End If
 
@@ -483,16 +485,16 @@ Public Class frmZ2_Prest_Gara
                         myctrl.visible = myctrl.checked
                     Case Is = "Label"
                         If myctrl.name = "lbl85" Then
-                            ' lbl85 and txt85 are added in the same call as btn85, so this lookup
+                            ' lbl85 and txt85 are added in the same call as btn107, so this lookup
                             ' by name always finds the checkbox.
-                            If FlowLayoutPanel1.Controls("btn85").Visible = True Then
+                            If FlowLayoutPanel1.Controls("btn107").Visible = True Then
                                 myctrl.visible = True
                             Else
                                 myctrl.visible = False
                             End If
                         End If
                         If myctrl.name = "lbl86" Then
-                            If FlowLayoutPanel1.Controls("btn86").Visible = True Then
+                            If FlowLayoutPanel1.Controls("btn113").Visible = True Then
                                 myctrl.visible = True
                             Else
                                 myctrl.visible = False
@@ -500,14 +502,14 @@ Public Class frmZ2_Prest_Gara
                         End If
                     Case Is = "TextBox"
                         If myctrl.name = "txt85" Then
-                            If FlowLayoutPanel1.Controls("btn85").Visible = True Then
+                            If FlowLayoutPanel1.Controls("btn107").Visible = True Then
                                 myctrl.visible = True
                             Else
                                 myctrl.visible = False
                             End If
                         End If
                         If myctrl.name = "txt86" Then
-                            If FlowLayoutPanel1.Controls("btn86").Visible = True Then
+                            If FlowLayoutPanel1.Controls("btn113").Visible = True Then
                                 myctrl.visible = True
                             Else
                                 myctrl.visible = False

@@ -26,6 +26,10 @@ Partial Module modTExec
                     l.parcelle(i).argomenti("GIU_IVA").inserito = True
                     l.parcelle(i).argomenti("GIU_INARCASSA").vuoto = False
                     l.parcelle(i).argomenti("GIU_INARCASSA").inserito = True
+                Case "GARA", "OPE_GARA"
+                    l.parcella_attiva = i
+                    l.parcelle(i).argomenti("GAR_INARCASSA").inserito = True
+                    Esegui_macro(".inserisci argomento ""GAR_IVA""")
                 Case "PROGETTO"
                     l.parcella_attiva = i
                     Esegui_macro(".inserisci argomento ""PRO_IVA""")
@@ -63,7 +67,7 @@ Partial Module modTExec
             Exit Sub
 
         End If
-        ' Only GIUDIZIALI services get flagged. No macro runs and no message is shown.
+        ' Only GIUDIZIALI and GARA services get flagged. No macro runs and no message is shown.
         For i As Integer = 2 To l.parcelle.Count
             Select Case l.parcelle(i).tipo
 
@@ -71,6 +75,8 @@ Partial Module modTExec
 
                     l.parcelle(i).argomenti("GIU_INARCASSA").vuoto = False
                     l.parcelle(i).argomenti("GIU_INARCASSA").inserito = True
+                Case "GARA", "OPE_GARA"
+                    l.parcelle(i).argomenti("GAR_INARCASSA").inserito = True
 
 
             End Select

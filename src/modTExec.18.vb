@@ -46,7 +46,7 @@ Partial Module modTExec
 
 				Case "IMPIANTI"
 
-					If p.prestazioni_gara(intIndice) And Z2_gara(intIndice).perc_impianti = 0 Then
+					If p.prestazioni_gara(intIndice) And Z2_gara(intIndice).perc_impianti_A = 0 Then
 						p.prestazioni_gara(intIndice) = False
 						dblPercTot = -1
 					End If

@@ -96,7 +96,7 @@ Partial Module modTExec
             Case "PRO_ART_21", "PRI_ART_21"
                frmArt21.ShowDialog()
                Exit Sub
-            Case "GIU_SPESE_DOC", "PRO_SPESE_DOC", "PRI_SPESE_DOC", "MIS_SPESE_DOC", "SIC_SPESE_DOC", "CTU_SPESE_DOC"
+            Case "GIU_SPESE_DOC", "PRO_SPESE_DOC", "PRI_SPESE_DOC", "MIS_SPESE_DOC", "SIC_SPESE_DOC", "CTU_SPESE_DOC", "GAR_SPESE_DOC"
                frmSpeDoc.ShowDialog()
                Exit Sub
             Case "MIS_TIPO_OPERE"

@@ -1,0 +1,86 @@
+''' <summary>
+''' The DM 143/2013 statement (kind GARA, T_Aggiorna_parcella_gara), made by the command language
+''' and filled through its row dialogs.
+''' </summary>
+Public Class GaraTest
+
+    ''' <summary>Opens the dialog of a row, as a double-click on it in the list does.</summary>
+    Private Shared Sub Apri(ByVal chiave As String)
+        Program.Do(Sub()
+                       Lavoro.argomento_attivo = chiave
+                       Esegui_macro("form """ & chiave & """")
+                   End Sub)
+    End Sub
+
+    ''' <summary>Picks the work class in frmZ1_Opere_Gara (the combo lists them from 1).</summary>
+    Private Shared Sub Categoria(ByVal classe As Integer)
+        Program.Answer(Of frmZ1_Opere_Gara)(Sub(f)
+                                                f.Combo1.SelectedIndex = classe - 1
+                                                Program.Click(f.Label3)
+                                            End Sub)
+        Apri("GAR_CATEGORIA")
+    End Sub
+
+    ''' <summary>Ticks services of one group in frmZ2_Prest_Gara; every staff count is 2.</summary>
+    Private Shared Sub Prestazioni(ByVal chiave As String, ByVal ParamArray servizi() As Integer)
+        Program.Answer(Of frmZ2_Prest_Gara)(
+            Sub(f)
+                For Each c As Control In f.FlowLayoutPanel1.Controls
+                    If TypeOf c Is CheckBox Then DirectCast(c, CheckBox).Checked = servizi.Contains(CInt(c.Tag))
+                    If TypeOf c Is TextBox Then c.Text = "2"
+                Next
+                Program.Click(f.Label3)
+            End Sub)
+        Apri(chiave)
+    End Sub
+
+    <Fact>
+    Public Sub TheFeeFollowsDm143()
+        Program.Macro("cancella tutto auto")
+        Program.Do(Sub()
+                       Lavoro.eImporto_delle_opere = 200000
+                       Lavoro.parcelle(1).argomenti("OPE_OGGETTO").inserito = True
+                   End Sub)
+        Program.Macro("crea parcella OPE_GARA")
+        Program.Macro("mostra parcella 2")
+        ' Demo mode replaces a typed amount by a random one: the share of the job total is kept.
+        Program.Answer(Of frmImporto)(Sub(f)
+                                          f.text2.BackColor = Color.White
+                                          f.text2.Text = "50"
+                                          Program.Click(f.Label3)
+                                      End Sub)
+        Apri("GAR_IMPORTO_DELLE_OPERE")
+        Categoria(1) ' E.01, G = 0.65
+        Prestazioni("GAR_PREST06", 26, 27)
+        Prestazioni("GAR_PREST09", 106) ' per director of works: the count box goes with it
+        Program.Answer(Of frmSpeDoc)(Sub(f)
+                                         f.Text1.Text = "155"
+                                         Program.Click(f.Label3)
+                                     End Sub)
+        Apri("GAR_SPESE_DOC")
+        Program.Macro("inserisci argomento GAR_4")
+        Program.Macro("inserisci argomento GAR_RITENUTA")
+        Apri("GAR_IVA") ' "ins iva": VAT and INARCASSA, then the summary
+        Program.Macro("mostra parcella 2")
+        Dim p As clsParcella = Nothing
+        Program.Do(Sub() p = Lavoro.parcelle(2))
+        ' V = 100,000, P = 0.03 + 10 / 100,000^0.4 = 13 %. Q (building column): QbI.01 0.09 +
+        ' QbI.02 0.01 + QcI.05 0.01 x 2 directors = 0.12. CP = 100,000 x 13 % x 0.65 x 0.12 =
+        ' 1,014.00; + expenses 155 = 1,169.00; + 4 % 46.76 = 1,215.76; + INARCASSA 4 % 48.63 =
+        ' 1,264.39; + VAT 22 % 278.17 = 1,542.56; - 20 % of 1,215.76 = 243.15: 1,299.41.
+        Assert.Equal(13.0, p.P)
+        Assert.Equal(2, p.num_addetti84)
+        Assert.Equal(1169D, p.eimponibile)
+        Assert.Equal(48.63D, p.eInarcassa)
+        Assert.Equal(278.17D, p.eIva)
+        Assert.Equal(1299.41D, p.etotale)
+
+        ' A class of plants (IA.01, G = 0.75) keeps the services, which have the same shares in
+        ' its column: 100,000 x 13 % x 0.75 x 0.12 = 1,170.00, + 155.
+        Program.Messages.Clear()
+        Categoria(148)
+        Assert.DoesNotContain(Program.Messages, Function(m) m.Contains("non sono compatibili"))
+        Assert.True(p.argomenti("GAR_PREST06").inserito)
+        Assert.Equal(1325D, p.eimponibile)
+    End Sub
+End Class
