@@ -144,10 +144,13 @@ Partial Module modTExec
                 .Cells(k, 6).Style.Borders.Right = New C1.C1Preview.LineDef("0.1mm", Color.Black)
 
                 ' Each parcella's classe_gara selects its Z1_gara entry, which supplies the
-                ' category, ID and identification texts.
-                .Cells(k, 2).Text = " " & Z1_gara(Lavoro.parcelle(k).classe_gara).categoria
-                .Cells(k, 3).Text = " " & Z1_gara(Lavoro.parcelle(k).classe_gara).ID_opere
-                .Cells(k, 4).Text = Z1_gara(Lavoro.parcelle(k).classe_gara).Identificazione
+                ' category, ID and identification texts; a statement with no class (0, as every
+                ' kind but GARA) leaves them blank.
+                If Lavoro.parcelle(k).classe_gara > 0 Then
+                    .Cells(k, 2).Text = " " & Z1_gara(Lavoro.parcelle(k).classe_gara).categoria
+                    .Cells(k, 3).Text = " " & Z1_gara(Lavoro.parcelle(k).classe_gara).ID_opere
+                    .Cells(k, 4).Text = Z1_gara(Lavoro.parcelle(k).classe_gara).Identificazione
+                End If
                 .Cells(k, 5).Style.TextAlignHorz = C1.C1Preview.AlignHorzEnum.Center
                 .Cells(k, 5).Text = Lavoro.parcelle(k).G
                 .Cells(k, 6).Style.TextAlignHorz = C1.C1Preview.AlignHorzEnum.Right

@@ -83,4 +83,33 @@ Public Class GaraTest
         Assert.True(p.argomenti("GAR_PREST06").inserito)
         Assert.Equal(1325D, p.eimponibile)
     End Sub
+
+    ''' <summary>J21: the CNI summary lists every statement of a job, GARA or not.</summary>
+    <Fact>
+    Public Sub CniSummaryListsTheStatements()
+        Dim rtf = Path.Combine(Path.GetTempPath(), "bellanix-cni.rtf")
+        File.Delete(rtf)
+        Program.Macro("cancella tutto auto")
+        Program.Do(Sub()
+                       Lavoro.eImporto_delle_opere = 200000
+                       Lavoro.Denominazione_lavoro = "Scuola media"
+                   End Sub)
+        Program.Macro("crea parcella OPE_494")
+        Program.Macro("inserisci argomento SIC_IVA")
+        Program.Do(Sub() Lavoro.parcelle(2).eImporto_delle_opere = 60000)
+        Program.Macro("crea parcella OPE_GARA")
+        Program.Do(Sub() Lavoro.parcelle(3).eImporto_delle_opere = 150000)
+        Categoria(18) ' E.04, G = 1.2
+        Program.Answer(Of frmPrint)(Sub(f)
+                                        f.foglio.Export(rtf, C1.C1Preview.Export.ExportProviders.RtfExportProvider, C1.C1Preview.OutputRange.All, False)
+                                        f.tsbChiudi.PerformClick()
+                                    End Sub)
+        Program.Macro("mostra riepilogo CNI")
+        Dim text = File.ReadAllText(rtf)
+        Assert.Contains("Scuola media", text)
+        Assert.Contains("200.000,00", text)
+        Assert.Contains("E.04", text)
+        Assert.Contains("150.000,00", text)
+        Assert.Contains("60.000,00", text)
+    End Sub
 End Class
