@@ -32,9 +32,9 @@ Partial Module modTExec
         If p.argomenti("MIS_IMPORTO_DELLE_OPERE").inserito Then
             DrawHandle(dove, 10, mmY(Y_foglio_attuale), l, "MIS_IMPORTO_DELLE_OPERE")
             ' The amount is linked from the work total only when the first parcel has OPE_OGGETTO
-            ' and the total is positive. Otherwise the parcel keeps its own amount. Example:
+            ' and a linked percentage is set. Otherwise the parcel keeps its own amount. Example:
             ' 200,000 x 25 % = 50,000.
-            If l.parcelle(1).argomenti("OPE_OGGETTO").inserito And l.eImporto_delle_opere > 0 Then
+            If l.parcelle(1).argomenti("OPE_OGGETTO").inserito And p.Percentuale_Importo_Linkato > 0 Then
                 p.eImporto_delle_opere = Euro((l.eImporto_delle_opere * p.Percentuale_Importo_Linkato) / 100)
 
                 ' From 80 up to but not including 90 the number is read with a leading vowel, so
@@ -285,7 +285,7 @@ Partial Module modTExec
             If p.argomenti("MIS_TIPO_OPERE").inserito And p.Classe_diversa_da_1a > 0 Then
                 calc = Euro(p.eimponibile * 30 / 100)
                 DrawRow(False, 1, dove, "Riduzione del 30% per classe delle opere diversa dalla Ia", "", False)
-                DrawRow(False, 1, dove, "€ " & Format(p.eimponibile, "#,##0.00") & " x 30 % =", " - € " & Format(calc, "#,##0.00"), False)
+                DrawRow(False, 5, dove, "€ " & Format(p.eimponibile, "#,##0.00") & " x 30 % =", Format(calc, "#,##0.00"), False)
                 DrawRow(False, 1, dove, "", "€ " & Format(p.eimponibile - calc, "#,##0.00"), True)
                 p.eimponibile = p.eimponibile - calc
 
