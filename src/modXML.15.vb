@@ -103,7 +103,7 @@ Partial Module modXML
                                 file_attuale.parcelle(Lavoro.parcella_attiva).argomenti("MIS_SPESE_DM2001").inserito = CBool(attribute.Value)
                         End Select
                     Next
-                Case "SPESE_L143"
+                Case "SPESE_L143", "SPESE_PRIVATI"
                     For Each attribute In xmlnode_stable_child.Attributes
                         Select Case UCase(attribute.Name)
                             Case "PERC"

@@ -81,6 +81,11 @@ Partial Module modXML
             PrintLine(1, "      inserito=""" & .argomenti("PRI_ALIQUOTE_PARZIALI").inserito & """>")
             PrintLine(1, "    </prestazioni>")
 
+            '9 - incarico parziale
+            PrintLine(1, "    <incarico_parziale ")
+            PrintLine(1, "      inserito=""" & .argomenti("PRI_INCARICO_PARZIALE").inserito & """>")
+            PrintLine(1, "    </incarico_parziale>")
+
             '[P 12]
             '10 -	Art. 17
             'si deve inserire percentuale se esiste un incarico (vuoto="true"       inserito="false") il testo
