@@ -224,18 +224,18 @@ Partial Module modTExec
 		End If
 		If orec.argomenti("PRI_ART_17").inserito Then
 			If orec.argomenti("PRI_ALIQUOTE_PARZIALI").inserito Then
-				' ev_maggiorazione is still 0 here when item l) is not ticked. ev_onorario then
+				' ev_maggiorazione is still 0 here when item g) is not ticked. ev_onorario then
 				' stays 0, and the art.17 amount is skipped later.
-				If orec.Parz_L = 1 Then ev_maggiorazione = b(10, l.parcelle(l.parcella_attiva).colonna_B)
+				If orec.Parz_G2 = 1 Then ev_maggiorazione = Tabella_B(7, l.parcelle(l.parcella_attiva).colonna_B)
 				ev_onorario = Euro(CDec((ope_totale_opere * orec.percentuale_prestazione_completa * ev_maggiorazione) / 100))
 			Else
-				ev_maggiorazione = b(10, l.parcelle(l.parcella_attiva).colonna_B)
+				ev_maggiorazione = Tabella_B(7, l.parcelle(l.parcella_attiva).colonna_B)
 				ev_onorario = Euro(CDec((ope_totale_opere * orec.percentuale_prestazione_completa * ev_maggiorazione) / 100))
 			End If
 		End If
-		' Art.17 is rejected when partial rates were chosen without item l). The whole rest of the
+		' Art.17 is rejected when partial rates were chosen without item g). The whole rest of the
 		' statement sits in the Else, so after the argument is removed nothing further is drawn.
-		If orec.argomenti("PRI_ART_17").inserito And Not (orec.Parz_L = 1 Or totale_aliq_parz = 0) Then
+		If orec.argomenti("PRI_ART_17").inserito And Not (orec.Parz_G2 = 1 Or totale_aliq_parz = 0) Then
 			frmMsg.Label1.Text = "Non sono indicate prestazioni di Direzione Lavori, la maggiorazione è inapplicabile"
 			frmMsg.ShowDialog()
 			CloseDoc(dove)
@@ -469,7 +469,7 @@ Partial Module modTExec
 				If orec.argomenti("PRI_ART_17").inserito And orec.eimponibile > 0 Then
 					DrawRow(False, 0, dove, "Maggiorazione in base all'art.17 della Legge 143/1949, per Direzione Lavori particolarmente impegnativa:", "", False)
 					If ev_onorario > 0 Then
-						' Art.17 is applied to ev_onorario, the fee share of item l), not to the
+						' Art.17 is applied to ev_onorario, the fee share of item g), not to the
 						' whole fee.
 						ev_maggiorazione = Euro(CDec((ev_onorario * orec.Magg_DL_impegnativa) / 100))
 						orec.eimponibile += ev_maggiorazione
