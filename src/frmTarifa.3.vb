@@ -277,6 +277,9 @@ Partial Public Class frmTarifa
         ' number was dragged as text. Dropping it removes that statement after confirmation.
         ' Everywhere else the dropped text is an item key to remove.
         If Lavoro.parcella_attiva = 1 Then
+            ' The number is read from the drag: under Mono the sheet's MouseMove runs during the
+            ' drag and resets arg_selezionato.
+            If IsNumeric(e.Data.GetData(DataFormats.Text)) Then arg_selezionato = CInt(e.Data.GetData(DataFormats.Text))
             If arg_selezionato > 1 Then
                 frmSiNo.Label1.Text = "Sicuro di voler eliminare la prestazione """ & Lavoro.parcelle(arg_selezionato).oggetto & """ ?"
                 frmSiNo.ShowDialog()

@@ -34,7 +34,7 @@ Public Class GiudizialiTest
     ''' Statement 2: 50 % of a job total of 200,000, class 3 (RESIDENZA, 0.7 to 1.3) at 0.75,
     ''' services QaII.01, QaII.02 and two operative directors, 216 of expenses.
     ''' </summary>
-    Private Shared Function Crea() As clsParcella
+    Friend Shared Function Crea() As clsParcella
         Program.Macro("cancella tutto auto")
         ' The job total and its heading (frmSessioneV5's fields).
         Program.Do(Sub()
