@@ -39,8 +39,8 @@ Partial Public Class frmTarifa
             frmMsg.Label1.Text = "Impossibile salvare solo il riepilogo delle prestazioni. Posizionatevi sulla prestazione da salvare."
             frmMsg.ShowDialog()
         Else
-            sfd1.ShowDialog()
-            Esegui_macro("salva parcella attiva """ & sfd1.FileName & """")
+            ' Only on OK: on Cancel FileName still names the last file saved, the whole job.
+            If sfd1.ShowDialog() = DialogResult.OK Then Esegui_macro("salva parcella attiva """ & sfd1.FileName & """")
         End If
     End Sub
     Private Sub EasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -25,7 +25,7 @@ Partial Module modXML
                         Select Case UCase(attributo.Name)
                             Case "OGGETTO"
                                 file_attuale.parcelle(Lavoro.parcella_attiva).oggetto = attributo.Value
-                                modEnum.Substr("\\\", vbCrLf, file_attuale.parcelle(Lavoro.parcella_attiva).oggetto)
+                                file_attuale.parcelle(Lavoro.parcella_attiva).oggetto = modEnum.Substr("\\\", vbCrLf, file_attuale.parcelle(Lavoro.parcella_attiva).oggetto)
                             Case "VUOTO"
                                 ' CBool accepts "True" and "False" in any case, and numeric text,
                                 ' where "0" gives False and any other number gives True.
