@@ -19,10 +19,8 @@ Partial Module modXML
                     frmSiNo.ShowDialog()
                     If Risposta Then
                         ' salvare sessione
+                        ' The dialog's FileOk saves the job, on OK only (frmTarifa.sfd1_FileOk).
                         frmTarifa.sfd1.ShowDialog()
-                        Dim chiam As String
-                        chiam = frmTarifa.sfd1.FileName
-                        Call Esegui_macro("salva tutto " + chiam)
                     End If
                 End If
             End If

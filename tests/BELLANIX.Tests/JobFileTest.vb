@@ -28,12 +28,35 @@ Public Class JobFileTest
         Program.Do(Sub() GetType(frmTarifa).GetMethod("frmTarifa_Load", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Program.Main, {Program.Main, EventArgs.Empty}))
     End Sub
 
+    ''' <summary>Runs a test on an empty recent files list, then puts back the user's list and settings.</summary>
+    Private Shared Sub SenzaRecenti(ByVal prova As Action)
+        Dim prima(4) As String
+        Program.Do(Sub()
+                       Array.Copy(Quattro_menu, prima, 5)
+                       For i = 1 To 4 : Quattro_menu(i) = "" : Next
+                   End Sub)
+        Try
+            prova()
+        Finally
+            Program.Do(Sub()
+                           Array.Copy(prima, Quattro_menu, 5)
+                           For i = 1 To 4
+                               SaveSetting("BELLANIX", "Layout", "Menu" & i, If(prima(i), ""))
+                           Next
+                       End Sub)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Saved, then dropped on the sheet, the job comes back with the same statement and values; opened
     ''' again from the recent files into a job with statements, "yes" adds them, "no" replaces them.
     ''' </summary>
     <Fact>
     Public Sub TheSavedJobReadsBackTheSame()
+        SenzaRecenti(AddressOf SalvaELeggi)
+    End Sub
+
+    Private Shared Sub SalvaELeggi()
         Dim p = Crea()
         Dim f = Path.Combine(cartella, "lavoro.tp6")
         Program.Macro("salva tutto """ & f & """")
@@ -59,12 +82,16 @@ Public Class JobFileTest
         StatementsTest.Rispondi(True)
         Program.Do(Sub() Program.Main.ToolStripMenuItem8.PerformClick())
         Program.Do(Sub() Assert.Equal(3, Lavoro.parcelle.Count))
-        ' Not saved first, not added, given up: replaced.
-        StatementsTest.Rispondi(False)
+        ' Saved first? Yes, but the dialog is cancelled: nothing written. Not added, given up: replaced.
+        Dim altro = Path.Combine(cartella, "Altro lavoro.tp6")
+        File.Delete(Path.Combine(cartella, "altro"))
+        Program.Do(Sub() Program.Main.sfd1.FileName = altro)
+        StatementsTest.Rispondi(True)
         StatementsTest.Rispondi(False)
         StatementsTest.Rispondi(True)
         Program.Macro("leggi """ & f & """")
         Program.Do(Sub() Assert.Equal(2, Lavoro.parcelle.Count))
+        Assert.False(File.Exists(altro) OrElse File.Exists(Path.Combine(cartella, "altro")))
     End Sub
 
     ''' <summary>Prestazioni > Salva solo la prestazione corrente: never the summary, nothing on Cancel, else that statement alone.</summary>
@@ -118,27 +145,17 @@ Public Class JobFileTest
     ''' <summary>Push_menu: newest first, four kept, a name already listed (any case) or the autosave not added; menu texts and settings follow.</summary>
     <Fact>
     Public Sub TheRecentFiles()
-        Dim prima(4) As String
-        Program.Do(Sub() Array.Copy(Quattro_menu, prima, 5))
-        Try
-            Program.Do(Sub()
-                           For i = 1 To 4 : Quattro_menu(i) = "" : Next
-                           For Each f In {"C:\Studio\Perizie\Tribunale di Pavia\ponte.tp6", "b.tp6", "c:\studio\perizie\tribunale di pavia\PONTE.TP6", "autosave.tp6", "c.tp6", "d.tp6", "e.tp6"}
-                               Push_menu(f)
-                           Next
-                           Assert.Equal({prima(0), "e.tp6", "d.tp6", "c.tp6", "b.tp6"}, Quattro_menu)
-                           Push_menu("C:\Studio\Perizie\Tribunale di Pavia\ponte.tp6")
-                           Assert.Equal("&1 C:\...dio\Perizie\Tribunale di Pavia\ponte.tp6", Program.Main.ToolStripMenuItem8.Text)
-                           Assert.Equal("&4 c.t...c.tp6", Program.Main.ToolStripMenuItem11.Text)
-                           Assert.Equal("c.tp6", GetSetting("BELLANIX", "Layout", "Menu4"))
-                       End Sub)
-        Finally
-            Program.Do(Sub()
-                           Array.Copy(prima, Quattro_menu, 5)
-                           For i = 1 To 4
-                               SaveSetting("BELLANIX", "Layout", "Menu" & i, If(prima(i), ""))
-                           Next
-                       End Sub)
-        End Try
+        SenzaRecenti(Sub() Program.Do(AddressOf Recenti))
+    End Sub
+
+    Private Shared Sub Recenti()
+        For Each f In {"C:\Studio\Perizie\Tribunale di Pavia\ponte.tp6", "b.tp6", "c:\studio\perizie\tribunale di pavia\PONTE.TP6", "autosave.tp6", "c.tp6", "d.tp6", "e.tp6"}
+            Push_menu(f)
+        Next
+        Assert.Equal({"e.tp6", "d.tp6", "c.tp6", "b.tp6"}, {Quattro_menu(1), Quattro_menu(2), Quattro_menu(3), Quattro_menu(4)})
+        Push_menu("C:\Studio\Perizie\Tribunale di Pavia\ponte.tp6")
+        Assert.Equal("&1 C:\...dio\Perizie\Tribunale di Pavia\ponte.tp6", Program.Main.ToolStripMenuItem8.Text)
+        Assert.Equal("&4 c.t...c.tp6", Program.Main.ToolStripMenuItem11.Text)
+        Assert.Equal("c.tp6", GetSetting("BELLANIX", "Layout", "Menu4"))
     End Sub
 End Class
