@@ -248,6 +248,14 @@ Namespace C1.Win.C1Preview
             MyBase.OnMouseWheel(e)
         End Sub
 
+        ''' <summary>The wheel stays with the pane: Mono hands it to the parent form first, whose own
+        ''' wheel handler would zoom a second time.</summary>
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            If m.Msg <> &H20A Then MyBase.WndProc(m) : Return
+            Dim p = PointToClient(MousePosition)
+            OnMouseWheel(New MouseEventArgs(MouseButtons.None, 0, p.X, p.Y, BitConverter.ToInt16(BitConverter.GetBytes(m.WParam.ToInt64()), 2)))
+        End Sub
+
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             Focus()
             MyBase.OnMouseDown(e)
