@@ -34,7 +34,7 @@ Partial Module modTExec
                     l.parcelle(i).argomenti("PRO_INARCASSA").vuoto = False
                     l.parcelle(i).argomenti("PRO_INARCASSA").inserito = True
 
-                Case "OPE_PRIVATI"
+                Case "PRIVATI", "OPE_PRIVATI"
 
                     l.parcella_attiva = i
                     Esegui_macro(".inserisci argomento ""PRI_IVA""")

@@ -33,9 +33,11 @@ Public Module Sheet
         Handler("c1p_MouseDown", Program.Main.c1p, Mouse(p, button))
     End Sub
 
-    ''' <summary>The centres of the quadri painted on the sheet in the given colour, top to bottom, left page first.</summary>
+    ''' <summary>The centres of the handles painted on the sheet in the given colour, top to bottom, left
+    ''' page first, with whole pages in view ("zoom pagina").</summary>
     Public Function Maniglie(ByVal colour As Color) As List(Of Point)
         Dim found As New List(Of Point)
+        Program.Macro("zoom pagina")
         Program.Do(Sub()
                        Dim c = Program.Main.c1p
                        Using b As New Bitmap(c.Width, c.Height)
@@ -43,7 +45,11 @@ Public Module Sheet
                            For x = 1 To b.Width - 1
                                For y = 1 To b.Height - 1
                                    ' The top-left inner pixel of a square: filled, with its border above and to the left.
-                                   If b.GetPixel(x, y).ToArgb() = colour.ToArgb() AndAlso b.GetPixel(x - 1, y).ToArgb() <> colour.ToArgb() AndAlso b.GetPixel(x, y - 1).ToArgb() <> colour.ToArgb() Then found.Add(New Point(x + 6, y + 6))
+                                   If b.GetPixel(x, y).ToArgb() = colour.ToArgb() AndAlso b.GetPixel(x - 1, y).ToArgb() <> colour.ToArgb() AndAlso b.GetPixel(x, y - 1).ToArgb() <> colour.ToArgb() Then
+                                       Dim w = 1
+                                       While x + w < b.Width AndAlso b.GetPixel(x + w, y).ToArgb() = colour.ToArgb() : w += 1 : End While
+                                       found.Add(New Point(x + w \ 2, y + w \ 2))
+                                   End If
                                Next
                            Next
                        End Using
