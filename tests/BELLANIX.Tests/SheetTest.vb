@@ -104,11 +104,13 @@ Public Class SheetTest
                    End Sub)
         Assert.Equal({1, 2}, pages.Distinct())
 
+        Dim aperto As String = Nothing
         Program.Answer(Of frmOggetto)(Sub(f)
-                                          Assert.StartsWith("riga 1" & vbCrLf, f.Text1.Text)
+                                          aperto = f.Text1.Text
                                           f.Close()
                                       End Sub)
         Program.Do(Sub() Premi(quadri(0), MouseButtons.Right))
+        Assert.StartsWith("riga 1" & vbCrLf, aperto)
         ' The handle of 4 % dragged onto the list: the row leaves the sheet, its handle goes.
         Program.Do(Sub()
                        Handler("c1p_MouseMove", Program.Main.c1p, Mouse(quadri(1)))
