@@ -39,6 +39,7 @@ Public Class StatementsTest
                        Dim drop As New DragEventArgs(New DataObject(DataFormats.Text, "2"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
                        GetType(frmTarifa).GetField("CTRL_premuto", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Program.Main, True)
                        GetType(frmTarifa).GetMethod("c1p_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Program.Main, New Object() {Program.Main.c1p, drop})
+                       GetType(frmTarifa).GetMethod("frmTarifa_KeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Program.Main, New Object() {Program.Main, New KeyEventArgs(Keys.ControlKey)})
                        Esegui_macro("mostra riepilogo")
                        Assert.Equal(4, Lavoro.parcelle.Count)
                        For Each c As clsParcella In {Lavoro.parcelle(3), Lavoro.parcelle(4)}
