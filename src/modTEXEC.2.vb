@@ -46,6 +46,12 @@ Partial Module modTExec
                     l.parcelle(i).argomenti("PRI_IVA").inserito = True
                     l.parcelle(i).argomenti("PRI_INARCASSA").vuoto = False
                     l.parcelle(i).argomenti("PRI_INARCASSA").inserito = True
+                Case "MISURA", "OPE_MISURA", "494", "OPE_494", "CTU", "OPE_CTU"
+                    ' Their rows are MIS_, SIC_ and CTU_ IVA and INARCASSA.
+                    Dim k As String = If(l.parcelle(i).tipo.EndsWith("MISURA"), "MIS", If(l.parcelle(i).tipo.EndsWith("494"), "SIC", "CTU"))
+                    l.parcella_attiva = i
+                    l.parcelle(i).argomenti(k & "_INARCASSA").inserito = True
+                    Esegui_macro(".inserisci argomento """ & k & "_IVA""")
 
 
             End Select

@@ -60,27 +60,31 @@ Public Class SummaryTest
         Parcella("OPE_PUBBLICO", "PRO_4")
         Parcella("OPE_PRIVATI", "PRI_4")
         Parcella("OPE_GIUDIZIALI", "GIU_4")
+        Parcella("OPE_MISURA", "MIS_4")
+        Parcella("OPE_494", "SIC_4")
+        Parcella("OPE_CTU", "CTU_4")
         Program.Macro("salva tutto """ & file & """")
         Program.Macro("cancella tutto auto")
         Program.Macro("leggi """ & file & """")
         Parcella("OPE_PRIVATI", "PRI_4")
         Parcella("OPE_GIUDIZIALI", "GIU_4")
+        Parcella("OPE_GARA", "GAR_4 auto")
         Program.Macro("mostra riepilogo")
         Program.Messages.Clear()
         DestroSullaLista("OPE_IVA_CONTRIB")
         Assert.Contains("frmMsg: Inserita Iva e Inarcassa in tutte le prestazioni", Program.Messages)
         Program.Do(Sub()
-                       Assert.Equal({"PROGETTO", "PRIVATI", "GIUDIZIALI", "OPE_PRIVATI", "OPE_GIUDIZIALI"}, Enumerable.Range(2, 5).Select(Function(i) CStr(Lavoro.parcelle(i).tipo)))
-                       For i = 2 To 6
+                       Assert.Equal({"PROGETTO", "PRIVATI", "GIUDIZIALI", "MISURA", "494", "CTU", "OPE_PRIVATI", "OPE_GIUDIZIALI", "OPE_GARA"}, Enumerable.Range(2, 9).Select(Function(i) CStr(Lavoro.parcelle(i).tipo)))
+                       For i = 2 To 10
                            Dim prefix = Left(Lavoro.parcelle(i).argomenti(1).Key, 4)
                            Assert.True(Lavoro.parcelle(i).argomenti(prefix & "IVA").inserito, prefix & i)
                            Assert.True(Lavoro.parcelle(i).argomenti(prefix & "INARCASSA").inserito, prefix & i)
                        Next
                    End Sub)
-        Program.Macro("mostra parcella 6")
+        Program.Macro("mostra parcella 9")
         Program.Macro("togli argomento GIU_INARCASSA")
         DestroSullaLista("GIU_INARCASSA")
-        Program.Do(Sub() Assert.True(Lavoro.parcelle(6).argomenti("GIU_INARCASSA").inserito))
+        Program.Do(Sub() Assert.True(Lavoro.parcelle(9).argomenti("GIU_INARCASSA").inserito))
     End Sub
 
     ''' <summary>A judicial statement as the program computes it: V 100,000 (P 13 %), class 3 at 0.75
