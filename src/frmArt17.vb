@@ -12,21 +12,7 @@ Public Class frmArt17
 
     Private Sub Label3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label3.Click
         Lavoro.parcelle(Lavoro.parcella_attiva).Magg_DL_impegnativa = EvalExpression(CompileExpression(Substr(".", "", Text1.Text)))
-        If Lavoro.parcelle(Lavoro.parcella_attiva).Magg_DL_impegnativa > 0 Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = False
-        Else
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = True
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = False
-        End If
-        sessione_modificata = True
-        sessione_autosalvata = False
-        If Auto_insert Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
-        End If
-        If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
-            Esegui_macro(".mostra parcella attiva")
-        End If
-        Esegui_macro(".mostra lista")
+        T_Chiudi_form(Lavoro.parcelle(Lavoro.parcella_attiva).Magg_DL_impegnativa > 0)
         Me.Close()
     End Sub
 

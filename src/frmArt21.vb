@@ -19,22 +19,8 @@ Public Class frmArt21
             .art_21_1 = EvalExpression(CompileExpression(Substr(".", "", Text1.Text)))
             .art_21_2 = EvalExpression(CompileExpression(Substr(".", "", Text2.Text)))
             .art_21_3 = EvalExpression(CompileExpression(Substr(".", "", Text3.Text)))
-            If .art_21_1 > 0 Or .art_21_2 > 0 Or .art_21_3 > 0 Then
-                .argomenti(Lavoro.argomento_attivo).vuoto = False
-            Else
-                .argomenti(Lavoro.argomento_attivo).vuoto = True
-                .argomenti(Lavoro.argomento_attivo).inserito = False
-            End If
+            T_Chiudi_form(.art_21_1 > 0 Or .art_21_2 > 0 Or .art_21_3 > 0)
         End With
-        sessione_modificata = True
-        sessione_autosalvata = False
-        If Auto_insert Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
-        End If
-        If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
-            Esegui_macro(".mostra parcella attiva")
-        End If
-        Esegui_macro(".mostra lista")
         Me.Close()
     End Sub
 

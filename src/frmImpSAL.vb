@@ -33,21 +33,7 @@ Public Class frmImpSAL
         For i As Integer = 0 To 2
             If Motivi()(i).Checked Then Lavoro.parcelle(Lavoro.parcella_attiva).motivo_importo_parziale = i
         Next
-        If a > 0 Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = False
-        Else
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = True
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = False
-        End If
-        sessione_modificata = True
-        sessione_autosalvata = False
-        If Auto_insert Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
-        End If
-        If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
-            Esegui_macro(".mostra parcella attiva")
-        End If
-        Esegui_macro(".mostra lista")
+        T_Chiudi_form(a > 0)
         Me.Close()
     End Sub
 

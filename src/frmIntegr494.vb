@@ -16,22 +16,8 @@ Public Class frmIntegr494
             .Magg_1 = Check1(0).CheckState
             .Magg_2 = Check1(1).CheckState
             .Magg_3 = Check1(2).CheckState
-            If .Magg_1 + .Magg_2 + .Magg_3 > 0 Then
-                .argomenti(Lavoro.argomento_attivo).vuoto = False
-            Else
-                .argomenti(Lavoro.argomento_attivo).inserito = False
-                .argomenti(Lavoro.argomento_attivo).vuoto = True
-            End If
+            T_Chiudi_form(.Magg_1 + .Magg_2 + .Magg_3 > 0)
         End With
-        sessione_modificata = True
-        sessione_autosalvata = False
-        If Auto_insert Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
-        End If
-        If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
-            Esegui_macro(".mostra parcella attiva")
-        End If
-        Esegui_macro(".mostra lista")
         Me.Close()
     End Sub
 

@@ -12,21 +12,7 @@ Public Class frmOggetto
     Private Sub Label3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label3.Click
         Lavoro.parcelle(Lavoro.parcella_attiva).oggetto = Text1.Text
         ' An empty text leaves nothing to print, so the row is emptied and taken off the sheet.
-        If Trim(Text1.Text) <> "" Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = False
-        Else
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = True
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = False
-        End If
-        sessione_modificata = True
-        sessione_autosalvata = False
-        If Auto_insert Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
-        End If
-        If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
-            Esegui_macro(".mostra parcella attiva")
-        End If
-        Esegui_macro(".mostra lista")
+        T_Chiudi_form(Trim(Text1.Text) <> "")
         Me.Close()
     End Sub
 

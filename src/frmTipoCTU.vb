@@ -19,21 +19,7 @@ Public Class frmTipoCTU
         For i As Integer = 1 To 9
             If Tipi()(i).Checked Then Lavoro.parcelle(Lavoro.parcella_attiva).tipo_Ctu = i
         Next
-        If Lavoro.parcelle(Lavoro.parcella_attiva).tipo_Ctu > 0 Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = False
-        Else
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = True
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = False
-        End If
-        sessione_modificata = True
-        sessione_autosalvata = False
-        If Auto_insert Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
-        End If
-        If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
-            Esegui_macro(".mostra parcella attiva")
-        End If
-        Esegui_macro(".mostra lista")
+        T_Chiudi_form(Lavoro.parcelle(Lavoro.parcella_attiva).tipo_Ctu > 0)
         Me.Close()
     End Sub
 

@@ -19,16 +19,7 @@ Public Class frmTipoMisura
             If Tipi()(i).Checked Then Lavoro.parcelle(Lavoro.parcella_attiva).Tipo_di_intervento = i
         Next
         Lavoro.parcelle(Lavoro.parcella_attiva).Classe_diversa_da_1a = Check1.CheckState
-        Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = False
-        sessione_modificata = True
-        sessione_autosalvata = False
-        If Auto_insert Then
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
-        End If
-        If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
-            Esegui_macro(".mostra parcella attiva")
-        End If
-        Esegui_macro(".mostra lista")
+        T_Chiudi_form(True)
         Me.Close()
     End Sub
 
