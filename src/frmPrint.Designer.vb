@@ -39,7 +39,6 @@ Partial Class frmPrint
         Me.tsbChiudi = New System.Windows.Forms.ToolStripButton()
         Me.sfd1 = New System.Windows.Forms.SaveFileDialog()
         Me.pd1 = New System.Windows.Forms.PrintDialog()
-        Me.pdoc = New System.Drawing.Printing.PrintDocument()
         Me.ToolStripContainer1.ContentPanel.SuspendLayout()
         Me.ToolStripContainer1.SuspendLayout()
         CType(Me.c1p, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -128,7 +127,6 @@ Partial Class frmPrint
         '
         'pd1
         '
-        Me.pd1.Document = Me.pdoc
         Me.pd1.UseEXDialog = True
         '
         'c1p
@@ -213,6 +211,5 @@ Partial Class frmPrint
     Friend WithEvents tsbChiudi As System.Windows.Forms.ToolStripButton
     Friend WithEvents sfd1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents pd1 As System.Windows.Forms.PrintDialog
-    Friend WithEvents pdoc As System.Drawing.Printing.PrintDocument
 
 End Class

@@ -30,22 +30,11 @@ Public Class frmPrint
     Private Sub tsbStampa_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbStampa.Click
         If pd1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
-            pdoc.Print()
+            foglio.Print(pd1.PrinterSettings)
         Catch ex As System.Drawing.Printing.InvalidPrinterException
             frmMsg.Label1.Text = "Non è installata alcuna stampante."
             frmMsg.ShowDialog()
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' The sheet is printed as the pane paints it, fitted into the printer's margins.
-    ''' </summary>
-    Private Sub pdoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdoc.PrintPage
-        Using bmp As New Bitmap(Math.Max(c1p.ClientSize.Width, 1), Math.Max(c1p.ClientSize.Height, 1))
-            c1p.DrawToBitmap(bmp, New Rectangle(Point.Empty, bmp.Size))
-            Dim scala As Double = Math.Min(e.MarginBounds.Width / bmp.Width, e.MarginBounds.Height / bmp.Height)
-            e.Graphics.DrawImage(bmp, e.MarginBounds.Left, e.MarginBounds.Top, CInt(bmp.Width * scala), CInt(bmp.Height * scala))
-        End Using
     End Sub
 
     Private Sub tsbWord_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbWord.Click

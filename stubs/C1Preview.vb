@@ -319,6 +319,33 @@ Namespace C1.C1Preview
         Public Sub New(ByVal size As SizeF)
             Me.Size = size
         End Sub
+
+        ''' <summary>Draws the items with the paper's top-left corner at o, k units of g per millimetre,
+        ''' text at z times its size and lines at least minPen units wide.</summary>
+        Friend Sub Paint(ByVal g As Graphics, ByVal o As PointF, ByVal k As Single, ByVal z As Single, ByVal minPen As Single)
+            Dim fonts As New Dictionary(Of Font, Font)
+            For Each it In Items
+                Dim r As New RectangleF(o.X + it.Box.X * k, o.Y + it.Box.Y * k, it.Box.Width * k, it.Box.Height * k)
+                Select Case it.Kind
+                    Case ItemKind.Rectangle
+                        If Not it.Fill.IsEmpty Then
+                            Using b As New SolidBrush(it.Fill) : g.FillRectangle(b, r) : End Using
+                        End If
+                        If Not it.Color.IsEmpty AndAlso it.LineWidth > 0 Then
+                            Using p As New Pen(it.Color, Math.Max(minPen, it.LineWidth * k)) : g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height) : End Using
+                        End If
+                    Case ItemKind.Line
+                        Using p As New Pen(it.Color, Math.Max(minPen, it.LineWidth * k)) : g.DrawLine(p, r.Left, r.Top, r.Right, r.Bottom) : End Using
+                    Case ItemKind.Text
+                        If Not fonts.ContainsKey(it.Font) Then fonts(it.Font) = New Font(it.Font.FontFamily, Math.Max(0.5F, it.Font.SizeInPoints * z), it.Font.Style, GraphicsUnit.Point)
+                        Using f As New StringFormat(Typographic) With {.FormatFlags = Typographic.FormatFlags Or StringFormatFlags.NoClip}, b As New SolidBrush(it.Color)
+                            f.Alignment = If(it.Align = AlignHorzEnum.Right, StringAlignment.Far, If(it.Align = AlignHorzEnum.Center, StringAlignment.Center, StringAlignment.Near))
+                            g.DrawString(it.Text, fonts(it.Font), b, r, f)
+                        End Using
+                End Select
+            Next
+            For Each f In fonts.Values : f.Dispose() : Next
+        End Sub
     End Class
 
     ''' <summary>Text measuring shared by the layout and the painters (millimetres).</summary>
@@ -521,6 +548,21 @@ Namespace C1.C1Preview
 
         Public Sub RenderDirectLine(ByVal x1 As Unit, ByVal y1 As Unit, ByVal x2 As Unit, ByVal y2 As Unit, ByVal color As Color, ByVal thickness As Unit)
             AddLine(Mm(x1), Mm(y1), Mm(x2), Mm(y2), New LineDef(thickness, color))
+        End Sub
+
+        ''' <summary>Prints the laid-out pages, one sheet of paper each.</summary>
+        Public Sub Print(ByVal settings As PrinterSettings)
+            Dim n As Integer = 0
+            Using pd As New PrintDocument With {.PrinterSettings = settings}
+                AddHandler pd.PrintPage,
+                    Sub(sender, e)
+                        e.Graphics.PageUnit = GraphicsUnit.Pixel
+                        Pages(n).Paint(e.Graphics, PointF.Empty, e.Graphics.DpiX / 25.4F, 1, 1)
+                        n += 1
+                        e.HasMorePages = n < Pages.Count
+                    End Sub
+                If Pages.Count > 0 Then pd.Print()
+            End Using
         End Sub
 
         Public Sub Export(ByVal fileName As String, ByVal provider As Export.ExportProvider, ByVal range As OutputRange, ByVal showOptions As Boolean)

@@ -190,7 +190,6 @@ Namespace C1.Win.C1Preview
             Dim g = e.Graphics
             g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
             Dim z = ZoomFactor, k = CSng(z * 96 / 25.4)
-            Dim fonts As New Dictionary(Of Font, Font)
             For i = 0 To PageCount - 1
                 Dim pg = _document.Pages(i), o = PageOrigin(i)
                 Dim paper As New RectangleF(o.X, o.Y, pg.Size.Width * k, pg.Size.Height * k)
@@ -198,30 +197,10 @@ Namespace C1.Win.C1Preview
                 g.FillRectangle(Brushes.DimGray, paper.X + 3, paper.Y + 3, paper.Width, paper.Height)
                 g.FillRectangle(Brushes.White, paper)
                 g.SetClip(paper)
-                For Each it In pg.Items
-                    Dim r As New RectangleF(o.X + it.Box.X * k, o.Y + it.Box.Y * k, it.Box.Width * k, it.Box.Height * k)
-                    Select Case it.Kind
-                        Case ItemKind.Rectangle
-                            If Not it.Fill.IsEmpty Then
-                                Using b As New SolidBrush(it.Fill) : g.FillRectangle(b, r) : End Using
-                            End If
-                            If Not it.Color.IsEmpty AndAlso it.LineWidth > 0 Then
-                                Using p As New Pen(it.Color, Math.Max(1, it.LineWidth * k)) : g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height) : End Using
-                            End If
-                        Case ItemKind.Line
-                            Using p As New Pen(it.Color, Math.Max(1, it.LineWidth * k)) : g.DrawLine(p, r.Left, r.Top, r.Right, r.Bottom) : End Using
-                        Case ItemKind.Text
-                            If Not fonts.ContainsKey(it.Font) Then fonts(it.Font) = New Font(it.Font.FontFamily, Math.Max(0.5F, it.Font.SizeInPoints * 96 / 72 * CSng(z)), it.Font.Style, GraphicsUnit.Pixel)
-                            Using f As New StringFormat(Typographic) With {.FormatFlags = Typographic.FormatFlags Or StringFormatFlags.NoClip}, b As New SolidBrush(it.Color)
-                                f.Alignment = If(it.Align = AlignHorzEnum.Right, StringAlignment.Far, If(it.Align = AlignHorzEnum.Center, StringAlignment.Center, StringAlignment.Near))
-                                g.DrawString(it.Text, fonts(it.Font), b, r, f)
-                            End Using
-                    End Select
-                Next
+                pg.Paint(g, o, k, CSng(z), 1)
                 g.ResetClip()
                 g.DrawRectangle(Pens.Gray, paper.X, paper.Y, paper.Width, paper.Height)
             Next
-            For Each f In fonts.Values : f.Dispose() : Next
         End Sub
 
         ''' <summary>Maps a client point to the 0-based page under it (the nearest one between pages)
