@@ -38,11 +38,6 @@ Public Class frmArt17
     End Sub
 
     Private Sub frmArt17_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' Ctrl+Enter saves and inserts the row; read here, as under Mono it types Enter, not a line feed.
-        If e.KeyCode = Keys.Enter And e.Control Then
-            e.SuppressKeyPress = True
-            Label3_Click(Me, Nothing)
-            Esegui_macro("inserisci argomento """ & Lavoro.argomento_attivo & """ ")
-        End If
+        T_Salva_e_inserisci(e, Sub() Label3_Click(Me, Nothing))
     End Sub
 End Class

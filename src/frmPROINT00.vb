@@ -45,13 +45,6 @@ Friend Class frmPROINT00
 		_Check1_4.Checked = True
 	End Sub
 
-	Private Sub Check2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Check2.CheckedChanged
-		' Safety coordination alone makes no design statement, so the phases do not apply.
-		For Each c As Control In New Control() {_Check1_0, _Check1_1, _Check1_2, _Check1_3, _Check1_4, _Label1_4}
-			c.Enabled = Not Check2.Checked
-		Next
-	End Sub
-
 	Private Sub frmPROINT00_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		If e.KeyCode = Keys.Escape Then Me.Close()
 	End Sub

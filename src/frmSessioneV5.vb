@@ -120,16 +120,7 @@ Public Class frmSessioneV5
         Select Case e.KeyChar
             Case Chr(13)
                 If ActiveControl Is Text1 Or ActiveControl Is txtCosto_copia Then
-                    With CType(ActiveControl, TextBox)
-                        .Text = Substr(".", "", .Text)
-                        .Text = Format(EvalExpression(CompileExpression(.Text)), "#,##0.00")
-                        If dd(.Text) < 0 Then
-                            frmMsg.Label1.Text = "Importo negativo non ammissibile"
-                            frmMsg.ShowDialog()
-                            .Text = "0,00"
-                        End If
-                        .SelectAll()
-                    End With
+                    Valuta_importo(ActiveControl)
                     e.Handled = True
                 End If
             Case Chr(27)

@@ -31,14 +31,7 @@ Public Class frmSpeDoc
     Private Sub frmSpeDoc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Select Case e.KeyChar
             Case Chr(13)
-                Text1.Text = Substr(".", "", Text1.Text)
-                Text1.Text = Format(EvalExpression(CompileExpression(Text1.Text)), "#,##0.00")
-                If dd(Text1.Text) < 0 Then
-                    frmMsg.Label1.Text = "Importo negativo non ammissibile"
-                    frmMsg.ShowDialog()
-                    Text1.Text = "0,00"
-                End If
-                Text1.SelectAll()
+                Valuta_importo(Text1)
                 e.Handled = True
             Case Chr(27)
                 Me.Close()
@@ -46,11 +39,6 @@ Public Class frmSpeDoc
     End Sub
 
     Private Sub frmSpeDoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' Ctrl+Enter saves and inserts the row; read here, as under Mono it types Enter, not a line feed.
-        If e.KeyCode = Keys.Enter And e.Control Then
-            e.SuppressKeyPress = True
-            Label3_Click(Me, Nothing)
-            Esegui_macro("inserisci argomento """ & Lavoro.argomento_attivo & """ ")
-        End If
+        T_Salva_e_inserisci(e, Sub() Label3_Click(Me, Nothing))
     End Sub
 End Class

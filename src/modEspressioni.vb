@@ -100,4 +100,18 @@ Module modEspressioni
                 uscita.Add(numero.Replace(",", "."))
         End Select
     End Sub
+
+    ''' <summary>
+    ''' Enter in an amount box of the row dialogs: the expression typed becomes its amount,
+    ''' "1.234,56"; a negative amount is refused.
+    ''' </summary>
+    Public Sub Valuta_importo(ByVal t As TextBox)
+        t.Text = Format(EvalExpression(CompileExpression(Substr(".", "", t.Text))), "#,##0.00")
+        If dd(t.Text) < 0 Then
+            frmMsg.Label1.Text = "Importo negativo non ammissibile"
+            frmMsg.ShowDialog()
+            t.Text = "0,00"
+        End If
+        t.SelectAll()
+    End Sub
 End Module

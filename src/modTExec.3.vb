@@ -149,6 +149,17 @@ ContinuaInElaborazione:
       End With
       Esegui_macro(".mostra lista")
    End Sub
+
+   ''' <summary>
+   ''' Ctrl+Enter in a row dialog saves it (ok) and inserts the row; read on KeyDown, as under Mono
+   ''' Ctrl+Enter types Enter, not a line feed.
+   ''' </summary>
+   Public Sub T_Salva_e_inserisci(ByVal e As KeyEventArgs, ByVal ok As Action)
+      If e.KeyCode <> Keys.Enter Or Not e.Control Then Exit Sub
+      e.SuppressKeyPress = True
+      ok()
+      Esegui_macro("inserisci argomento """ & Lavoro.argomento_attivo & """ ")
+   End Sub
 #End Region
 
 End Module

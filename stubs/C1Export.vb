@@ -1,10 +1,6 @@
 ' Stand-in for the export providers of the C1.C1Preview document model (a commercial reporting
 ' library, not to be had here): they write the laid-out pages of a C1PrintDocument to a file.
-' PDF goes through the PdfPig package with DejaVu Sans; RTF (and Word) is plain RTF written here.
-Imports System.IO
-Imports System.Text
-Imports UglyToad.PdfPig.Core
-Imports UglyToad.PdfPig.Writer
+' PDF goes through the PdfPig package with DejaVu Sans; RTF is plain RTF written here.
 
 Namespace C1.C1Preview.Export
 
@@ -20,8 +16,9 @@ Namespace C1.C1Preview.Export
     Public Class ExportProviders
         Public Shared ReadOnly Property PdfExportProvider As ExportProvider = New PdfExporter
         Public Shared ReadOnly Property RtfExportProvider As ExportProvider = New RtfExporter
-        Public Shared ReadOnly Property DocxExportProvider As ExportProvider = New RtfExporter
-        Public Shared ReadOnly Property XlsExportProvider As ExportProvider = New XlsExporter
+        ''' <summary>No job reaches these two.</summary>
+        Public Shared ReadOnly Property DocxExportProvider As ExportProvider = New NotSupportedExporter
+        Public Shared ReadOnly Property XlsExportProvider As ExportProvider = New NotSupportedExporter
     End Class
 
     ''' <summary>One PDF page per laid-out page, every item at the same place.</summary>
@@ -121,10 +118,10 @@ Namespace C1.C1Preview.Export
         End Function
     End Class
 
-    Friend Class XlsExporter
+    Friend Class NotSupportedExporter
         Inherits ExportProvider
         Friend Overrides Sub Write(ByVal doc As C1PrintDocument, ByVal fileName As String, ByVal range As OutputRange)
-            Throw New NotSupportedException("XLS export is not part of this stand-in.")
+            Throw New NotSupportedException("This export is not part of this stand-in.")
         End Sub
     End Class
 

@@ -1,5 +1,4 @@
 ' Stand-in for C1.C1Pdf (a commercial PDF library, not to be had here): the project only creates one.
-Imports System.ComponentModel
 
 Namespace C1.C1Pdf
     Public Class C1PdfDocument

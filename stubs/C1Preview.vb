@@ -1,18 +1,13 @@
 ' Stand-in for the C1.C1Preview document model (a commercial reporting library, not to be had here):
 ' a print document that lays tables out into pages, with only the members the project calls.
-Imports System.ComponentModel
-Imports System.Drawing.Printing
-Imports System.Globalization
 
 Namespace C1.C1Preview
 
     Public Enum UnitTypeEnum
         [Default] = 0
-        Inch = 1
         Cm = 2
         Mm = 3
         Point = 4
-        Document = 5
     End Enum
 
     Public Enum AlignHorzEnum
@@ -23,7 +18,6 @@ Namespace C1.C1Preview
 
     Public Enum AlignVertEnum
         Top = 0
-        Center = 1
         Bottom = 2
     End Enum
 
@@ -39,8 +33,8 @@ Namespace C1.C1Preview
 
         Public Sub New(ByVal s As String)
             s = s.Trim().ToLowerInvariant()
-            Dim suffixes() As String = {"mm", "cm", "in", "pt", "doc"}
-            Dim kinds() As UnitTypeEnum = {UnitTypeEnum.Mm, UnitTypeEnum.Cm, UnitTypeEnum.Inch, UnitTypeEnum.Point, UnitTypeEnum.Document}
+            Dim suffixes() As String = {"mm", "cm", "pt"}
+            Dim kinds() As UnitTypeEnum = {UnitTypeEnum.Mm, UnitTypeEnum.Cm, UnitTypeEnum.Point}
             Units = UnitTypeEnum.Default
             For i = 0 To suffixes.Length - 1
                 If s.EndsWith(suffixes(i)) Then
@@ -56,10 +50,8 @@ Namespace C1.C1Preview
         Public Function ToMm(Optional ByVal defaultUnit As UnitTypeEnum = UnitTypeEnum.Mm) As Double
             Dim u = If(Units = UnitTypeEnum.Default, defaultUnit, Units)
             Select Case u
-                Case UnitTypeEnum.Inch : Return Value * 25.4
                 Case UnitTypeEnum.Cm : Return Value * 10
                 Case UnitTypeEnum.Point : Return Value * 25.4 / 72
-                Case UnitTypeEnum.Document : Return Value * 25.4 / 300
                 Case Else : Return Value
             End Select
         End Function
@@ -149,13 +141,7 @@ Namespace C1.C1Preview
 
         Private ReadOnly Property PaperMm As SizeF
             Get
-                Select Case PaperKind
-                    Case PaperKind.A3 : Return New SizeF(297, 420)
-                    Case PaperKind.A5 : Return New SizeF(148, 210)
-                    Case PaperKind.Letter : Return New SizeF(215.9, 279.4)
-                    Case PaperKind.Legal : Return New SizeF(215.9, 355.6)
-                    Case Else : Return New SizeF(210, 297)
-                End Select
+                Return New SizeF(210, 297) ' A4, the only paper the program uses
             End Get
         End Property
     End Class
@@ -503,7 +489,6 @@ Namespace C1.C1Preview
                     If texts(c) Is Nothing Then Continue For
                     Dim cs = table.Cols(c).Style, cell = table.Cells.Find(r, c)
                     Select Case If(cell.Style.TextAlignVert, If(cs.TextAlignVert, If(table.Style.TextAlignVert, AlignVertEnum.Top)))
-                        Case AlignVertEnum.Center : firstSlot(c) = (slots - texts(c).Count) \ 2
                         Case AlignVertEnum.Bottom : firstSlot(c) = slots - texts(c).Count
                     End Select
                     For i = 0 To texts(c).Count - 1

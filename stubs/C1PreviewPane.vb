@@ -1,31 +1,24 @@
 ' Stand-in for C1.Win.C1Preview (a commercial preview control, not to be had here): a panel that
 ' paints the pages of a C1PrintDocument, zooms and scrolls, with only the members the project calls.
-Imports System.ComponentModel
-Imports C1.C1Preview
 
 Namespace C1.Win.C1Preview
 
     Public Enum ZoomModeEnum
         Custom = 0
         ActualSize = 1
-        PageWidth = 2
         WholePage = 3
         FitToVisible = 4
     End Enum
 
     <Flags> Public Enum HideMarginsFlags
         None = 0
-        All = 1
     End Enum
 
     <Flags> Public Enum ShowRulersFlags
         None = 0
-        All = 1
     End Enum
 
     Public Enum PageLayoutEnum
-        SinglePage = 0
-        TwoPages = 1
         Continuous = 2
     End Enum
 
@@ -84,7 +77,6 @@ Namespace C1.Win.C1Preview
                 Dim fitH = (ClientSize.Height - 2 * Gap) / pw.Height
                 Select Case _zoomMode
                     Case ZoomModeEnum.ActualSize : Return 1
-                    Case ZoomModeEnum.PageWidth : Return Math.Max(0.05, fitW)
                     Case ZoomModeEnum.WholePage, ZoomModeEnum.FitToVisible : Return Math.Max(0.05, Math.Min(fitW, fitH))
                     Case Else : Return _zoom
                 End Select

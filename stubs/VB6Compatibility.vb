@@ -1,6 +1,5 @@
 ' Stand-in for Microsoft.VisualBasic.Compatibility.VB6 (the VB6 compatibility library, not to be had here):
 ' only the twips conversions and the control arrays that the project's forms use.
-Imports System.ComponentModel
 
 Namespace Microsoft.VisualBasic.Compatibility.VB6
 

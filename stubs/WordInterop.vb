@@ -1,7 +1,5 @@
 ' Stand-in for Microsoft.Office.Interop.Word (Word, a host program not to be had here): made by
 ' CreateObject("Word.Application"), it opens a template's text, replaces as asked and shows the result.
-Imports System.IO
-Imports System.Runtime.InteropServices
 
 Namespace Microsoft.Office.Interop.Word
 
