@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>J11 save and open, J12 save the current statement alone, J13 autosave and recovery, the recent files.</summary>
 Public Class JobFileTest
     Private Shared ReadOnly cartella As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "bellanix-jobfile")).FullName

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class ReorderTest
     ''' <summary>A right click on an empty part of the summary opens the table; OK puts the statements in the rows' order.</summary>
     <Fact>

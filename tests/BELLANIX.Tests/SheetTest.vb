@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports C1.C1Preview
-
 ''' <summary>
 ''' The main window's list and sheet as the user works them: its own event handlers, called with
 ''' the events a click, a drag or the wheel gives, and the sheet as it is painted.

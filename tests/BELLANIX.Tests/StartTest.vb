@@ -14,7 +14,7 @@ Public Class StartTest
         Dim shown As String = Nothing
         Program.Answer(Of frmIntro)(Sub(f)
                                         shown = f.Label3.Text & " " & f.Label4.Text
-                                        Dim late As New Timer With {.Interval = 5000, .Enabled = True}
+                                        Dim late As New Windows.Forms.Timer With {.Interval = 5000, .Enabled = True}
                                         AddHandler late.Tick, Sub()
                                                                   late.Dispose()
                                                                   f.Close()

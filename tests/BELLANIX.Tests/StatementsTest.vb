@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>J2 new job, J9 duplicate, J10 delete, J18 exit: the menus and drops of the main window.</summary>
 Public Class StatementsTest
     Friend Shared Sub Rispondi(ByVal si As Boolean)

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>J20 integrated-design wizard, J22 extract by phase, J23 engagement letter.</summary>
 Public Class WizardTest
     Private Shared Function Tipi() As String
