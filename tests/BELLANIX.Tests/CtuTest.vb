@@ -15,8 +15,7 @@ Public Class CtuTest
 
     <Fact>
     Public Sub ValueAndKindArePrintedAndReadBack()
-        Dim file = Path.Combine(Path.GetTempPath(), "bellanix-ctu.tp6"), rtf = Path.ChangeExtension(file, ".rtf")
-        System.IO.File.Delete(rtf)
+        Dim file = TempFile("ctu.tp6"), rtf = TempFile("ctu.rtf")
         Program.Macro("cancella tutto auto")
         Program.Macro("crea parcella OPE_CTU")
         Program.Macro("mostra parcella 2")

@@ -87,8 +87,7 @@ Public Class GaraTest
     ''' <summary>J21: the CNI summary lists every statement of a job, GARA or not.</summary>
     <Fact>
     Public Sub CniSummaryListsTheStatements()
-        Dim rtf = Path.Combine(Path.GetTempPath(), "bellanix-cni.rtf")
-        File.Delete(rtf)
+        Dim rtf = TempFile("cni.rtf")
         Program.Macro("cancella tutto auto")
         Program.Do(Sub()
                        Lavoro.eImporto_delle_opere = 200000

@@ -1,6 +1,5 @@
 ''' <summary>J11 save and open, J12 save the current statement alone, J13 autosave and recovery, the recent files.</summary>
 Public Class JobFileTest
-    Private Shared ReadOnly cartella As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "bellanix-jobfile")).FullName
 
     ''' <summary>The judicial statement with a two-line subject and its references.</summary>
     Private Shared Function Crea() As clsParcella
@@ -56,7 +55,7 @@ Public Class JobFileTest
 
     Private Shared Sub SalvaELeggi()
         Dim p = Crea()
-        Dim f = Path.Combine(cartella, "lavoro.tp6")
+        Dim f = TempFile("lavoro.tp6")
         Program.Macro("salva tutto """ & f & """")
         Program.Macro("cancella tutto auto")
         Program.Do(Sub()
@@ -81,22 +80,22 @@ Public Class JobFileTest
         Program.Do(Sub() Program.Main.ToolStripMenuItem8.PerformClick())
         Program.Do(Sub() Assert.Equal(3, Lavoro.parcelle.Count))
         ' Saved first? Yes, but the dialog is cancelled: nothing written. Not added, given up: replaced.
-        Dim altro = Path.Combine(cartella, "Altro lavoro.tp6")
-        File.Delete(Path.Combine(cartella, "altro"))
+        Dim altro = TempFile("Altro lavoro.tp6")
+        File.Delete(TempFile("altro"))
         Program.Do(Sub() Program.Main.sfd1.FileName = altro)
         StatementsTest.Rispondi(True)
         StatementsTest.Rispondi(False)
         StatementsTest.Rispondi(True)
         Program.Macro("leggi """ & f & """")
         Program.Do(Sub() Assert.Equal(2, Lavoro.parcelle.Count))
-        Assert.False(File.Exists(altro) OrElse File.Exists(Path.Combine(cartella, "altro")))
+        Assert.False(File.Exists(altro) OrElse File.Exists(TempFile("altro")))
     End Sub
 
     ''' <summary>Prestazioni > Salva solo la prestazione corrente: never the summary, nothing on Cancel, else that statement alone.</summary>
     <Fact>
     Public Sub TheCurrentStatementIsSavedAlone()
         Crea()
-        Dim f = Path.Combine(cartella, "tutto.tp6"), g = Path.Combine(cartella, "una.tp6")
+        Dim f = TempFile("tutto.tp6"), g = TempFile("una.tp6")
         Program.Macro("copia parcella 2")
         Program.Do(Sub()
                        Lavoro.parcelle(3).oggetto = "la copia"

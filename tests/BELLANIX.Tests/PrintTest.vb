@@ -2,8 +2,7 @@ Public Class PrintTest
     ''' <summary>Stampa/Esporta shows every statement in frmPrint, which exports them to PDF and RTF.</summary>
     <Fact>
     Public Sub PrintingShowsTheStatementsAndExportsThem()
-        Dim pdf = Path.Combine(Path.GetTempPath(), "bellanix-stampa.pdf"), rtf = Path.ChangeExtension(pdf, ".rtf")
-        File.Delete(pdf) : File.Delete(rtf)
+        Dim pdf = TempFile("stampa.pdf"), rtf = TempFile("stampa.rtf")
         Program.Macro("cancella tutto auto")
         Program.Macro("crea parcella OPE_MISURA")
         Program.Macro("inserisci argomento MIS_IMPORTO_DELLE_OPERE auto")

@@ -130,7 +130,7 @@ Public Class ProgettoPrivatiMisuraTest
 
     <Fact>
     Public Sub SavedAndReadBackWithTheirRowsAndValues()
-        Dim file = Path.Combine(Path.GetTempPath(), "bellanix-kinds.tp6")
+        Dim file = TempFile("kinds.tp6")
         Lavoro200000()
         Progetto()
         Privati()

@@ -16,9 +16,21 @@ Public Module Program
     ''' <summary>The program's main window (default instances belong to the UI thread, so it is kept here).</summary>
     Public Main As frmTarifa
 
+    ''' <summary>This run's own folder for the files the tests write, apart from any other run's.</summary>
+    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "bellanix-tests-" & Process.GetCurrentProcess().Id)).FullName
+
+    ''' <summary>The path of a file named name in this run's folder.</summary>
+    Public Function TempFile(ByVal name As String) As String
+        Return Path.Combine(folder, name)
+    End Function
+
     ''' <summary>Starts the program if it is not running yet.</summary>
     Public Sub Start()
         If uiThread IsNot Nothing Then Exit Sub
+        ' The run's folder goes when the tests end (their domain unloads, or the process exits).
+        Dim clean As EventHandler = Sub() If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        AddHandler AppDomain.CurrentDomain.DomainUnload, clean
+        AddHandler AppDomain.CurrentDomain.ProcessExit, clean
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
         Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
         uiThread = New Thread(

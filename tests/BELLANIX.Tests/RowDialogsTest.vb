@@ -36,7 +36,7 @@ Public Class RowDialogsTest
 
     ''' <summary>The active statement as the RTF export writes it.</summary>
     Private Shared Function Foglio() As String
-        Dim file = Path.Combine(Path.GetTempPath(), "rowdialogs.rtf")
+        Dim file = TempFile("rowdialogs.rtf")
         Program.Do(Sub()
                        RTF_Open(file)
                        Select Case Replace(P().tipo, "OPE_", "")

@@ -56,7 +56,7 @@ Public Module Sheet
 
     ''' <summary>The text of the sheet on screen, as its RTF export writes it.</summary>
     Public Function Foglio() As String
-        Dim file = Path.Combine(Path.GetTempPath(), "sheet.rtf")
+        Dim file = TempFile("sheet.rtf")
         Program.Do(Sub() Program.Main.c1p.Document.Export(file, Export.ExportProviders.RtfExportProvider, OutputRange.All, False))
         Return System.IO.File.ReadAllText(file)
     End Function

@@ -14,7 +14,7 @@ Public Class SicurezzaTest
 
     <Fact>
     Public Sub TheFeeFollowsTablesAAndB2AndIsReadBack()
-        Dim file = Path.Combine(Path.GetTempPath(), "bellanix-494.tp6")
+        Dim file = TempFile("494.tp6")
         Program.Macro("cancella tutto auto")
         Program.Do(Sub()
                        Lavoro.eImporto_delle_opere = 200000

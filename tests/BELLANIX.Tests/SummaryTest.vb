@@ -55,7 +55,7 @@ Public Class SummaryTest
     ''' </summary>
     <Fact>
     Public Sub VatAndContributionsGoOnEveryStatement()
-        Dim file = Path.Combine(Path.GetTempPath(), "summary-iva.tp6")
+        Dim file = TempFile("iva.tp6")
         Program.Macro("cancella tutto auto")
         Parcella("OPE_PUBBLICO", "PRO_4")
         Parcella("OPE_PRIVATI", "PRI_4")
