@@ -5,14 +5,6 @@
 ''' </summary>
 Public Class CtuTest
 
-    ''' <summary>Opens the dialog of a row, as a double-click on it in the list does.</summary>
-    Private Shared Sub Apri(ByVal chiave As String)
-        Program.Do(Sub()
-                       Lavoro.argomento_attivo = chiave
-                       Esegui_macro("form """ & chiave & """")
-                   End Sub)
-    End Sub
-
     <Fact>
     Public Sub ValueAndKindArePrintedAndReadBack()
         Dim file = TempFile("ctu.tp6"), rtf = TempFile("ctu.rtf")
@@ -20,16 +12,8 @@ Public Class CtuTest
         Program.Macro("crea parcella OPE_CTU")
         Program.Macro("mostra parcella 2")
         ' Demo mode: the value typed is replaced by a random one.
-        Program.Answer(Of frmImpCTU)(Sub(f)
-                                         f.Text1.Text = "80000"
-                                         Program.Click(f.Label3)
-                                     End Sub)
-        Apri("CTU_IMPORTO_RIF")
-        Program.Answer(Of frmTipoCTU)(Sub(f)
-                                          f._Option1_3.Checked = True
-                                          Program.Click(f.Label3)
-                                      End Sub)
-        Apri("CTU_TIPO_PREST")
+        Riga(Of frmImpCTU)("CTU_IMPORTO_RIF", Sub(f) f.Text1.Text = "80000")
+        Riga(Of frmTipoCTU)("CTU_TIPO_PREST", Sub(f) f._Option1_3.Checked = True)
         Program.Macro("inserisci argomento CTU_SPESE_DM2001")
         Program.Macro("inserisci argomento CTU_4")
         Dim p As clsParcella = Nothing
@@ -40,7 +24,7 @@ Public Class CtuTest
 
         ' Stampa/Esporta prints the statement after the summary.
         Program.Answer(Of frmPrint)(Sub(f)
-                                        f.foglio.Export(rtf, C1.C1Preview.Export.ExportProviders.RtfExportProvider, C1.C1Preview.OutputRange.All, False)
+                                        f.foglio.Export(rtf, Export.ExportProviders.RtfExportProvider, OutputRange.All, False)
                                         f.tsbChiudi.PerformClick()
                                     End Sub)
         Program.Do(Sub() Program.Main.StampaTuttoToolStripMenuItem.PerformClick())
@@ -57,8 +41,8 @@ Public Class CtuTest
         Assert.Equal("CTU", p.tipo)
         Assert.Equal(valore, p.eImporto_delle_opere)
         Assert.Equal(3, p.tipo_Ctu)
-        For Each riga In {"CTU_IMPORTO_RIF", "CTU_TIPO_PREST", "CTU_SPESE_DM2001", "CTU_4"}
-            Assert.True(p.argomenti(riga).inserito, riga)
+        For Each k In {"CTU_IMPORTO_RIF", "CTU_TIPO_PREST", "CTU_SPESE_DM2001", "CTU_4"}
+            Assert.True(p.argomenti(k).inserito, k)
         Next
     End Sub
 End Class

@@ -4,66 +4,33 @@
 ''' </summary>
 Public Class GaraTest
 
-    ''' <summary>Opens the dialog of a row, as a double-click on it in the list does.</summary>
-    Private Shared Sub Apri(ByVal chiave As String)
-        Program.Do(Sub()
-                       Lavoro.argomento_attivo = chiave
-                       Esegui_macro("form """ & chiave & """")
-                   End Sub)
-    End Sub
-
     ''' <summary>Picks the work class in frmZ1_Opere_Gara (the combo lists them from 1).</summary>
     Private Shared Sub Categoria(ByVal classe As Integer)
-        Program.Answer(Of frmZ1_Opere_Gara)(Sub(f)
-                                                f.Combo1.SelectedIndex = classe - 1
-                                                Program.Click(f.Label3)
-                                            End Sub)
-        Apri("GAR_CATEGORIA")
+        Riga(Of frmZ1_Opere_Gara)("GAR_CATEGORIA", Sub(f) f.Combo1.SelectedIndex = classe - 1)
     End Sub
 
     ''' <summary>Ticks services of one group in frmZ2_Prest_Gara; every staff count is 2.</summary>
     Private Shared Sub Prestazioni(ByVal chiave As String, ByVal ParamArray servizi() As Integer)
-        Program.Answer(Of frmZ2_Prest_Gara)(
-            Sub(f)
-                For Each c As Control In f.FlowLayoutPanel1.Controls
-                    If TypeOf c Is CheckBox Then DirectCast(c, CheckBox).Checked = servizi.Contains(CInt(c.Tag))
-                    If TypeOf c Is TextBox Then c.Text = "2"
-                Next
-                Program.Click(f.Label3)
-            End Sub)
-        Apri(chiave)
+        Riga(Of frmZ2_Prest_Gara)(chiave, Sub(f)
+                                              For Each c As Control In f.FlowLayoutPanel1.Controls
+                                                  If TypeOf c Is CheckBox Then DirectCast(c, CheckBox).Checked = servizi.Contains(CInt(c.Tag))
+                                                  If TypeOf c Is TextBox Then c.Text = "2"
+                                              Next
+                                          End Sub)
     End Sub
 
     <Fact>
     Public Sub TheFeeFollowsDm143()
-        Program.Macro("cancella tutto auto")
-        Program.Do(Sub()
-                       Lavoro.eImporto_delle_opere = 200000
-                       Lavoro.parcelle(1).argomenti("OPE_OGGETTO").inserito = True
-                   End Sub)
-        Program.Macro("crea parcella OPE_GARA")
-        Program.Macro("mostra parcella 2")
-        ' Demo mode replaces a typed amount by a random one: the share of the job total is kept.
-        Program.Answer(Of frmImporto)(Sub(f)
-                                          f.text2.BackColor = Color.White
-                                          f.text2.Text = "50"
-                                          Program.Click(f.Label3)
-                                      End Sub)
-        Apri("GAR_IMPORTO_DELLE_OPERE")
+        Lavoro200000()
+        Dim p = Metà("OPE_GARA", "GAR")
         Categoria(1) ' E.01, G = 0.65
         Prestazioni("GAR_PREST06", 26, 27)
         Prestazioni("GAR_PREST09", 106) ' per director of works: the count box goes with it
-        Program.Answer(Of frmSpeDoc)(Sub(f)
-                                         f.Text1.Text = "155"
-                                         Program.Click(f.Label3)
-                                     End Sub)
-        Apri("GAR_SPESE_DOC")
+        Riga(Of frmSpeDoc)("GAR_SPESE_DOC", Sub(f) f.Text1.Text = "155")
         Program.Macro("inserisci argomento GAR_4")
         Program.Macro("inserisci argomento GAR_RITENUTA")
         Apri("GAR_IVA") ' "ins iva": VAT and INARCASSA, then the summary
         Program.Macro("mostra parcella 2")
-        Dim p As clsParcella = Nothing
-        Program.Do(Sub() p = Lavoro.parcelle(2))
         ' V = 100,000, P = 0.03 + 10 / 100,000^0.4 = 13 %. Q (building column): QbI.01 0.09 +
         ' QbI.02 0.01 + QcI.05 0.01 x 2 directors = 0.12. CP = 100,000 x 13 % x 0.65 x 0.12 =
         ' 1,014.00; + expenses 155 = 1,169.00; + 4 % 46.76 = 1,215.76; + INARCASSA 4 % 48.63 =
@@ -100,7 +67,7 @@ Public Class GaraTest
         Program.Do(Sub() Lavoro.parcelle(3).eImporto_delle_opere = 150000)
         Categoria(18) ' E.04, G = 1.2
         Program.Answer(Of frmPrint)(Sub(f)
-                                        f.foglio.Export(rtf, C1.C1Preview.Export.ExportProviders.RtfExportProvider, C1.C1Preview.OutputRange.All, False)
+                                        f.foglio.Export(rtf, Export.ExportProviders.RtfExportProvider, OutputRange.All, False)
                                         f.tsbChiudi.PerformClick()
                                     End Sub)
         Program.Macro("mostra riepilogo CNI")

@@ -4,14 +4,6 @@
 ''' </summary>
 Public Class GiudizialiTest
 
-    ''' <summary>Opens the dialog of a row, as a double-click on it in the list does.</summary>
-    Private Shared Sub Apri(ByVal chiave As String)
-        Program.Do(Sub()
-                       Lavoro.argomento_attivo = chiave
-                       Esegui_macro("form """ & chiave & """")
-                   End Sub)
-    End Sub
-
     ''' <summary>Puts a row on the sheet, as dragging it there does.</summary>
     Private Shared Sub Inserisci(ByVal chiave As String)
         Program.Macro("inserisci argomento """ & chiave & """")
@@ -19,15 +11,12 @@ Public Class GiudizialiTest
 
     ''' <summary>Ticks the services of one group in frmPrestDorberel, with two site staff for 85.</summary>
     Private Shared Sub Prestazioni(ByVal chiave As String, ByVal ParamArray servizi() As Integer)
-        Program.Answer(Of frmPrestDorberel)(
-            Sub(f)
-                For Each c As Control In f.FlowLayoutPanel1.Controls
-                    If TypeOf c Is CheckBox Then DirectCast(c, CheckBox).Checked = servizi.Contains(CInt(c.Tag))
-                    If c.Name = "txt85" Then c.Text = "2"
-                Next
-                Program.Click(f.Label3)
-            End Sub)
-        Apri(chiave)
+        Riga(Of frmPrestDorberel)(chiave, Sub(f)
+                                              For Each c As Control In f.FlowLayoutPanel1.Controls
+                                                  If TypeOf c Is CheckBox Then DirectCast(c, CheckBox).Checked = servizi.Contains(CInt(c.Tag))
+                                                  If c.Name = "txt85" Then c.Text = "2"
+                                              Next
+                                          End Sub)
     End Sub
 
     ''' <summary>
@@ -35,40 +24,17 @@ Public Class GiudizialiTest
     ''' services QaII.01, QaII.02 and two operative directors, 216 of expenses.
     ''' </summary>
     Friend Shared Function Crea() As clsParcella
-        Program.Macro("cancella tutto auto")
-        ' The job total and its heading (frmSessioneV5's fields).
-        Program.Do(Sub()
-                       Lavoro.eImporto_delle_opere = 200000
-                       Lavoro.parcelle(1).argomenti("OPE_OGGETTO").inserito = True
-                   End Sub)
-        Program.Macro("crea parcella OPE_GIUDIZIALI")
-        Program.Macro("mostra parcella 2")
-        ' In demo mode a typed amount is replaced by a random one: the share of the total is not.
-        Program.Answer(Of frmImporto)(Sub(f)
-                                          f.text2.BackColor = Color.White
-                                          f.text2.Text = "50"
-                                          Program.Click(f.Label3)
-                                      End Sub)
-        Apri("GIU_IMPORTO_DELLE_OPERE")
-        Program.Answer(Of frmZ1)(Sub(f)
-                                     f.Combo1.Text = "  3 RESIDENZA"
-                                     Program.Click(f.Label3)
-                                 End Sub)
-        Apri("GIU_CATEGORIA")
-        Program.Answer(Of frmComplessita)(Sub(f)
-                                              f.HScrollBar1.Value = 750
-                                              Program.Click(f.Label3)
-                                          End Sub)
-        Apri("GIU_COMPLESSITA")
+        Lavoro200000()
+        Dim p = Metà("OPE_GIUDIZIALI", "GIU")
+        Riga(Of frmZ1)("GIU_CATEGORIA", Sub(f) f.Combo1.Text = "  3 RESIDENZA")
+        Riga(Of frmComplessita)("GIU_COMPLESSITA", Sub(f) f.HScrollBar1.Value = 750)
         Prestazioni("GIU_PREST02", 4, 5)
         Prestazioni("GIU_PREST10", 85)
         Program.Do(Sub()
-                       Lavoro.parcelle(2).eSpese_documentate = 216
-                       Lavoro.parcelle(2).argomenti("GIU_SPESE_DOC").vuoto = False
+                       p.eSpese_documentate = 216
+                       p.argomenti("GIU_SPESE_DOC").vuoto = False
                    End Sub)
         Inserisci("GIU_SPESE_DOC")
-        Dim p As clsParcella = Nothing
-        Program.Do(Sub() p = Lavoro.parcelle(2))
         Return p
     End Function
 

@@ -6,41 +6,9 @@
 ''' </summary>
 Public Class ProgettoPrivatiMisuraTest
 
-    ''' <summary>Opens the dialog of a row as a double-click on it does, fills it and clicks OK.</summary>
-    Private Shared Sub Riga(Of T As Form)(ByVal chiave As String, ByVal fill As Action(Of T))
-        Program.Answer(Of T)(Sub(f)
-                                 fill(f)
-                                 Program.Click(CObj(f).Label3)
-                             End Sub)
-        Program.Do(Sub()
-                       Lavoro.argomento_attivo = chiave
-                       Esegui_macro("form """ & chiave & """")
-                   End Sub)
-    End Sub
-
-    Private Shared Function Nuova(ByVal kind As String, ByVal prefisso As String) As clsParcella
-        Program.Macro("crea parcella " & kind)
-        Program.Macro("mostra parcella attiva")
-        Riga(Of frmImporto)(prefisso & "_IMPORTO_DELLE_OPERE", Sub(f)
-                                                                  f.text2.BackColor = Color.White
-                                                                  f.text2.Text = "50"
-                                                              End Sub)
-        Dim p As clsParcella = Nothing
-        Program.Do(Sub() p = Lavoro.parcelle(Lavoro.parcella_attiva))
-        Return p
-    End Function
-
-    Private Shared Sub Lavoro200000()
-        Program.Macro("cancella tutto auto")
-        Program.Do(Sub()
-                       Lavoro.eImporto_delle_opere = 200000
-                       Lavoro.parcelle(1).argomenti("OPE_OGGETTO").inserito = True
-                   End Sub)
-    End Sub
-
     ''' <summary>Class I/a, partial services a) and c), expenses by the DM 4.4.2001 scale.</summary>
     Private Shared Function Progetto() As clsParcella
-        Dim p = Nuova("OPE_PUBBLICO", "PRO")
+        Dim p = Metà("OPE_PUBBLICO", "PRO")
         Riga(Of frmClasse)("PRO_CLASSE_E_CATEGORIA", Sub(f) f.Combo1.SelectedIndex = 1)
         Riga(Of frmParzializzazioni)("PRO_ALIQUOTE_PARZIALI", Sub(f)
                                                                    f.Check1(0).Checked = True
@@ -52,7 +20,7 @@ Public Class ProgettoPrivatiMisuraTest
 
     ''' <summary>Class I/a, services a), c) and g) works supervision, art.17 at 10 %, expenses 30 %.</summary>
     Private Shared Function Privati() As clsParcella
-        Dim p = Nuova("OPE_PRIVATI", "PRI")
+        Dim p = Metà("OPE_PRIVATI", "PRI")
         Riga(Of frmClasse)("PRI_CLASSE_E_CATEGORIA", Sub(f) f.Combo1.SelectedIndex = 1)
         Riga(Of frmParziali143)("PRI_ALIQUOTE_PARZIALI", Sub(f)
                                                               For Each i In {0, 2, 7}
@@ -66,7 +34,7 @@ Public Class ProgettoPrivatiMisuraTest
 
     ''' <summary>Extensions (+10 %), a class other than 1a (-30 %), expenses 30 %.</summary>
     Private Shared Function Misura() As clsParcella
-        Dim p = Nuova("OPE_MISURA", "MIS")
+        Dim p = Metà("OPE_MISURA", "MIS")
         Riga(Of frmTipoMisura)("MIS_TIPO_OPERE", Sub(f)
                                                      f._Option1_2.Checked = True
                                                      f.Check1.Checked = True

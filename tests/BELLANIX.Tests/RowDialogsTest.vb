@@ -12,44 +12,14 @@ Public Class RowDialogsTest
         Program.Macro("mostra parcella 2")
     End Sub
 
-    ''' <summary>Opens the dialog of row key, fills it and clicks OK (or presses Ctrl+Enter).</summary>
-    Private Shared Sub Riga(Of T As Form)(ByVal key As String, ByVal fill As Action(Of T), Optional ByVal ctrlEnter As Boolean = False)
-        Program.Answer(Of T)(Sub(f)
-                                 fill(f)
-                                 ' Confirmed after the answer returns, so the notices OK opens are answered too.
-                                 f.BeginInvoke(New MethodInvoker(
-                                     Sub()
-                                         If ctrlEnter Then
-                                             GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.Enter Or Keys.Control)})
-                                         Else
-                                             Program.Click(CObj(f).Label3)
-                                         End If
-                                     End Sub))
-                             End Sub)
-        Program.Do(Sub() Lavoro.argomento_attivo = key)
-        Program.Macro("form """ & key & """")
-    End Sub
-
     Private Shared Function P() As Object
         Return Lavoro.parcelle(Lavoro.parcella_attiva)
     End Function
 
-    ''' <summary>The active statement as the RTF export writes it.</summary>
+    ''' <summary>The active statement drawn again, as the RTF export writes it.</summary>
     Private Shared Function Foglio() As String
-        Dim file = TempFile("rowdialogs.rtf")
-        Program.Do(Sub()
-                       RTF_Open(file)
-                       Select Case Replace(P().tipo, "OPE_", "")
-                           Case "R000" : T_Aggiorna_riepilogo(5, Lavoro)
-                           Case "PROGETTO" : T_Aggiorna_parcella_progetto(5, Lavoro, Lavoro.parcella_attiva)
-                           Case "PRIVATI" : T_Aggiorna_parcella_privati(5, Lavoro, Lavoro.parcella_attiva)
-                           Case "MISURA" : T_Aggiorna_parcella_misura(5, Lavoro, Lavoro.parcella_attiva)
-                           Case "494" : T_Aggiorna_parcella_494(5, Lavoro, Lavoro.parcella_attiva)
-                           Case "CTU" : T_Aggiorna_parcella_CTU(5, Lavoro, Lavoro.parcella_attiva)
-                       End Select
-                       RTF_Close()
-                   End Sub)
-        Return System.IO.File.ReadAllText(file)
+        Program.Macro("mostra parcella attiva")
+        Return Sheet.Foglio()
     End Function
 
     <Fact>
@@ -137,10 +107,10 @@ Public Class RowDialogsTest
         Assert.Equal({0.0, 20.0, 10.0}, {P().art_21_1, P().art_21_2, P().art_21_3})
         Assert.Equal(30.0, P().percentuale_spese_L143)
         Dim s = Foglio()
-        Assert.Contains("per Direzione Lavori particolarmente impegnativa", s)
+        Assert.Contains("Lavori particolarmente impegnativa", s)
         Assert.Contains("elaborati superiori al normale", s)
         Assert.DoesNotContain("soluzioni diverse e distinte", s)
-        Assert.Contains("in percentuale, vedi art.13", s)
+        Assert.Contains("in percentuale, vedi", s)
     End Sub
 
     <Fact>

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The main window's list and sheet as the user works them: its own event handlers, called with
-''' the events a click, a drag or the wheel gives, and the sheet as it is painted.
+''' the events a click, a drag or the wheel gives, and the sheet as it is painted; the row dialogs
+''' the list opens, and the job of 200,000 the fee tests start from.
 ''' </summary>
 Public Module Sheet
     Private Const Private_ As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
@@ -52,6 +53,54 @@ Public Module Sheet
                        End Using
                    End Sub)
         Return found
+    End Function
+
+    ''' <summary>Opens the dialog of a row, as a double-click on it in the list does.</summary>
+    Public Sub Apri(ByVal chiave As String)
+        Program.Do(Sub()
+                       Lavoro.argomento_attivo = chiave
+                       Esegui_macro("form """ & chiave & """")
+                   End Sub)
+    End Sub
+
+    ''' <summary>Opens the dialog of a row, fills it and clicks OK (or presses Ctrl+Enter).</summary>
+    Public Sub Riga(Of T As Form)(ByVal chiave As String, ByVal fill As Action(Of T), Optional ByVal ctrlEnter As Boolean = False)
+        Program.Answer(Of T)(Sub(f)
+                                 fill(f)
+                                 ' Confirmed after the answer returns, so the notices OK opens are answered too.
+                                 f.BeginInvoke(New MethodInvoker(
+                                     Sub()
+                                         If ctrlEnter Then
+                                             GetType(Control).GetMethod("OnKeyDown", Private_).Invoke(f, {New KeyEventArgs(Keys.Enter Or Keys.Control)})
+                                         Else
+                                             Program.Click(CObj(f).Label3)
+                                         End If
+                                     End Sub))
+                             End Sub)
+        Apri(chiave)
+    End Sub
+
+    ''' <summary>A new job whose works total 200,000, with its general data row on the summary.</summary>
+    Public Sub Lavoro200000()
+        Program.Macro("cancella tutto auto")
+        Program.Do(Sub()
+                       Lavoro.eImporto_delle_opere = 200000
+                       Lavoro.parcelle(1).argomenti("OPE_OGGETTO").inserito = True
+                   End Sub)
+    End Sub
+
+    ''' <summary>A new statement of the kind (rows prefisso_...), shown, taking 50 % of the job total
+    ''' in frmImporto (in demo mode a typed amount is replaced by a random one, the share is not).</summary>
+    Public Function Metà(ByVal kind As String, ByVal prefisso As String) As clsParcella
+        Program.Macro("crea parcella " & kind)
+        Program.Macro("mostra parcella attiva")
+        Riga(Of frmImporto)(prefisso & "_IMPORTO_DELLE_OPERE", Sub(f)
+                                                                  f.text2.BackColor = Color.White
+                                                                  f.text2.Text = "50"
+                                                              End Sub)
+        Dim p As clsParcella = Nothing
+        Program.Do(Sub() p = Lavoro.parcelle(Lavoro.parcella_attiva))
+        Return p
     End Function
 
     ''' <summary>The text of the sheet on screen, as its RTF export writes it.</summary>

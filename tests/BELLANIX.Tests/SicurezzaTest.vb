@@ -4,55 +4,19 @@
 ''' </summary>
 Public Class SicurezzaTest
 
-    ''' <summary>Opens the dialog of a row, as a double-click on it in the list does.</summary>
-    Private Shared Sub Apri(ByVal chiave As String)
-        Program.Do(Sub()
-                       Lavoro.argomento_attivo = chiave
-                       Esegui_macro("form """ & chiave & """")
-                   End Sub)
-    End Sub
-
     <Fact>
     Public Sub TheFeeFollowsTablesAAndB2AndIsReadBack()
         Dim file = TempFile("494.tp6")
-        Program.Macro("cancella tutto auto")
-        Program.Do(Sub()
-                       Lavoro.eImporto_delle_opere = 200000
-                       Lavoro.parcelle(1).argomenti("OPE_OGGETTO").inserito = True
-                   End Sub)
-        Program.Macro("crea parcella OPE_494")
-        Program.Macro("mostra parcella 2")
-        ' Demo mode replaces a typed amount by a random one: the share of the job total is kept.
-        Program.Answer(Of frmImporto)(Sub(f)
-                                          f.text2.BackColor = Color.White
-                                          f.text2.Text = "50"
-                                          Program.Click(f.Label3)
-                                      End Sub)
-        Apri("SIC_IMPORTO_DELLE_OPERE")
-        Program.Answer(Of frmClasse)(Sub(f)
-                                         f.Combo1.SelectedIndex = 1 ' I/a
-                                         Program.Click(f.Label3)
-                                     End Sub)
-        Apri("SIC_CLASSE_E_CATEGORIA")
-        Program.Answer(Of frmFasi494)(Sub(f)
-                                          f.Check1(3).Checked = True ' design coordinator
-                                          f.Check1(4).Checked = True ' execution coordinator
-                                          Program.Click(f.Label3)
-                                      End Sub)
-        Apri("SIC_FASI")
-        Program.Answer(Of frmIntegr494)(Sub(f)
-                                            f.Check1(0).Checked = True ' listed building
-                                            Program.Click(f.Label3)
+        Lavoro200000()
+        Dim p = Metà("OPE_494", "SIC")
+        Riga(Of frmClasse)("SIC_CLASSE_E_CATEGORIA", Sub(f) f.Combo1.SelectedIndex = 1) ' I/a
+        Riga(Of frmFasi494)("SIC_FASI", Sub(f)
+                                            f.Check1(3).Checked = True ' design coordinator
+                                            f.Check1(4).Checked = True ' execution coordinator
                                         End Sub)
-        Apri("SIC_INCREMENTI")
-        Program.Answer(Of frmMagg494)(Sub(f)
-                                          f.Check1(3).Checked = True ' risk of burial or falls
-                                          Program.Click(f.Label3)
-                                      End Sub)
-        Apri("SIC_MAGGIORAZIONI")
+        Riga(Of frmIntegr494)("SIC_INCREMENTI", Sub(f) f.Check1(0).Checked = True) ' listed building
+        Riga(Of frmMagg494)("SIC_MAGGIORAZIONI", Sub(f) f.Check1(3).Checked = True) ' risk of burial or falls
         Program.Macro("inserisci argomento SIC_SPESE_DM2001")
-        Dim p As clsParcella = Nothing
-        Program.Do(Sub() p = Lavoro.parcelle(2))
         ' V = 100,000 EUR = 193,627,000 lire; tab.A, class I/a: 193,627,000^-0.362475797 x
         ' 10^3.796119632 + 2.3301 = 8.5287 %, so the whole fee is 8,528.70. Tab.B2: design
         ' coordinator 0.15 x (1 + 15 %) x (1 + 5 %) = 1,544.76, execution coordinator 0.25 x 1.15 x
@@ -67,13 +31,9 @@ Public Class SicurezzaTest
         ' Documented expenses instead: 4,119.36 + 500 = 4,619.36; + 4 % 184.77 = 4,804.13;
         ' + VAT 22 % 1,056.91 = 5,861.04; - 20 % of 4,804.13 = 960.83: 4,900.21.
         Program.Macro("togli argomento SIC_SPESE_DM2001")
-        Program.Answer(Of frmSpeDoc)(Sub(f)
-                                         f.Text1.Text = "500"
-                                         Program.Click(f.Label3)
-                                     End Sub)
-        Apri("SIC_SPESE_DOC")
-        For Each riga In {"SIC_4", "SIC_IVA", "SIC_RITENUTA"}
-            Program.Macro("inserisci argomento " & riga)
+        Riga(Of frmSpeDoc)("SIC_SPESE_DOC", Sub(f) f.Text1.Text = "500")
+        For Each k In {"SIC_4", "SIC_IVA", "SIC_RITENUTA"}
+            Program.Macro("inserisci argomento " & k)
         Next
         Assert.Equal(4619.36D, p.eimponibile)
         Assert.Equal(4900.21D, p.etotale)
