@@ -23,19 +23,14 @@ Public Class RowDialogsTest
     End Function
 
     <Fact>
-    Public Sub GeneralDataHeadEverySheetAndSetTheLinkedAmounts()
+    Public Sub GeneralDataSetTheJobTotalAndTheLinkedAmounts()
         Nuova("OPE_PUBBLICO")
         Program.Do(Sub() P().Percentuale_Importo_Linkato = 50)
         Program.Macro("inserisci argomento ""PRO_IMPORTO_DELLE_OPERE"" auto")
         Program.Macro("mostra riepilogo")
         Program.Messages.Clear()
         Riga(Of frmSessioneV5)("OPE_OGGETTO", Sub(f)
-                                                   f.txtCli_denominazione.Text = "Comune di Roccabella"
                                                    f.txtPro_albo.Text = "Ingegneri di Roma"
-                                                   f.txtOpe_denominazione.Text = "Scuola elementare"
-                                                   f.txtOpe_indirizzo.Text = "Via Roma 10"
-                                                   f.txtOpe_citta.Text = "Roccabella"
-                                                   f.txtOpe_provincia.Text = "RM"
                                                    f.Text1.Text = "1000000"
                                                End Sub)
         Assert.Equal("Ingegneri di Roma", Lavoro.Professionista.albo)
@@ -44,9 +39,6 @@ Public Class RowDialogsTest
         Assert.Contains(Program.Messages, Function(m) m.Contains("DEMO"))
         Assert.InRange(Lavoro.eImporto_delle_opere, 0.01D, 2500000D)
         Assert.Equal(Euro(Lavoro.eImporto_delle_opere / 2), Lavoro.parcelle(2).eImporto_delle_opere)
-        Dim s = Foglio()
-        Assert.Contains("Comune di Roccabella", s)
-        Assert.Contains("Via Roma 10, Roccabella (RM)", s)
     End Sub
 
     <Fact>

@@ -27,6 +27,9 @@ Public Class SummaryTest
         Program.Answer(Of frmSessioneV5)(Sub(f)
                                              f.txtCli_denominazione.Text = "Comune di Prova"
                                              f.txtOpe_denominazione.Text = "Ponte sul Po"
+                                             f.txtOpe_indirizzo.Text = "Via Roma 10"
+                                             f.txtOpe_citta.Text = "Roccabella"
+                                             f.txtOpe_provincia.Text = "RM"
                                              Program.Click(f.Label3)
                                          End Sub)
         ' The second click of a double-click, the first one just before.
@@ -36,7 +39,9 @@ Public Class SummaryTest
                    End Sub)
         Assert.Contains("Comune di Prova", Foglio())
         Program.Macro("mostra parcella 2")
-        Assert.Contains("Ponte sul Po", Foglio())
+        Dim s = Foglio()
+        Assert.Contains("Ponte sul Po", s)
+        Assert.Contains("Via Roma 10, Roccabella (RM)", s)
 
         Program.Macro("mostra riepilogo")
         Program.Answer(Of frmSessioneV5)(Sub(f)
