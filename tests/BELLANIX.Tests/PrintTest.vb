@@ -1,5 +1,5 @@
 Public Class PrintTest
-    ''' <summary>Stampa/Esporta shows every statement in frmPrint, which exports them to PDF and RTF.</summary>
+    ''' <summary>Stampa/Esporta shows every statement in frmPrint, whose PDF and Word buttons export them to the file named.</summary>
     <Fact>
     Public Sub PrintingShowsTheStatementsAndExportsThem()
         Dim pdf = TempFile("stampa.pdf"), rtf = TempFile("stampa.rtf")
@@ -9,12 +9,11 @@ Public Class PrintTest
         Program.Macro("crea parcella OPE_GARA") ' empty: left out, and removed
         Program.Answer(Of frmPrint)(
             Sub(f)
-                For Each export As Action In {Sub() ExportAll2Pdf(f.foglio, pdf), Sub() ExportAll2Word(f.foglio, rtf)}
-                    Try
-                        export()
-                    Catch ex As ComponentModel.Win32Exception ' no viewer to open the file with
-                    End Try
-                Next
+                ' Each button asks for the file, writes it and tries to open it (no viewer here).
+                Program.AnswerFile(f.sfd1, pdf)
+                f.tsbPdf.PerformClick()
+                Program.AnswerFile(f.sfd1, rtf)
+                f.tsbWord.PerformClick()
                 f.tsbChiudi.PerformClick()
             End Sub)
         Program.Do(Sub()

@@ -80,6 +80,18 @@ Public Module Program
         End SyncLock
     End Sub
 
+    ''' <summary>The next time this file dialog opens, the user types name and confirms (Mono's own dialog).</summary>
+    Public Sub AnswerFile(ByVal dialog As FileDialog, ByVal name As String)
+        Dim campo = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+        SyncLock answers
+            answers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(CommonDialog).GetField("form", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog).GetType(),
+                                                                 Sub(f)
+                                                                     CType(campo("fileNameComboBox"), ComboBox).Text = name
+                                                                     CType(campo("openSaveButton"), Button).PerformClick()
+                                                                 End Sub))
+        End SyncLock
+    End Sub
+
     ''' <summary>Clicks a control as the user does (its Click event).</summary>
     Public Sub Click(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
