@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Threading
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -19,9 +16,21 @@ Public Module Program
     ''' <summary>The program's main window (default instances belong to the UI thread, so it is kept here).</summary>
     Public Main As frmTarifa
 
+    ''' <summary>This run's own folder for the files the tests write, apart from any other run's.</summary>
+    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "bellanix-tests-" & Process.GetCurrentProcess().Id)).FullName
+
+    ''' <summary>The path of a file named name in this run's folder.</summary>
+    Public Function TempFile(ByVal name As String) As String
+        Return Path.Combine(folder, name)
+    End Function
+
     ''' <summary>Starts the program if it is not running yet.</summary>
     Public Sub Start()
         If uiThread IsNot Nothing Then Exit Sub
+        ' The run's folder goes when the tests end (their domain unloads, or the process exits).
+        Dim clean As EventHandler = Sub() If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        AddHandler AppDomain.CurrentDomain.DomainUnload, clean
+        AddHandler AppDomain.CurrentDomain.ProcessExit, clean
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
         Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
         uiThread = New Thread(
@@ -68,6 +77,18 @@ Public Module Program
     Public Sub Answer(Of T As Form)(ByVal action As Action(Of T))
         SyncLock answers
             answers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(DirectCast(f, T))))
+        End SyncLock
+    End Sub
+
+    ''' <summary>The next time this file dialog opens, the user types name and confirms (Mono's own dialog).</summary>
+    Public Sub AnswerFile(ByVal dialog As FileDialog, ByVal name As String)
+        Dim campo = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+        SyncLock answers
+            answers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(CommonDialog).GetField("form", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog).GetType(),
+                                                                 Sub(f)
+                                                                     CType(campo("fileNameComboBox"), ComboBox).Text = name
+                                                                     CType(campo("openSaveButton"), Button).PerformClick()
+                                                                 End Sub))
         End SyncLock
     End Sub
 

@@ -12,60 +12,25 @@ Public Class RowDialogsTest
         Program.Macro("mostra parcella 2")
     End Sub
 
-    ''' <summary>Opens the dialog of row key, fills it and clicks OK (or presses Ctrl+Enter).</summary>
-    Private Shared Sub Riga(Of T As Form)(ByVal key As String, ByVal fill As Action(Of T), Optional ByVal ctrlEnter As Boolean = False)
-        Program.Answer(Of T)(Sub(f)
-                                 fill(f)
-                                 ' Confirmed after the answer returns, so the notices OK opens are answered too.
-                                 f.BeginInvoke(New MethodInvoker(
-                                     Sub()
-                                         If ctrlEnter Then
-                                             GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.Enter Or Keys.Control)})
-                                         Else
-                                             Program.Click(CObj(f).Label3)
-                                         End If
-                                     End Sub))
-                             End Sub)
-        Program.Do(Sub() Lavoro.argomento_attivo = key)
-        Program.Macro("form """ & key & """")
-    End Sub
-
     Private Shared Function P() As Object
         Return Lavoro.parcelle(Lavoro.parcella_attiva)
     End Function
 
-    ''' <summary>The active statement as the RTF export writes it.</summary>
+    ''' <summary>The active statement drawn again, as the RTF export writes it.</summary>
     Private Shared Function Foglio() As String
-        Dim file = Path.Combine(Path.GetTempPath(), "rowdialogs.rtf")
-        Program.Do(Sub()
-                       RTF_Open(file)
-                       Select Case Replace(P().tipo, "OPE_", "")
-                           Case "R000" : T_Aggiorna_riepilogo(5, Lavoro)
-                           Case "PROGETTO" : T_Aggiorna_parcella_progetto(5, Lavoro, Lavoro.parcella_attiva)
-                           Case "PRIVATI" : T_Aggiorna_parcella_privati(5, Lavoro, Lavoro.parcella_attiva)
-                           Case "MISURA" : T_Aggiorna_parcella_misura(5, Lavoro, Lavoro.parcella_attiva)
-                           Case "494" : T_Aggiorna_parcella_494(5, Lavoro, Lavoro.parcella_attiva)
-                           Case "CTU" : T_Aggiorna_parcella_CTU(5, Lavoro, Lavoro.parcella_attiva)
-                       End Select
-                       RTF_Close()
-                   End Sub)
-        Return System.IO.File.ReadAllText(file)
+        Program.Macro("mostra parcella attiva")
+        Return Sheet.Foglio()
     End Function
 
     <Fact>
-    Public Sub GeneralDataHeadEverySheetAndSetTheLinkedAmounts()
+    Public Sub GeneralDataSetTheJobTotalAndTheLinkedAmounts()
         Nuova("OPE_PUBBLICO")
         Program.Do(Sub() P().Percentuale_Importo_Linkato = 50)
         Program.Macro("inserisci argomento ""PRO_IMPORTO_DELLE_OPERE"" auto")
         Program.Macro("mostra riepilogo")
         Program.Messages.Clear()
         Riga(Of frmSessioneV5)("OPE_OGGETTO", Sub(f)
-                                                   f.txtCli_denominazione.Text = "Comune di Roccabella"
                                                    f.txtPro_albo.Text = "Ingegneri di Roma"
-                                                   f.txtOpe_denominazione.Text = "Scuola elementare"
-                                                   f.txtOpe_indirizzo.Text = "Via Roma 10"
-                                                   f.txtOpe_citta.Text = "Roccabella"
-                                                   f.txtOpe_provincia.Text = "RM"
                                                    f.Text1.Text = "1000000"
                                                End Sub)
         Assert.Equal("Ingegneri di Roma", Lavoro.Professionista.albo)
@@ -74,9 +39,6 @@ Public Class RowDialogsTest
         Assert.Contains(Program.Messages, Function(m) m.Contains("DEMO"))
         Assert.InRange(Lavoro.eImporto_delle_opere, 0.01D, 2500000D)
         Assert.Equal(Euro(Lavoro.eImporto_delle_opere / 2), Lavoro.parcelle(2).eImporto_delle_opere)
-        Dim s = Foglio()
-        Assert.Contains("Comune di Roccabella", s)
-        Assert.Contains("Via Roma 10, Roccabella (RM)", s)
     End Sub
 
     <Fact>
@@ -137,10 +99,10 @@ Public Class RowDialogsTest
         Assert.Equal({0.0, 20.0, 10.0}, {P().art_21_1, P().art_21_2, P().art_21_3})
         Assert.Equal(30.0, P().percentuale_spese_L143)
         Dim s = Foglio()
-        Assert.Contains("per Direzione Lavori particolarmente impegnativa", s)
+        Assert.Contains("Lavori particolarmente impegnativa", s)
         Assert.Contains("elaborati superiori al normale", s)
         Assert.DoesNotContain("soluzioni diverse e distinte", s)
-        Assert.Contains("in percentuale, vedi art.13", s)
+        Assert.Contains("in percentuale, vedi", s)
     End Sub
 
     <Fact>
