@@ -103,11 +103,12 @@ Module modC1
     End Sub
 
     ''' <summary>
-    ''' Draws a yellow 4mm marker at a fixed 16mm from the left, so x1 has no effect. Always draws
-    ''' on frmTarifa.foglio.
+    ''' Draws a yellow 4mm marker at a fixed 16mm from the left, so x1 has no effect. Only the sheet
+    ''' on screen, frmTarifa.foglio, has markers.
     ''' </summary>
     Public Sub DrawHandle(ByVal dove As Integer, ByVal x1 As Integer, ByVal y1 As Integer, ByVal l As clsLavoro, ByVal cosa As String)
 
+        If dove = POSPRINT Then Exit Sub
         If dove = POSWORD Then Exit Sub
         If dove = POSCORRI Then Exit Sub
         If dove = POSPONTE Then Exit Sub
@@ -126,6 +127,7 @@ Module modC1
     ''' parcella num_parcella.
     ''' </summary>
     Public Sub DrawHandleGreen(ByVal dove As Integer, ByVal x1 As Integer, ByVal y1 As Integer, ByVal l As clsLavoro, ByVal num_parcella As Integer, ByVal cosa As String)
+        If dove = POSPRINT Then Exit Sub
         If dove = POSWORD Then Exit Sub
         If dove = POSCORRI Then Exit Sub
         If dove = POSPONTE Then Exit Sub

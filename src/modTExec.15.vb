@@ -220,6 +220,9 @@ Partial Module modTExec
                     frmPrint.ShowDialog()
 
                     Lavoro.parcella_attiva = index
+                    ' Drawing a statement may show its rows in the list (Verifica_parametri): show the
+                    ' restored statement's again.
+                    Esegui_macro(".mostra lista")
 
                 Else
 

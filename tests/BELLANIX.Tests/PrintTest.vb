@@ -7,6 +7,10 @@ Public Class PrintTest
         Program.Macro("crea parcella OPE_MISURA")
         Program.Macro("inserisci argomento MIS_IMPORTO_DELLE_OPERE auto")
         Program.Macro("crea parcella OPE_GARA") ' empty: left out, and removed
+        Program.Macro("mostra parcella 2")
+        Dim maniglia = Function() Lavoro.parcelle(2).argomenti("MIS_IMPORTO_DELLE_OPERE").minP & "/" & Lavoro.parcelle(2).argomenti("MIS_IMPORTO_DELLE_OPERE").minY
+        Dim sulFoglio As String = Nothing
+        Program.Do(Sub() sulFoglio = maniglia())
         Program.Answer(Of frmPrint)(
             Sub(f)
                 ' Each button asks for the file, writes it and tries to open it (no viewer here).
@@ -19,6 +23,7 @@ Public Class PrintTest
         Program.Do(Sub()
                        Program.Main.StampaTuttoToolStripMenuItem.PerformClick()
                        Assert.InRange(Lavoro.parcella_attiva, 1, Lavoro.parcelle.Count)
+                       Assert.Equal(sulFoglio, maniglia()) ' the yellow handles stay where the sheet on screen has them
                    End Sub)
         Assert.StartsWith("%PDF", File.ReadAllText(pdf))
         Dim text = File.ReadAllText(rtf)
