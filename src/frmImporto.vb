@@ -12,7 +12,6 @@ Imports Word = Microsoft.Office.Interop.Word
 #Region "frmImporto"
 Friend Class frmImporto
 	Inherits System.Windows.Forms.Form
-    Private Declare Function GetTickCount Lib "kernel32" () As Long
 
 	Private c110 As Byte
 	Private txtPercentuale As String
