@@ -131,10 +131,12 @@ Partial Module modTExec
             frmSiNo.ShowDialog()
             If Risposta = True Then
                 ' Errors are ignored so that missing autosave files do not block the exit. End
-                ' then terminates the process at once.
+                ' then terminates the process at once; Resume Next would skip it after a failed
+                ' Kill, so error handling is switched off first.
                 On Error Resume Next
                 Kill("autosave.tp6")
                 Kill("autosave.tp6.bak")
+                On Error GoTo 0
                 End
             End If
 
@@ -143,6 +145,7 @@ Partial Module modTExec
             On Error Resume Next
             Kill("autosave.tp6")
             Kill("autosave.tp6.bak")
+            On Error GoTo 0
             End
 
         End If

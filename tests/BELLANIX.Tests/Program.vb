@@ -118,3 +118,24 @@ Public Module Program
         Next
     End Sub
 End Module
+
+''' <summary>
+''' This assembly run as a program, in a process of its own, for the job that ends the process: it
+''' modifies the job, then Lavoro > Fine answered yes, which ends the process with 0. It ends with 3
+''' only if the program went on instead.
+''' </summary>
+Public Module ChildProcess
+    Public Function Main() As Integer
+        GiudizialiTest.Crea()
+        StatementsTest.Rispondi(True)
+        Program.Do(Sub() Program.Main.FineToolStripMenuItem.PerformClick())
+        Return 3
+    End Function
+
+    ''' <summary>Runs Main in a new process with the same runtime; gives its exit code.</summary>
+    Public Function Run() As Integer
+        Dim p = Process.Start(New ProcessStartInfo(Process.GetCurrentProcess().MainModule.FileName, """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BELLANIX.Tests.exe") & """") With {.UseShellExecute = False})
+        If Not p.WaitForExit(120000) Then p.Kill() : Return -1
+        Return p.ExitCode
+    End Function
+End Module

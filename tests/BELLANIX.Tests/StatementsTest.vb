@@ -98,4 +98,10 @@ Public Class StatementsTest
                        Assert.Equal(2, Lavoro.parcelle.Count)
                    End Sub)
     End Sub
+
+    ''' <summary>Lavoro > Fine answered yes ends the program (run apart, since it ends the process).</summary>
+    <Fact>
+    Public Sub ExitEndsWhenConfirmed()
+        Assert.Equal(0, ChildProcess.Run())
+    End Sub
 End Class
