@@ -79,6 +79,8 @@ Partial Module modXML
         ' If loading failed, the empty document is still passed on.
         Call DisplayXmlNode(doc, Lavoro, True)
         sto_leggendo_in_XML = False
+        ' Each statement read was drawn by a command whose autosave caught the job half read.
+        sessione_autosalvata = False
 
         Call Esegui_macro("mostra riepilogo")
         ' The autosave file is never recorded as the current file, matching the menu rule above.

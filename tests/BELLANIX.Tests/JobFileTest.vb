@@ -79,6 +79,10 @@ Public Class JobFileTest
         StatementsTest.Rispondi(True)
         Program.Do(Sub() Program.Main.ToolStripMenuItem8.PerformClick())
         Program.Do(Sub() Assert.Equal(3, Lavoro.parcelle.Count))
+        ' Added once more: the autosave holds the whole job, not the job as it stood half read.
+        StatementsTest.Rispondi(True)
+        Program.Do(Sub() Program.Main.ToolStripMenuItem8.PerformClick())
+        Assert.Equal(3, Conta("autosave.tp6"))
         ' Saved first? Yes, but the dialog is cancelled: nothing written. Not added, given up: replaced.
         Dim altro = TempFile("Altro lavoro.tp6")
         File.Delete(TempFile("altro"))
