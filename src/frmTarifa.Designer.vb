@@ -514,7 +514,6 @@ Partial Class frmTarifa
         Me.c1p.AllowDrop = True
         Me.c1p.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.c1p.BackColor = System.Drawing.Color.Transparent
-        Me.c1p.ContextMenuStrip = Me.ContextMenuStrip1
         Me.c1p.Document = Me.foglio
         Me.c1p.HandleKeyboard = False
         Me.c1p.HideMargins = CType(0, C1.Win.C1Preview.HideMarginsFlags)

@@ -157,6 +157,12 @@ Public Class SheetTest
                                       End Sub)
         Program.Do(Sub() Premi(quadri(0), MouseButtons.Right))
         Assert.StartsWith("riga 1" & vbCrLf, aperto)
+        ' Releasing the button opens no empty menu (under Mono it would take Esc and Ctrl+arrows).
+        Program.Do(Sub()
+                       Dim up = Message.Create(Program.Main.c1p.Handle, &H205, IntPtr.Zero, New IntPtr(quadri(0).Y << 16 Or quadri(0).X))
+                       GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Program.Main.c1p, {up})
+                       Assert.False(Program.Main.ContextMenuStrip1.Visible)
+                   End Sub)
         ' The handle of 4 % dragged onto the list: the row leaves the sheet, its handle goes.
         Program.Do(Sub()
                        Handler("c1p_MouseMove", Program.Main.c1p, Mouse(quadri(1)))
