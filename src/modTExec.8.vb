@@ -2,7 +2,8 @@ Partial Module modTExec
 
     ''' <summary>
     ''' Prints the fee summary. dove picks the target: 2 prints to frmPrint.foglio, any other value
-    ''' to the preview document on frmTarifa. All figures are read from Lavoro; l is only reset.
+    ''' to the preview document on frmTarifa. All figures are read from Lavoro; l is left as it is
+    ''' (its eImponibile, the summary's total, is what the engagement letter states).
     ''' </summary>
     Public Sub T_Mostra_riepilogo_CNI(dove As Integer, l As clsLavoro)
 
@@ -22,7 +23,6 @@ Partial Module modTExec
         fm.Style.Font = (New Font("Trebuchet MS", 6))
 
         Dim font_c As New Font(fm.Style.Font, FontStyle.Bold)
-        l.eImponibile = 0
 
         'intestazione
         Dim TT0 As New C1.C1Preview.RenderTable(fm)

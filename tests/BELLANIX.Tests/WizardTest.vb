@@ -70,13 +70,14 @@ Public Class WizardTest
 
     <Fact>
     Public Sub TheLetterIsFilledWithTheJobData()
-        Program.Macro("cancella tutto auto")
+        GiudizialiTest.Crea() ' a fee of 5,000 on a job of 200,000
         Program.Do(Sub()
                        Lavoro.Cliente.denominazione = "Mario Rossi"
                        Lavoro.Professionista.denominazione = "Ing. Anna Bianchi"
                        Lavoro.città = "Pavia"
-                       Lavoro.eImporto_delle_opere = 250000
                    End Sub)
+        Program.Macro("mostra riepilogo")
+        Program.Macro("mostra riepilogo CNI") ' looked at first, it leaves the job's fee as it is
         Dim lettera = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Disciplinare compilato.txt")
         File.Delete(lettera)
         Program.Answer(Of frmDisciplinare2)(Sub(f) Program.Click(f.Label3))
@@ -85,7 +86,8 @@ Public Class WizardTest
         Assert.Contains("Mario Rossi, in qualità", testo)
         Assert.Contains("Ing. Anna Bianchi, iscritto", testo)
         Assert.Contains("Comune di Pavia", testo)
-        Assert.Contains("euro 250.000;", testo)
+        Assert.Contains("euro 200.000;", testo)
+        Assert.Contains("euro 5.000 (cinquemila/00)", testo)
         Assert.DoesNotContain("[inserire", testo)
         Program.Do(Sub() Application.OpenForms.Cast(Of Form).Last(Function(f) f.Text = lettera).Close())
     End Sub
