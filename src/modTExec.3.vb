@@ -114,7 +114,9 @@ Partial Module modTExec
                frmMagg494.ShowDialog()
                Exit Sub
             Case "GIU_IVA", "GAR_IVA"
-               Esegui_macro("ins iva")
+               ' Deferred: "ins iva" swaps the list for the summary's, and Mono's list, still handling
+               ' the click that opened this row, would then focus a row the new list lacks and fail.
+               frmTarifa.BeginInvoke(Sub() Esegui_macro("ins iva"))
                Exit Sub
             Case "GIU_INARCASSA", "GAR_INARCASSA"
                Esegui_macro("ins inarcassa")
