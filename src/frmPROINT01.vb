@@ -236,31 +236,31 @@ Friend Class frmPROINT01
             ' Each child index must match the order in which tw1 is filled. A flag is read only
             ' when its phase in ww.fasi is on; otherwise it keeps its earlier value.
             If ww.fasi(1) Then
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(0).Checked = True Then .Inte_M = 1 : Else : .inte_M = 0 '     MG
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(1).Checked = True Then .Inte_N = 1 : Else : .inte_N = 0 '     Liv I NO
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(2).Checked = True Then .Inte_O1 = 1 : Else : .inte_O1 = 0 '   Liv II
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(3).Checked = True Then .Inte_O2 = 1 : Else : .inte_O2 = 0 '   Liv III
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(4).Checked = True Then .Inte_O3 = 1 : Else : .inte_O3 = 0 '    Liv IV
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(5).Checked = True Then .Inte_O4 = 1 : Else : .inte_O4 = 0 '   Liv V
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(6).Checked = True Then .Inte_O5 = 1 : Else : .inte_O5 = 0 '   Liv VI
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(0).Checked = True Then .Inte_M = 1 Else .inte_M = 0 '     MG
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(1).Checked = True Then .Inte_N = 1 Else .inte_N = 0 '     Liv I NO
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(2).Checked = True Then .Inte_O1 = 1 Else .inte_O1 = 0 '   Liv II
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(3).Checked = True Then .Inte_O2 = 1 Else .inte_O2 = 0 '   Liv III
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(4).Checked = True Then .Inte_O3 = 1 Else .inte_O3 = 0 '    Liv IV
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(5).Checked = True Then .Inte_O4 = 1 Else .inte_O4 = 0 '   Liv V
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(6).Checked = True Then .Inte_O5 = 1 Else .inte_O5 = 0 '   Liv VI
             End If
             If ww.fasi(2) Then
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(0).Checked = True Then .Inte_P = 1 : Else : .inte_P = 0 '  rel
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(1).Checked = True Then .Inte_Q = 1 : Else : .inte_Q = 0 '  CSA
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(2).Checked = True Then .Inte_R1 = 1 : Else : .inte_R1 = 0 ' 	PFTE e DEF_ESE
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(3).Checked = True Then .Inte_R2 = 1 : Else : .inte_R2 = 0 ' COORD Sicu
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(4).Checked = True Then .Inte_R3 = 1 : Else : .inte_R3 = 0 ' PSC
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(5).Checked = True Then .Inte_R4 = 1 : Else : .inte_R4 = 0 ' POS
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(0).Checked = True Then .Inte_P = 1 Else .inte_P = 0 '  rel
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(1).Checked = True Then .Inte_Q = 1 Else .inte_Q = 0 '  CSA
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(2).Checked = True Then .Inte_R1 = 1 Else .inte_R1 = 0 ' 	PFTE e DEF_ESE
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(3).Checked = True Then .Inte_R2 = 1 Else .inte_R2 = 0 ' COORD Sicu
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(4).Checked = True Then .Inte_R3 = 1 Else .inte_R3 = 0 ' PSC
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(5).Checked = True Then .Inte_R4 = 1 Else .inte_R4 = 0 ' POS
             End If
             If ww.fasi(3) Then
-                If tw1.Nodes.Item("KPREINT30").Nodes.Item(0).Checked = True Then .Inte_S = 1 : Else : .inte_S = 0 '   DL
+                If tw1.Nodes.Item("KPREINT30").Nodes.Item(0).Checked = True Then .Inte_S = 1 Else .inte_S = 0 '   DL
             End If
             If ww.fasi(4) Then
-                If tw1.Nodes.Item("KPREINT40").Nodes.Item(0).Checked = True Then .Inte_L2 = 1 : Else : .inte_L2 = 0 '     col giu
-                If tw1.Nodes.Item("KPREINT40").Nodes.Item(1).Checked = True Then .Inte_L3 = 1 : Else : .inte_L3 = 0 '     analisi
-                If tw1.Nodes.Item("KPREINT40").Nodes.Item(2).Checked = True Then .Inte_L4_1 = 1 : Else : .inte_L4_1 = 0 ' Contabi
-                If tw1.Nodes.Item("KPREINT40").Nodes.Item(3).Checked = True Then .Inte_L4_2 = 1 : Else : .inte_L4_2 = 0 ' stato av
-                If tw1.Nodes.Item("KPREINT40").Nodes.Item(4).Checked = True Then .Inte_L4_5 = 1 : Else : .inte_L4_5 = 0 ' collaudo
+                If tw1.Nodes.Item("KPREINT40").Nodes.Item(0).Checked = True Then .Inte_L2 = 1 Else .inte_L2 = 0 '     col giu
+                If tw1.Nodes.Item("KPREINT40").Nodes.Item(1).Checked = True Then .Inte_L3 = 1 Else .inte_L3 = 0 '     analisi
+                If tw1.Nodes.Item("KPREINT40").Nodes.Item(2).Checked = True Then .Inte_L4_1 = 1 Else .inte_L4_1 = 0 ' Contabi
+                If tw1.Nodes.Item("KPREINT40").Nodes.Item(3).Checked = True Then .Inte_L4_2 = 1 Else .inte_L4_2 = 0 ' stato av
+                If tw1.Nodes.Item("KPREINT40").Nodes.Item(4).Checked = True Then .Inte_L4_5 = 1 Else .inte_L4_5 = 0 ' collaudo
             End If
         End With
 
@@ -391,31 +391,31 @@ Friend Class frmPROINT01
 
         With ww.parcelle(ww.indice)
             If ww.fasi(1) Then
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(0).Checked = True Then .Inte_M = 1 : Else : .inte_M = 0 '     MG
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(1).Checked = True Then .Inte_N = 1 : Else : .inte_N = 0 '     Liv I NO
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(2).Checked = True Then .Inte_O1 = 1 : Else : .inte_O1 = 0 '   Liv II
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(3).Checked = True Then .Inte_O2 = 1 : Else : .inte_O2 = 0 '   Liv III
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(4).Checked = True Then .Inte_O3 = 1 : Else : .inte_O3 = 0 '    Liv IV
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(5).Checked = True Then .Inte_O4 = 1 : Else : .inte_O4 = 0 '   Liv V
-                If tw1.Nodes.Item("KPREINT10").Nodes.Item(6).Checked = True Then .Inte_O5 = 1 : Else : .inte_O5 = 0 '   Liv VI
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(0).Checked = True Then .Inte_M = 1 Else .inte_M = 0 '     MG
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(1).Checked = True Then .Inte_N = 1 Else .inte_N = 0 '     Liv I NO
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(2).Checked = True Then .Inte_O1 = 1 Else .inte_O1 = 0 '   Liv II
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(3).Checked = True Then .Inte_O2 = 1 Else .inte_O2 = 0 '   Liv III
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(4).Checked = True Then .Inte_O3 = 1 Else .inte_O3 = 0 '    Liv IV
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(5).Checked = True Then .Inte_O4 = 1 Else .inte_O4 = 0 '   Liv V
+                If tw1.Nodes.Item("KPREINT10").Nodes.Item(6).Checked = True Then .Inte_O5 = 1 Else .inte_O5 = 0 '   Liv VI
             End If
             If ww.fasi(2) Then
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(0).Checked = True Then .Inte_P = 1 : Else : .inte_P = 0 '  rel
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(1).Checked = True Then .Inte_Q = 1 : Else : .inte_Q = 0 '  CSA
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(2).Checked = True Then .Inte_R1 = 1 : Else : .inte_R1 = 0 ' 	PFTE e DEF_ESE
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(3).Checked = True Then .Inte_R2 = 1 : Else : .inte_R2 = 0 ' COORD Sicu
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(4).Checked = True Then .Inte_R3 = 1 : Else : .inte_R3 = 0 ' PSC
-                If tw1.Nodes.Item("KPREINT20").Nodes.Item(5).Checked = True Then .Inte_R4 = 1 : Else : .inte_R4 = 0 ' POS
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(0).Checked = True Then .Inte_P = 1 Else .inte_P = 0 '  rel
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(1).Checked = True Then .Inte_Q = 1 Else .inte_Q = 0 '  CSA
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(2).Checked = True Then .Inte_R1 = 1 Else .inte_R1 = 0 ' 	PFTE e DEF_ESE
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(3).Checked = True Then .Inte_R2 = 1 Else .inte_R2 = 0 ' COORD Sicu
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(4).Checked = True Then .Inte_R3 = 1 Else .inte_R3 = 0 ' PSC
+                If tw1.Nodes.Item("KPREINT20").Nodes.Item(5).Checked = True Then .Inte_R4 = 1 Else .inte_R4 = 0 ' POS
             End If
             If ww.fasi(3) Then
-                If tw1.Nodes.Item("KPREINT30").Nodes.Item(0).Checked = True Then .Inte_S = 1 : Else : .inte_S = 0 '   DL
+                If tw1.Nodes.Item("KPREINT30").Nodes.Item(0).Checked = True Then .Inte_S = 1 Else .inte_S = 0 '   DL
             End If
             If ww.fasi(4) Then
-                If tw1.Nodes.Item("KPREINT40").Nodes.Item(0).Checked = True Then .Inte_L2 = 1 : Else : .inte_L2 = 0 '     col giu
-                If tw1.Nodes.Item("KPREINT40").Nodes.Item(1).Checked = True Then .Inte_L3 = 1 : Else : .inte_L3 = 0 '     analisi
-                If tw1.Nodes.Item("KPREINT40").Nodes.Item(2).Checked = True Then .Inte_L4_1 = 1 : Else : .inte_L4_1 = 0 ' Contabi
-                If tw1.Nodes.Item("KPREINT40").Nodes.Item(3).Checked = True Then .Inte_L4_2 = 1 : Else : .inte_L4_2 = 0 ' stato av
-                If tw1.Nodes.Item("KPREINT40").Nodes.Item(4).Checked = True Then .Inte_L4_5 = 1 : Else : .inte_L4_5 = 0 ' collaudo
+                If tw1.Nodes.Item("KPREINT40").Nodes.Item(0).Checked = True Then .Inte_L2 = 1 Else .inte_L2 = 0 '     col giu
+                If tw1.Nodes.Item("KPREINT40").Nodes.Item(1).Checked = True Then .Inte_L3 = 1 Else .inte_L3 = 0 '     analisi
+                If tw1.Nodes.Item("KPREINT40").Nodes.Item(2).Checked = True Then .Inte_L4_1 = 1 Else .inte_L4_1 = 0 ' Contabi
+                If tw1.Nodes.Item("KPREINT40").Nodes.Item(3).Checked = True Then .Inte_L4_2 = 1 Else .inte_L4_2 = 0 ' stato av
+                If tw1.Nodes.Item("KPREINT40").Nodes.Item(4).Checked = True Then .Inte_L4_5 = 1 Else .inte_L4_5 = 0 ' collaudo
             End If
         End With
 

@@ -337,8 +337,8 @@ Partial Module modCOMPENSI
             Lavoro.parcelle(Lavoro.parcella_attiva).Classe_categoria = Lavoro.parcelle(2).Classe_categoria
             If Lavoro.parcelle(Lavoro.parcella_attiva).Classe_categoria > 0 And _
                Lavoro.parcelle(Lavoro.parcella_attiva).Classe_categoria <= 26 Then
-                Lavoro.parcelle(Lavoro.parcella_attiva).Descrizione_classe_categoria = ww.parcelle(2).Descrizione_Classe_categoria_principale
-                Lavoro.parcelle(Lavoro.parcella_attiva).Indice_descrizione_classe_categoria = ww.parcelle(2).Indice_descrizione_classe_categoria
+                Lavoro.parcelle(Lavoro.parcella_attiva).Descrizione_classe_categoria = ww.parcelle(1).Descrizione_Classe_categoria_principale
+                Lavoro.parcelle(Lavoro.parcella_attiva).Indice_descrizione_classe_categoria = ww.parcelle(1).Indice_descrizione_classe_categoria
             End If
 
             Call Esegui_macro("inserisci argomento ""SIC_CLASSE_E_CATEGORIA"" auto ")

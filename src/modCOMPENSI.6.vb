@@ -96,7 +96,7 @@ Partial Module modCOMPENSI
                     Lavoro.parcelle(Lavoro.parcella_attiva).Parz_F = 1
                 End If
                 If ww.fasi(4) Then
-                    Lavoro.parcelle(Lavoro.parcella_attiva).Parz_G = 1
+                    Lavoro.parcelle(Lavoro.parcella_attiva).Parz_G2 = 1
                     Lavoro.parcelle(Lavoro.parcella_attiva).Parz_I = 1
                     Lavoro.parcelle(Lavoro.parcella_attiva).Parz_L = 1
                 End If
@@ -179,7 +179,7 @@ Partial Module modCOMPENSI
 
                     End If
                     If ww.fasi(4) Then
-                        Lavoro.parcelle(Lavoro.parcella_attiva).Parz_G = 1
+                        Lavoro.parcelle(Lavoro.parcella_attiva).Parz_G2 = 1
                         Lavoro.parcelle(Lavoro.parcella_attiva).Parz_I = 1
                         Lavoro.parcelle(Lavoro.parcella_attiva).Parz_L = 1
                     End If
@@ -212,8 +212,8 @@ Partial Module modCOMPENSI
                 ' had.
                 Lavoro.parcelle(Lavoro.parcella_attiva).Classe_categoria = Lavoro.parcelle(2).Classe_categoria
                 If Lavoro.parcelle(Lavoro.parcella_attiva).Classe_categoria > 0 And Lavoro.parcelle(Lavoro.parcella_attiva).Classe_categoria <= 26 Then
-                    Lavoro.parcelle(Lavoro.parcella_attiva).Descrizione_classe_categoria = ww.parcelle(2).Descrizione_Classe_categoria_principale
-                    Lavoro.parcelle(Lavoro.parcella_attiva).Indice_descrizione_classe_categoria = ww.parcelle(2).Indice_descrizione_classe_categoria
+                    Lavoro.parcelle(Lavoro.parcella_attiva).Descrizione_classe_categoria = ww.parcelle(1).Descrizione_Classe_categoria_principale
+                    Lavoro.parcelle(Lavoro.parcella_attiva).Indice_descrizione_classe_categoria = ww.parcelle(1).Indice_descrizione_classe_categoria
                 End If
                 Esegui_macro("inserisci argomento ""SIC_CLASSE_E_CATEGORIA"" auto ")
                 ' Each phase flag is set to 0 first, so only the phases chosen in F494 end up as

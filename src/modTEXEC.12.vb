@@ -248,30 +248,30 @@ Partial Module modTExec
 			End If
 			If orec.argomenti("PRI_ALIQUOTE_PARZIALI").inserito Then
 				ev_maggiorazione = 0
-				If orec.Parz_A = 1 Then ev_maggiorazione += b(1, l.parcelle(l.parcella_attiva).colonna_B)
-				If orec.Parz_B = 1 Then ev_maggiorazione += b(2, l.parcelle(l.parcella_attiva).colonna_B)
+				If orec.Parz_A = 1 Then ev_maggiorazione += Tabella_B(1, l.parcelle(l.parcella_attiva).colonna_B)
+				If orec.Parz_B = 1 Then ev_maggiorazione += Tabella_B(2, l.parcelle(l.parcella_attiva).colonna_B)
 				' This is the base of the first art.21 surcharge: the fee share for items a) and
 				' b) only, matching the printed wording.
 				ope_perc_compensi = Euro(CDec((ope_totale_opere * orec.percentuale_prestazione_completa * ev_maggiorazione) / 100))
 			Else
 				ev_maggiorazione = 0
-				ev_maggiorazione += b(1, l.parcelle(l.parcella_attiva).colonna_B)
-				ev_maggiorazione += b(2, l.parcelle(l.parcella_attiva).colonna_B)
+				ev_maggiorazione += Tabella_B(1, l.parcelle(l.parcella_attiva).colonna_B)
+				ev_maggiorazione += Tabella_B(2, l.parcelle(l.parcella_attiva).colonna_B)
 
 				ope_perc_compensi = Euro(CDec((ope_totale_opere * orec.percentuale_prestazione_completa * ev_maggiorazione) / 100))
 			End If
 			If orec.argomenti("PRI_ALIQUOTE_PARZIALI").inserito Then
 				ev_maggiorazione = 0
-				If orec.Parz_A = 1 Then ev_maggiorazione += b(1, l.parcelle(l.parcella_attiva).colonna_B)
-				If orec.Parz_C = 1 Then ev_maggiorazione += b(3, l.parcelle(l.parcella_attiva).colonna_B)
-				If orec.Parz_L = 1 Then ev_maggiorazione += b(10, l.parcelle(l.parcella_attiva).colonna_B)
+				If orec.Parz_A = 1 Then ev_maggiorazione += Tabella_B(1, l.parcelle(l.parcella_attiva).colonna_B)
+				If orec.Parz_C = 1 Then ev_maggiorazione += Tabella_B(3, l.parcelle(l.parcella_attiva).colonna_B)
+				If orec.Parz_L = 1 Then ev_maggiorazione += Tabella_B(10, l.parcelle(l.parcella_attiva).colonna_B)
 				' This is the base of the third art.21 surcharge: items a), c) and l).
 				perc_aliq_Ea = Euro(CDec((ope_totale_opere * orec.percentuale_prestazione_completa * ev_maggiorazione) / 100))
 			Else
 				ev_maggiorazione = 0
-				ev_maggiorazione += b(1, l.parcelle(l.parcella_attiva).colonna_B)
-				ev_maggiorazione += b(3, l.parcelle(l.parcella_attiva).colonna_B)
-				ev_maggiorazione += b(10, l.parcelle(l.parcella_attiva).colonna_B)
+				ev_maggiorazione += Tabella_B(1, l.parcelle(l.parcella_attiva).colonna_B)
+				ev_maggiorazione += Tabella_B(3, l.parcelle(l.parcella_attiva).colonna_B)
+				ev_maggiorazione += Tabella_B(10, l.parcelle(l.parcella_attiva).colonna_B)
 				perc_aliq_Ea = Euro(CDec((ope_totale_opere * orec.percentuale_prestazione_completa * ev_maggiorazione) / 100))
 			End If
 

@@ -4,8 +4,9 @@ Partial Module modXML
         ' Line breaks become a marker before any other replacement, so a multi-line field is
         ' written as one line inside its attribute value.
         tt = Substr(vbCrLf, "\\\", t)
-        ' Angle brackets and double quotes become numeric references so the value cannot end the
-        ' attribute or open a tag.
+        ' Ampersands, angle brackets and double quotes become numeric references so the value cannot
+        ' end the attribute or open a tag; the ampersand first, so the references are not escaped again.
+        tt = Substr("&", "&#38;", tt)
         tt = Substr("<", "&#60;", tt)
         tt = Substr(">", "&#62;", tt)
         tt = Substr("""", "&#34;", tt)

@@ -42,7 +42,7 @@ Partial Module modXML
             Exit Sub
         End If
 
-        If f = "" Then Exit Sub
+        If f = "" Then sto_leggendo_in_XML = False : Exit Sub
 
         If f <> "autosave.tp6" Then Push_menu(f)
 

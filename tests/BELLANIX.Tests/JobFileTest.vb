@@ -1,12 +1,12 @@
 ''' <summary>J11 save and open, J12 save the current statement alone, J13 autosave and recovery, the recent files.</summary>
 Public Class JobFileTest
 
-    ''' <summary>The judicial statement with a two-line subject and its references.</summary>
+    ''' <summary>The judicial statement with a two-line subject and its references (with an "&amp;").</summary>
     Private Shared Function Crea() As clsParcella
         Dim p = GiudizialiTest.Crea()
         Program.Do(Sub()
                        p.oggetto = "Perizia" & vbCrLf & "sul ponte"
-                       p.riferimenti = "Tribunale di Pavia, R.G. 12/2024"
+                       p.riferimenti = "Tribunale di Pavia & Lodi, R.G. 12/2024"
                        p.argomenti("GIU_OGGETTO").Vuoto = False
                        p.argomenti("GIU_RIFERIMENTI").Vuoto = False
                    End Sub)
@@ -93,6 +93,17 @@ Public Class JobFileTest
         Program.Macro("leggi """ & f & """")
         Program.Do(Sub() Assert.Equal(2, Lavoro.parcelle.Count))
         Assert.False(File.Exists(altro) OrElse File.Exists(TempFile("altro")))
+    End Sub
+
+    ''' <summary>Lavoro > Apri cancelled in its file dialog: the job stays, and its summary is drawn again.</summary>
+    <Fact>
+    Public Sub CancelInOpenLeavesTheSummaryDrawn()
+        Crea()
+        StatementsTest.Rispondi(False) ' not saved first; then the file dialog is cancelled
+        Program.Do(Sub() Program.Main.ApriToolStripMenuItem.PerformClick())
+        Program.Do(Sub() Program.Main.TornaAlRiepilogoToolStripMenuItem.PerformClick())
+        Program.Do(Sub() Assert.Equal(2, Lavoro.parcelle.Count))
+        Assert.Contains("RIEPILOGO DEGLI ONORARI", Foglio())
     End Sub
 
     ''' <summary>Prestazioni > Salva solo la prestazione corrente: never the summary, nothing on Cancel, else that statement alone.</summary>

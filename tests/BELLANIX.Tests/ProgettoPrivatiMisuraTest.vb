@@ -74,6 +74,9 @@ Public Class ProgettoPrivatiMisuraTest
         Assert.True(p.argomenti("PRI_ART_17").inserito, String.Join("|", Program.Messages))
         Assert.Equal(3726.24D, p.eonorario_base)
         Assert.Equal(5045.95D, p.eimponibile)
+        ' Art.21 on items a) and b) of the same Tab.B: 100,000 x 6.2104 % x a) 0.10 = 621.04 x 10 %.
+        Riga(Of frmArt21)("PRI_ART_21", Sub(f) f.Text1.Text = "10")
+        Assert.Contains("621,04 x 10 % = ", Foglio())
     End Sub
 
     <Fact>

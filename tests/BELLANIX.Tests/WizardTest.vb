@@ -10,8 +10,12 @@ Public Class WizardTest
         Return Trim(t)
     End Function
 
-    ''' <summary>A job with its works amount and a statement already made, then the wizard run to its end.</summary>
-    Private Shared Sub Coordinata()
+    ''' <summary>
+    ''' A job with its works amount and a statement already made, then the wizard of the kind
+    ''' (pubblico, privati) run to its end; the main class with an integrative service of the final
+    ''' design ticked, the next step left with another class and no amount.
+    ''' </summary>
+    Private Shared Sub Coordinata(Optional ByVal kind As String = "pubblico")
         Program.Macro("cancella tutto auto")
         Program.Do(Sub()
                        Lavoro.eImporto_delle_opere = 1000000
@@ -27,14 +31,18 @@ Public Class WizardTest
         Program.Answer(Of frmPROINT01)(Sub(f)
                                            f.Combo2.Text = "Scuola"
                                            f.Combo1.Text = f.Combo1.Items(1).ToString()
+                                           f.tw1.Nodes("KPREINT20").Nodes(0).Checked = True
                                            Program.Click(f.Label3)
                                        End Sub)
-        Program.Answer(Of frmPROINT01)(Sub(f) Program.Click(f.Label3))
+        Program.Answer(Of frmPROINT01)(Sub(f)
+                                           f.Combo1.Text = f.Combo1.Items(6).ToString()
+                                           Program.Click(f.Label3)
+                                       End Sub)
         Program.Answer(Of frmPROINT02)(Sub(f)
                                            f._Check1_2.Checked = True
                                            Program.Click(f.Label3)
                                        End Sub)
-        Program.Macro("crea coordinata pubblico")
+        Program.Macro("crea coordinata " & kind)
     End Sub
 
     <Fact>
@@ -46,7 +54,19 @@ Public Class WizardTest
                        Assert.Equal("Scuola", Lavoro.parcelle(3).oggetto)
                        Assert.True(Lavoro.parcelle(2).Parz_C = 1 And Lavoro.parcelle(2).Parz_A = 0)
                        Assert.True(Lavoro.parcelle(2).eimponibile > 0)
+                       Assert.True(Lavoro.parcelle(2).Inte_P = 1 And Lavoro.parcelle(2).argomenti("PRO_ALIQUOTE_INTEGRATIVE").inserito)
+                       ' The safety statement names the main class, whose rate it uses.
+                       Assert.Equal(Lavoro.parcelle(2).Descrizione_classe_categoria, Lavoro.parcelle(5).Descrizione_classe_categoria)
                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThePrivateWizardKeepsTheWorksDirection()
+        Coordinata("privati")
+        Assert.Equal("OPE_PRIVATI OPE_PRIVATI OPE_MISURA OPE_494", Tipi())
+        Program.Do(Sub() Assert.Equal(Lavoro.parcelle(2).Descrizione_classe_categoria, Lavoro.parcelle(5).Descrizione_classe_categoria))
+        Program.Macro("mostra parcella 3")
+        Assert.Contains("g) Direzione lavori", Foglio())
     End Sub
 
     <Fact>
