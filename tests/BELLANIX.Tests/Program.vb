@@ -65,6 +65,13 @@ Public Module Program
                     failure = ex
                 End Try
             End Sub))
+        ' What the action left queued (a command the program defers with BeginInvoke) runs first,
+        ' its dialogs answered and closed, before the test goes on.
+        Dim aperto = Main.InvokeRequired
+        Do While aperto
+            Main.Invoke(New MethodInvoker(Sub() aperto = Application.OpenForms.Cast(Of Form).Any(Function(f) f.Visible AndAlso f.Modal)))
+            If aperto Then Thread.Sleep(20)
+        Loop
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
