@@ -28,8 +28,7 @@ Partial Module modXML
 
 
         If f = "" Then
-            frmTarifa.ofd1.ShowDialog()
-            f = frmTarifa.ofd1.FileName
+            If frmTarifa.ofd1.ShowDialog() = DialogResult.OK Then f = frmTarifa.ofd1.FileName
         End If
 
         sto_leggendo_in_XML = True

@@ -95,14 +95,26 @@ Public Class JobFileTest
         Assert.False(File.Exists(altro) OrElse File.Exists(TempFile("altro")))
     End Sub
 
-    ''' <summary>Lavoro > Apri cancelled in its file dialog: the job stays, and its summary is drawn again.</summary>
+    ''' <summary>
+    ''' Lavoro > Apri cancelled in its file dialog, after a file was opened from it: the job stays, not
+    ''' that file, and its summary is drawn again.
+    ''' </summary>
     <Fact>
     Public Sub CancelInOpenLeavesTheSummaryDrawn()
+        SenzaRecenti(AddressOf AnnullaApri)
+    End Sub
+
+    Private Shared Sub AnnullaApri()
+        Dim f = TempFile("aperto.tp6")
         Crea()
+        Program.Macro("salva tutto """ & f & """")
+        Program.Macro("cancella tutto auto")
+        Crea()
+        Program.Do(Sub() Program.Main.ofd1.FileName = f) ' the dialog keeps the name of the file opened last
         StatementsTest.Rispondi(False) ' not saved first; then the file dialog is cancelled
         Program.Do(Sub() Program.Main.ApriToolStripMenuItem.PerformClick())
         Program.Do(Sub() Program.Main.TornaAlRiepilogoToolStripMenuItem.PerformClick())
-        Program.Do(Sub() Assert.Equal(2, Lavoro.parcelle.Count))
+        Program.Do(Sub() Assert.Equal("2 ", Lavoro.parcelle.Count & " " & Lavoro.Nome_file))
         Assert.Contains("RIEPILOGO DEGLI ONORARI", Foglio())
     End Sub
 
