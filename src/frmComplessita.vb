@@ -61,7 +61,7 @@ Public Class frmComplessita
             Lavoro.parcelle.item(Lavoro.parcella_attiva).G = (Lavoro.parcelle.item(Lavoro.parcella_attiva).G_max - Lavoro.parcelle.item(Lavoro.parcella_attiva).G_min)
             ' Shows G_min plus the range times the fraction: G_min 0.8, G_max 1.2 and 0.5 give
             ' 1.0. G is written to the parcel even if the dialog is then cancelled.
-            Label8.Text = Quattro(Lavoro.parcelle.item(Lavoro.parcella_attiva).G_min + (Lavoro.parcelle.item(Lavoro.parcella_attiva).G * Euro(Lavoro.parcelle.item(Lavoro.parcella_attiva).Complessità_giudiziale)))
+            Label8.Text = Quattro(Lavoro.parcelle.item(Lavoro.parcella_attiva).G_min + (Lavoro.parcelle.item(Lavoro.parcella_attiva).G * Euro(HScrollBar1.Value / 1000)))
         Else
             Label9.Text = ""
             Label10.Text = ""
