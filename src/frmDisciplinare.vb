@@ -12,8 +12,8 @@ Public Class frmDisciplinare
     End Sub
 
     Private Sub frmDisciplinare_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
-        ' Releasing any key clears the flag, so Ctrl+wheel zooms only while a key is still down.
-        CTRL_premuto = False
+        ' The flag follows the Ctrl modifier still held after the released key.
+        CTRL_premuto = e.Control
     End Sub
 
 
@@ -67,7 +67,7 @@ Public Class frmDisciplinare
     End Sub
 
     Private Sub Label2_Click(sender As Object, e As EventArgs) Handles Label2.Click
-        sfd1.Filter = "Documento Microsoft word (*.doc)|*.doc"
+        sfd1.Filter = "Documento Microsoft word (*.docx)|*.docx"
         sfd1.ShowDialog()
         If sfd1.FileName = "" Then
             Exit Sub
@@ -100,6 +100,7 @@ Public Class frmDisciplinare
     End Sub
 
     Private Sub frmDisciplinare_MouseWheel(sender As Object, e As MouseEventArgs) Handles Me.MouseWheel
+        CTRL_premuto = (Control.ModifierKeys And Keys.Control) = Keys.Control
         If CTRL_premuto Then
             ' Each wheel notch of 120 scales the zoom by 1.12; a notch toward the user (-120)
             ' scales it by 0.88. This only applies while Ctrl is held.
