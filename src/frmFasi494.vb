@@ -43,8 +43,8 @@ Friend Class frmFasi494
 		End If
 		sessione_modificata = True
 		sessione_autosalvata = False
-		' This comes after the reset, so with Auto_insert the item is inserted even when empty.
-		If Auto_insert Then
+		' This comes after the reset; with Auto_insert only a non-empty item is inserted.
+		If Auto_insert AndAlso somma_fasi > 0 Then
 			Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
 		End If
 		If Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then
