@@ -4,6 +4,10 @@ Option Explicit On
 Public Class frmImpCTU
     Inherits System.Windows.Forms.Form
 
+    ' Text shown after Enter replaced the expression with its formatted result, until the dialog
+    ' closes.
+    Private ultimo_risultato As String = Nothing
+
     Private Sub Label5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label5.Click
         Me.Close()
     End Sub
@@ -11,6 +15,7 @@ Public Class frmImpCTU
     Private Sub Label3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.Click
         Dim a As Decimal
         Dim ris As Double
+        Dim da_risultato As Boolean = String.Equals(Text1.Text, ultimo_risultato)
 
         ' Strip the grouping dots that the Enter formatting inserts before the text is evaluated
         ' again.
@@ -29,7 +34,9 @@ Public Class frmImpCTU
         End If
 
         Lavoro.parcelle(Lavoro.parcella_attiva).eImporto_delle_opere = a
-        Lavoro.parcelle(Lavoro.parcella_attiva).Formula_delle_opere = Text1.Text
+        If Not da_risultato Then
+            Lavoro.parcelle(Lavoro.parcella_attiva).Formula_delle_opere = Text1.Text
+        End If
         If Lavoro.parcelle(Lavoro.parcella_attiva).eImporto_delle_opere > 0 Then
             Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto = False
         Else
@@ -75,6 +82,7 @@ Public Class frmImpCTU
                 frmMsg.ShowDialog()
                 Text1.Text = "0,00"
             End If
+            ultimo_risultato = Text1.Text
             Text1.SelectAll()
         End If
 
@@ -88,5 +96,9 @@ Public Class frmImpCTU
         End Select
 
         e.KeyChar = Chr(KeyAscii)
+    End Sub
+
+    Private Sub frmImpCTU_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ultimo_risultato = Nothing
     End Sub
 End Class
