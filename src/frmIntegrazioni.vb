@@ -4,6 +4,7 @@ Imports VB = Microsoft.VisualBasic
 Imports Microsoft.VisualBasic.Compatibility
 Friend Class frmIntegrazioni
     Inherits System.Windows.Forms.Form
+    Private modificata_iniziale As Boolean
     Private Sub frmIntegrazioni_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Char 27 is Escape, which closes without saving. Char 10 is a line feed, which Ctrl+Enter
         ' produces, and it saves like OK.
@@ -14,10 +15,11 @@ Friend Class frmIntegrazioni
         If KeyAscii = 27 Then Me.Close()
         If KeyAscii = 10 Then
             Label3_Click(Label3, New System.EventArgs())
-            ' This runs after the save, so the topic stays marked inserted even when no box is
-            ' ticked, where OK alone would clear it.
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
-            Esegui_macro("mostra parcella attiva")
+            ' Ctrl+Enter also inserts the topic, unless no box is ticked.
+            If Not Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto Then
+                Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
+                Esegui_macro("mostra parcella attiva")
+            End If
         End If
         eventArgs.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then
@@ -25,6 +27,7 @@ Friend Class frmIntegrazioni
         End If
     End Sub
     Private Sub frmIntegrazioni_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        modificata_iniziale = sessione_modificata
         ' Check1 index order must match the save order in Label3_Click. Stored 0 loads as
         ' Unchecked and 1 as Checked.
         Check1(0).CheckState = Lavoro.parcelle(Lavoro.parcella_attiva).Inte_M
@@ -161,8 +164,8 @@ Friend Class frmIntegrazioni
     End Sub
     Private Sub Label5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label5.Click
         Me.Close()
-        ' Cancel writes nothing back and clears the modified flag that keys and clicks had set.
-        sessione_modificata = False
+        ' Cancel writes nothing back and restores the modified flag to its value when the form opened.
+        sessione_modificata = modificata_iniziale
     End Sub
     Private Sub Check1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check1.Click
         ' Clicking a box only flags the session. The parcel fields change only when OK is pressed.
