@@ -103,9 +103,9 @@ Friend Class frmParziali143
         sessione_modificata = True
         sessione_autosalvata = False
 
-        ' This runs after the empty branch, so Auto_insert sets inserito even on an entry with no
+        ' This runs after the empty branch, so Auto_insert sets inserito only on an entry with
         ' services.
-        If Auto_insert Then
+        If Auto_insert AndAlso n_parz_attive > 0 Then
             Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
         End If
 
