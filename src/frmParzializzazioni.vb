@@ -3,6 +3,8 @@ Option Explicit On
 Friend Class frmParzializzazioni
 	Inherits System.Windows.Forms.Form
 	
+	Private modificata_iniziale As Boolean
+	
 	
 	Private Sub frmParzializzazioni_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
 		Dim i As Integer
@@ -35,10 +37,11 @@ Friend Class frmParzializzazioni
         ' Character code 10 (LineFeed), not 13 from plain Enter, confirms like OK.
         If KeyAscii = System.Windows.Forms.Keys.LineFeed Then
             Label3_Click(Label3, New System.EventArgs)
-            ' Set after Label3_Click, so the topic counts as inserted even when no box was ticked;
-            ' the macro then runs again.
-            Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
-            Esegui_macro("mostra parcella attiva")
+            ' It also inserts the topic, unless no box is ticked.
+            If Not Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).vuoto Then
+                Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
+                Esegui_macro("mostra parcella attiva")
+            End If
         End If
         eventArgs.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then
@@ -48,6 +51,7 @@ Friend Class frmParzializzazioni
 	
 	Private Sub frmParzializzazioni_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
 		
+		modificata_iniziale = sessione_modificata
 		' Stored Parz_* values are assigned straight to CheckState, so they must stay within 0-2.
 		Check1(0).CheckState = Lavoro.parcelle(Lavoro.parcella_attiva).Parz_A
 		Check1(1).CheckState = Lavoro.parcelle(Lavoro.parcella_attiva).Parz_B
@@ -174,8 +178,8 @@ Friend Class frmParzializzazioni
 	
 	Private Sub Label6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label6.Click
 		Me.Close()
-		' Cancelling discards the change flag that clicks and key presses set.
-		sessione_modificata = False
+		' Cancelling restores the change flag as it was when the dialog opened.
+		sessione_modificata = modificata_iniziale
 	End Sub
 	
 	Private Sub Check1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check1.Click
