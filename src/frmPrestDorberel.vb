@@ -31,13 +31,13 @@ Public Class frmPrestDorberel
                 If box.name = "txt85" Then
                     ' A count of zero is saved as 1. The box text is rewritten too, so the field
                     ' shows the value that was stored.
-                    If CInt(box.text) = 0 Then
+                    If Not IsNumeric(box.text) OrElse CInt(box.text) = 0 Then
                         box.text = "1"
                     End If
                     lavoro.parcelle(lavoro.parcella_attiva).num_addetti85 = CInt(box.text)
                 End If
                 If box.name = "txt86" Then
-                    If CInt(box.text) = 0 Then
+                    If Not IsNumeric(box.text) OrElse CInt(box.text) = 0 Then
                         box.text = "1"
                     End If
                     lavoro.parcelle(lavoro.parcella_attiva).num_addetti86 = CInt(box.text)
@@ -104,13 +104,13 @@ Public Class frmPrestDorberel
                         lavoro.parcelle(lavoro.parcella_attiva).prestazioni_giudiziali(Val(box.Tag)) = box.Checked
                     ElseIf classname = "TextBox" Then
                         If box.name = "txt85" Then
-                            If CInt(box.text) = 0 Then
+                            If Not IsNumeric(box.text) OrElse CInt(box.text) = 0 Then
                                 box.text = "1"
                             End If
                             lavoro.parcelle(lavoro.parcella_attiva).num_addetti85 = CInt(box.text)
                         End If
                         If box.name = "txt86" Then
-                            If CInt(box.text) = 0 Then
+                            If Not IsNumeric(box.text) OrElse CInt(box.text) = 0 Then
                                 box.text = "1"
                             End If
                             lavoro.parcelle(lavoro.parcella_attiva).num_addetti86 = CInt(box.text)
@@ -759,6 +759,9 @@ Public Class frmPrestDorberel
         ' Same comparison as at load. The panel's label and text box count toward Controls.Count.
         If n = FlowLayoutPanel1.Controls.Count Then
             CheckBox1.Visible = False
+        End If
+        If CheckBox1.Checked Then
+            CheckBox1_CheckedChanged(CheckBox1, EventArgs.Empty)
         End If
     End Sub
 
