@@ -196,7 +196,8 @@ Partial Public Class frmTarifa
             ' Speed of the horizontal drag in pixels per millisecond; above 1 it counts as a
             ' swipe, so 300 px in 200 ms (1.5) changes parcel while 300 px in 600 ms (0.5) does
             ' nothing.
-            Dim inclinazione As Double = Math.Abs(vai_avanti) / periodo
+            ' A release within the same clock tick counts as one millisecond.
+            Dim inclinazione As Double = Math.Abs(vai_avanti) / Math.Max(periodo, 1)
             If inclinazione > 1 Then
                 ' A positive distance means the pointer moved right to left, which goes forward;
                 ' with CTRL held the swipe jumps to the last parcel, or back to parcel 1.
