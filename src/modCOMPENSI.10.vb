@@ -282,7 +282,7 @@ Partial Module modCOMPENSI
                             Case 1
                                 Name = "Windows 7"
                             Case 2
-                                If build < 9200 Then
+                                If build <= 9200 Then
                                     Name = "Windows 8"
                                 Else : Name = "Windows 8.1"
                                 End If
