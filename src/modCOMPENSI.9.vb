@@ -71,7 +71,7 @@ Partial Module modCOMPENSI
                 If .Parz_A + .Parz_B + .Parz_C + .Parz_D + .Parz_E + .Parz_F + .Parz_G + .Parz_H + .Parz_I + .Parz_L + .Parz_L1 = 0 Then .argomenti("PRO_ALIQUOTE_PARZIALI").inserito = False
                 ' This sum runs even when neither group was marked at the start. So a group whose
                 ' rates were already all zero is unmarked even if no phase was excluded.
-                If .Inte_M + .Inte_N + .Inte_O1 + .Inte_O2 + .Inte_O3 + .Inte_O4 + .Inte_O5 + .Inte_Q + .Inte_R1 + .Inte_R2 + .Inte_R3 + .Inte_R4 + .Inte_S + .Inte_L2 + .Inte_L3 + .Inte_L4 = 0 Then .argomenti("PRO_ALIQUOTE_INTEGRATIVE").inserito = False
+                If .Inte_M + .Inte_N + .Inte_O1 + .Inte_O2 + .Inte_O3 + .Inte_O4 + .Inte_O5 + .Inte_P + .Inte_Q + .Inte_R1 + .Inte_R2 + .Inte_R3 + .Inte_R4 + .Inte_S + .Inte_L2 + .Inte_L3 + .Inte_L4 = 0 Then .argomenti("PRO_ALIQUOTE_INTEGRATIVE").inserito = False
 
                 '*********************************************************************************************************
                 ' togli parcella progetto se non ci sono aliquote
