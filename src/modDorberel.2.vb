@@ -296,7 +296,7 @@ Partial Module modDorberel
         carica_classi_Z1_gara("223;44;Strade ferrate con particolari difficoltà di studio, escluse le opere d'arte e le stazioni, da compensarsi a parte;INFRASTRUTTURE PER LA MOBILITA';Viabilità speciale;V.03;VI/b;II/b;;0,75")
         ' D.01 starts the IDRAULICA rows with III in the eighth field and 0,65 as its coefficient.
         carica_classi_Z1_gara("224;45;Opere di navigazione interna e portuali;IDRAULICA;Navigazione;D.01;VII/c;III;;0,65")
-        carica_classi_Z1_gara("225;46;Bonifiche ed irrigazioni a deflusso naturale, sistemazione di corsi d'acqua e di bacini montani;;;;;;;0,45")
+        carica_classi_Z1_gara("225;46;Bonifiche ed irrigazioni a deflusso naturale, sistemazione di corsi d'acqua e di bacini montani;IDRAULICA;Opere di bonifica e derivazioni;D.02;;;;0,45")
         carica_classi_Z1_gara("226;47;Bonifiche ed irrigazioni con sollevamento meccanico di acqua (esclusi i macchinari);IDRAULICA;Opere di bonifica e derivazioni;D.03;VII/b;III;;0,55")
         carica_classi_Z1_gara("227;47;Derivazioni d'acqua per forza motrice e produzione di energia elettrica.;IDRAULICA;Opere di bonifica e derivazioni;D.03;VII/b;III;;0,55")
         carica_classi_Z1_gara("228;48;Condotte subacquee in genere, metanodotti e gasdotti, di tipo ordinario;IDRAULICA;Acquedotti e fognature;D.04;VIII;III;;0,65")
