@@ -2341,7 +2341,7 @@ Module modTARIFA
         fonte_size = GetSetting("BELLANIX", "Layout", "FontSize", 10)
         ' The comparison is on text and is case-sensitive. Only the exact stored string "Vero"
         ' sets the flag. "True", "vero", or a missing key (where the default is returned as the
-        ' text "False" or "True") leave it False.
+        ' text "False") leave it False, except for ShowSignature, where a missing key sets it.
         If GetSetting("BELLANIX", "Layout", "FontBold", False) = "Vero" Then
             fonte_bold = True
         Else
@@ -2377,7 +2377,7 @@ Module modTARIFA
         Else
             Mostra_data = False
         End If
-        If GetSetting("BELLANIX", "Layout", "ShowSignature", True) = "Vero" Then
+        If GetSetting("BELLANIX", "Layout", "ShowSignature", "Vero") = "Vero" Then
             Mostra_certificazione = True
         Else
             Mostra_certificazione = False
@@ -2492,9 +2492,9 @@ Module modTARIFA
         sEuro = "/" & importoLettere.Substring(importoLettere.Length - 2)
         ' This drops the separator and the two cent digits: "1234.50" becomes "1234". The leading
         ' sign is removed next, so the groups see only digits, and "meno" is added back at the end
-        ' from importo itself. Only an exact zero returns "zero/00". A nonzero amount whose
-        ' integer part is 0 gives no words before the slash, e.g. 0.5 gives "/50" and -0.5 gives
-        ' "meno/50".
+        ' from importo itself. Only an exact zero returns "zero/00" at once. A nonzero amount
+        ' whose integer part is 0 gives "zero" before the slash, e.g. 0.5 gives "zero/50" and
+        ' -0.5 gives "menozero/50".
         importoLettere = importoLettere.Substring(0, importoLettere.Length - 3)
 
         'gestione importi negativi
@@ -2589,6 +2589,7 @@ Module modTARIFA
             ' built.
             ris = cent & ris
         Loop
+        If ris = "" Then ris = "zero"
         ' "meno" is joined with no space, and the sign is taken from the original amount rather
         ' than the formatted text.
         If importo < 0 Then ris = "meno" & ris
