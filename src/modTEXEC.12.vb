@@ -576,8 +576,8 @@ Partial Module modTExec
 						'serve per visualizzarlo nei riporti
 						ev_riporto = orec.eimponibile
 						'serve per calcolare la ritenuta d'acconto al 20% sull'imponibile (spesa documentata)
-						eval_spese = CDec(ev_maggiorazione)
-						l.parcelle(l.parcella_attiva).eSolo_spese = ev_maggiorazione
+						eval_spese = orec.eSpese_documentate
+						l.parcelle(l.parcella_attiva).eSolo_spese = orec.eSpese_documentate
 
 						l.parcelle(l.parcella_attiva).percentuale_spese_DM2001 = 0
 					End If
