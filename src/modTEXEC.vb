@@ -111,6 +111,7 @@ Partial Module modTExec
                 For g = Len(macro(i)) - 1 To 1 Step -1
                     If Mid(macro(i), g, 2) = """" & """" Then
                         macro(i) = Mid(macro(i), 1, g - 1) & Mid(macro(i), g + 1)
+                        g = g - 1
                     End If
                 Next g
             Next i
@@ -302,6 +303,7 @@ Partial Module modTExec
             frmTarifa.Cursor = Cursors.Default
 
         Catch ex As Exception
+            frmTarifa.Cursor = Cursors.Default
             Beep()
         End Try
     End Sub
