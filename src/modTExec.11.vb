@@ -122,8 +122,12 @@ Partial Module modTExec
                 End If
             End If
 
-            ' The 4% is taken on etotale, not on eimponibile. For example, 1,000.00 gives 40.00
-            ' and a total of 1,040.00.
+            ' The total and the withholding base start from the taxable amount with its expenses.
+            ' The 4% is then taken on etotale: for example, 1,000.00 gives 40.00 and a total of
+            ' 1,040.00.
+            .eimponibile_per_ra = .eimponibile
+            .etotale = .eimponibile
+            ev_riporto = .eimponibile
             If .argomenti("CTU_4").inserito Then
                 DrawHandle(dove, 10, mmY(Y_foglio_attuale), l, "CTU_4")
 
@@ -134,8 +138,7 @@ Partial Module modTExec
                     DrawRow(False, 1, dove, "", Format(.etotale + .ec4, "#,##0.00"), True)
                     .etotale = .etotale + .ec4
                     ' The withholding base is fixed here, after the 4% and before INARCASSA and
-                    ' VAT. If this step is skipped, eimponibile_per_ra keeps whatever value it
-                    ' already had.
+                    ' VAT. If this step is skipped, eimponibile_per_ra stays the taxable amount.
                     .eimponibile_per_ra = .etotale
 
                 End If
