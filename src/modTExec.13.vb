@@ -132,13 +132,13 @@ Partial Module modTExec
 
             'parziale in %
             p.perc_parz = Euro(p.eImporto_parziale / p.eImporto_delle_opere * 100)
-            ' A partial amount above the total stops the statement. The document is closed and the
-            ' GAR_IMPORTO_PARZIALE argument is removed through a macro. The method then exits
-            ' before any fee, expense or tax is computed.
+            ' A partial amount above the total stops the statement. The screen's document is closed
+            ' and the GAR_IMPORTO_PARZIALE argument is removed through a macro. The method then
+            ' exits before any fee, expense or tax is computed.
             If p.perc_parz > 100 Then
                 frmMsg.Label1.Text = "L'importo parziale delle opere non può superare il totale."
                 frmMsg.ShowDialog()
-                modC1.CloseDoc(dove)
+                If dove = 1 Then modC1.CloseDoc(dove)
                 Esegui_macro("togli argomento ""GAR_IMPORTO_PARZIALE"" ")
                 Exit Sub
             End If
@@ -528,7 +528,7 @@ Partial Module modTExec
 
         'C c.I) ESECUZIONE DEI LAVORI
         If p.argomenti("GAR_PREST09").inserito Then
-            modC1.DrawHandle(-1, 10, mmY(modC1.Y_foglio_attuale), l, "GAR_PREST09")
+            modC1.DrawHandle(dove, 10, mmY(modC1.Y_foglio_attuale), l, "GAR_PREST09")
             modC1.DrawRow(True, 4, dove, "c.I) ESECUZIONE DEI LAVORI", "")
             For s = 102 To 122
                 perc = 0
