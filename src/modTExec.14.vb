@@ -333,8 +333,8 @@ Partial Module modTExec
         p.eimponibile_per_ra = p.eimponibile
         p.etotale = p.eimponibile
 
-        ' ev_riporto carries the running total to the document. It is updated after INARCASSA, VAT
-        ' and withholding, but the MIS_4 step leaves it unchanged.
+        ' ev_riporto carries the running total to the document. It is updated after the 4 %
+        ' contribution, INARCASSA, VAT and withholding.
         ev_riporto = p.eimponibile
 
         If p.argomenti("MIS_4").inserito Then
@@ -350,6 +350,7 @@ Partial Module modTExec
 
                 p.etotale = p.etotale + p.ec4
                 p.eimponibile_per_ra = p.etotale
+                ev_riporto = p.etotale
             End If
         Else
             p.ec4 = 0
