@@ -157,6 +157,8 @@ Partial Module modTExec
 
 
         Dim i As Integer
+        Dim index As Integer = -1
+        Dim aperto As Boolean = False
         Try
 
             ' A single statement in the list is treated as nothing to print.
@@ -166,8 +168,9 @@ Partial Module modTExec
             Else
                 ' The loop changes the active statement, so the user's selection is saved here and
                 ' restored after the preview.
-                Dim index As Integer = Lavoro.parcella_attiva
+                index = Lavoro.parcella_attiva
                 OpenDoc(2, False)
+                aperto = True
                 Dim num As Integer = Lavoro.parcelle.Count
 
                 ' Removing empty statements can shrink the list, so the count is checked again
@@ -220,6 +223,7 @@ Partial Module modTExec
                     Next
 
                     frmPrint.foglio.EndDoc()
+                    aperto = False
                     frmPrint.ShowDialog()
 
                     Lavoro.parcella_attiva = index
@@ -236,8 +240,12 @@ Partial Module modTExec
 
             End If
 
-        Catch
+        Catch ex As Exception
             Beep()
+            If aperto Then frmPrint.foglio.EndDoc()
+            If index <> -1 Then Lavoro.parcella_attiva = index
+            frmMsg.Label1.Text = ex.Message
+            frmMsg.ShowDialog()
         End Try
 
 
@@ -248,15 +256,18 @@ Partial Module modTExec
 
 
         Dim i As Integer
+        Dim index As Integer = -1
+        Dim rtfAperto As Boolean = False
         Try
 
             If Lavoro.parcelle.Count = 1 Then
                 frmMsg.Label1.Text = "Non esistono prestazioni da stampare"
                 frmMsg.ShowDialog()
             Else
-                Dim index As Integer = Lavoro.parcella_attiva
+                index = Lavoro.parcella_attiva
                 ' Same walk as T_Stampa_tutto, but mode 5 writes each statement into the RTF file.
                 RTF_Open(f)
+                rtfAperto = True
                 Dim num As Integer = Lavoro.parcelle.Count
 
                 If Lavoro.parcelle.Count > 1 Then
@@ -300,6 +311,7 @@ Partial Module modTExec
                     ' The file is closed before Process.Start so the viewer opens a complete
                     ' document.
                     RTF_Close()
+                    rtfAperto = False
                     Process.Start(f)
                     Lavoro.parcella_attiva = index
 
@@ -314,6 +326,8 @@ Partial Module modTExec
 
         Catch
             Beep()
+            If rtfAperto Then RTF_Close()
+            If index <> -1 Then Lavoro.parcella_attiva = index
         End Try
 
 
