@@ -123,7 +123,7 @@ Partial Module modTExec
                Exit Sub
             ' These keys open nothing here. The jump skips the Exit Sub but lands at the end of
             ' the Try, so the sub still ends.
-            Case "PRO_4", "PRO_INARCASSA", "PRO_IVA", "PRO_RITENUTA", "PRO_SPESE_DM2001", "PRO_URGENZA", "PRO_SOSPENSIONE_INCARICO", "PRO_STRALCIO", "PRI_4", "PRI_INARCASSA", "PRI_IVA", "PRI_RITENUTA", "PRI_URGENZA", "PRI_SPESE_L143", "PRI_SOSPENSIONE_INCARICO", "PRi_STRALCIO", "GIU_4", "GIU_INARCASSA", "GIU_IVA", "GIU_RITENUTA"
+            Case "PRO_4", "PRO_INARCASSA", "PRO_IVA", "PRO_RITENUTA", "PRO_SPESE_DM2001", "PRO_URGENZA", "PRO_SOSPENSIONE_INCARICO", "PRO_STRALCIO", "PRI_4", "PRI_INARCASSA", "PRI_IVA", "PRI_RITENUTA", "PRI_URGENZA", "PRI_SPESE_L143", "PRI_SOSPENSIONE_INCARICO", "PRI_STRALCIO", "GIU_4", "GIU_INARCASSA", "GIU_IVA", "GIU_RITENUTA"
                GoTo ContinuaInElaborazione
             Case Else
                ' The text is set before the modal show so the shared message form displays it.
