@@ -63,7 +63,7 @@ Partial Module modTExec
         If y.argomenti("PRO_IMPORTO_PARZIALE").inserito Then
             ' The partial amount is expressed as a percentage of the total. Example: 30,000 of
             ' 120,000 gives 25. More than 100 stops the method below.
-            y.perc_parz = Euro(y.eImporto_parziale / y.eImporto_delle_opere * 100)
+            If y.eImporto_delle_opere <> 0 Then y.perc_parz = Euro(y.eImporto_parziale / y.eImporto_delle_opere * 100)
             If y.perc_parz > 100 Then
                 ' On each validation failure the sequence is: show the message, close the
                 ' document, drop the offending argument from the parcel, and leave.
@@ -677,6 +677,7 @@ Partial Module modTExec
                         DrawRow(False, 1, dove, "€ " & Format(y.etotale, "#,##0.00") & " x 4 % = ", Format(y.ec4, "#,##0.00"), False)
                         DrawRow(False, 1, dove, "", Format(y.etotale + y.ec4, "#,##0.00"), True)
                         y.etotale = y.etotale + y.ec4
+                        ev_riporto = y.etotale
                         ' The withholding base follows the total here but not after INARCASSA
                         ' or VAT. Example: imponibile 10,000 gives 10,400 after this step,
                         ' then 10,816 after INARCASSA, then 13,195.52 with perc_iva 0.22. The
