@@ -18,14 +18,15 @@ Partial Module modXML
           File.Copy(f, f + ".bak", True)
         End If
       Catch
-        ' If the backup copy fails, the routine returns before opening f, so the existing file is
-        ' left untouched and nothing is written.
-        Exit Sub
+        ' If the backup copy fails, the error is passed to the caller before f is opened, so the
+        ' existing file is left untouched and nothing is written.
+        Throw
       End Try
     End If
     ' Output mode creates or empties f. File number 1 stays open until FileClose below, so no
     ' other code may use number 1 in between.
     FileOpen(1, f, OpenMode.Output)
+    Try
     PrintLine(1, "<?xml version=""1.0"" ?>")
     PrintLine(1, "<!--  TARIFA v05.01 -->")
     PrintLine(1, "<sessione data=""" & Now & """")
@@ -115,7 +116,9 @@ Partial Module modXML
     '>>> 05 - 2010
     PrintLine(1, "  </parcella>")
     PrintLine(1, "</sessione>")
-    FileClose(1)
+    Finally
+      FileClose(1)
+    End Try
     ' This is reached only after a complete write, so a failed save leaves the session marked as
     ' modified.
     sessione_modificata = False
