@@ -75,13 +75,14 @@ Partial Module modTExec
 		If orec.argomenti("PRI_IMPORTO_PARZIALE").inserito Then
 			' This gives the partial amount as a percentage of the total works. For example,
 			' 50,000 of 200,000 gives 25. Anything above 100 aborts the statement.
-			orec.perc_parz = Euro(CDec(((orec.eImporto_parziale / orec.eImporto_delle_opere) * 100)))
+			If orec.eImporto_delle_opere <> 0 Then orec.perc_parz = Euro(CDec(((orec.eImporto_parziale / orec.eImporto_delle_opere) * 100)))
 			If orec.perc_parz > 100 Then
 				' The same abort pattern is used for each rejection: show the message, close the
-				' document, remove the offending argument through a macro, then leave.
+				' document (here only the screen's), remove the offending argument through a
+				' macro, then leave.
 				frmMsg.Label1.Text = "L'importo parziale delle opere non può superare il totale."
 				frmMsg.ShowDialog()
-				CloseDoc(dove)
+				If dove = 1 Then CloseDoc(dove)
 				Esegui_macro("togli argomento ""PRI_IMPORTO_PARZIALE"" ")
 				Exit Sub
 			End If

@@ -68,13 +68,13 @@ Partial Module modTExec
                 ' perc_parz is the partial amount as a share of the total. Example: 30,000 /
                 ' 120,000 = 25. It stays 100 when no partial amount is entered, so all the "x
                 ' perc_parz %" factors below become neutral.
-                .perc_parz = Euro(.eImporto_parziale / .eImporto_delle_opere * 100)
+                If .eImporto_delle_opere <> 0 Then .perc_parz = Euro(.eImporto_parziale / .eImporto_delle_opere * 100)
                 ' A partial amount above the total is rejected: the argument is removed and
                 ' drawing stops here.
                 If .perc_parz > 100 Then
                     frmMsg.Label1.Text = "L'importo parziale delle opere non può superare il totale."
                     frmMsg.ShowDialog()
-                    CloseDoc(dove)
+                    If dove = 1 Then CloseDoc(dove)
                     Esegui_macro("togli argomento " & QUOTE & "SIC_IMPORTO_PARZIALE" & QUOTE & " ")
                     Exit Sub
                 Else

@@ -131,7 +131,7 @@ Partial Module modTExec
         If p.argomenti("GAR_IMPORTO_PARZIALE").inserito Then
 
             'parziale in %
-            p.perc_parz = Euro(p.eImporto_parziale / p.eImporto_delle_opere * 100)
+            If p.eImporto_delle_opere <> 0 Then p.perc_parz = Euro(p.eImporto_parziale / p.eImporto_delle_opere * 100)
             ' A partial amount above the total stops the statement. The screen's document is closed
             ' and the GAR_IMPORTO_PARZIALE argument is removed through a macro. The method then
             ' exits before any fee, expense or tax is computed.

@@ -55,13 +55,14 @@ Partial Module modTExec
         p.perc_parz = 100
         If p.argomenti("MIS_IMPORTO_PARZIALE").inserito Then
             ' Share of the partial amount in the total. Example: 30,000 of 120,000 gives 25.
-            p.perc_parz = Euro((p.eImporto_parziale / p.eImporto_delle_opere) * 100)
-            ' A share above 100 stops the note. The document is closed and the partial-amount
-            ' argument is removed before leaving, so no totals are written for this run.
+            If p.eImporto_delle_opere <> 0 Then p.perc_parz = Euro((p.eImporto_parziale / p.eImporto_delle_opere) * 100)
+            ' A share above 100 stops the note. The screen's document is closed and the
+            ' partial-amount argument is removed before leaving, so no totals are written for this
+            ' run.
             If p.perc_parz > 100 Then
                 frmMsg.Label1.Text = "L'importo parziale delle opere non può superare il totale."
                 frmMsg.ShowDialog()
-                CloseDoc(dove)
+                If dove = 1 Then CloseDoc(dove)
                 Esegui_macro("togli argomento ""MIS_IMPORTO_PARZIALE"" ")
                 Exit Sub
             End If
@@ -425,8 +426,7 @@ Partial Module modTExec
                 End If
         End Select
 
-        ' Only the parcel document is closed here. The early exits above close the document for
-        ' either target.
+        ' Only the parcel document is closed here.
         If dove = TIPO_DOCUMENTO.T_PARCELLA Then CloseDoc(dove)
         p = Nothing
 

@@ -66,10 +66,11 @@ Partial Module modTExec
             If y.eImporto_delle_opere <> 0 Then y.perc_parz = Euro(y.eImporto_parziale / y.eImporto_delle_opere * 100)
             If y.perc_parz > 100 Then
                 ' On each validation failure the sequence is: show the message, close the
-                ' document, drop the offending argument from the parcel, and leave.
+                ' document (here only the screen's), drop the offending argument from the parcel,
+                ' and leave.
                 frmMsg.Label1.Text = "L'importo parziale delle opere non può superare il totale."
                 frmMsg.ShowDialog()
-                CloseDoc(dove)
+                If dove = 1 Then CloseDoc(dove)
                 Esegui_macro("togli argomento ""PRO_IMPORTO_PARZIALE"" ")
                 Exit Sub
             End If
