@@ -32,6 +32,7 @@ Partial Module modXML
         ' Output mode truncates an existing file. The .bak copy above must therefore be taken
         ' before this line, or it would copy the new, partial file.
         FileOpen(1, f, OpenMode.Output)
+        Try
 
         PrintLine(1, "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " ?>")
         PrintLine(1, "<!--  TARIFA v06.01 -->")
@@ -139,7 +140,9 @@ Partial Module modXML
         ' The closing tag must follow every parcella element for the document to stay well formed.
         PrintLine(1, "</sessione>")
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
     End Sub
 
 
