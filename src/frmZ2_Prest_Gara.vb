@@ -32,19 +32,19 @@ Public Class frmZ2_Prest_Gara
                     If myctrl.name = "txt84" Then
                         ' A staff count of zero is stored as 1. Loading applies the same rule, so
                         ' a saved count is never 0.
-                        If CInt(myctrl.text) = 0 Then
+                        If Not IsNumeric(myctrl.text) OrElse CInt(myctrl.text) = 0 Then
                             myctrl.text = "1"
                         End If
                         Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti84 = CInt(myctrl.text)
                     End If
                     If myctrl.name = "txt85" Then
-                        If CInt(myctrl.text) = 0 Then
+                        If Not IsNumeric(myctrl.text) OrElse CInt(myctrl.text) = 0 Then
                             myctrl.text = "1"
                         End If
                         Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti85 = CInt(myctrl.text)
                     End If
                     If myctrl.name = "txt86" Then
-                        If CInt(myctrl.text) = 0 Then
+                        If Not IsNumeric(myctrl.text) OrElse CInt(myctrl.text) = 0 Then
                             myctrl.text = "1"
                         End If
                         Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti86 = CInt(myctrl.text)
@@ -98,19 +98,19 @@ Public Class frmZ2_Prest_Gara
                             Lavoro.parcelle(Lavoro.parcella_attiva).prestazioni_gara((Val(myctrl.Tag))) = myctrl.Checked
                         Case Is = "TextBox"
                             If myctrl.name = "txt84" Then
-                                If CInt(myctrl.text) = 0 Then
+                                If Not IsNumeric(myctrl.text) OrElse CInt(myctrl.text) = 0 Then
                                     myctrl.text = "1"
                                 End If
                                 Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti84 = CInt(myctrl.text)
                             End If
                             If myctrl.name = "txt85" Then
-                                If CInt(myctrl.text) = 0 Then
+                                If Not IsNumeric(myctrl.text) OrElse CInt(myctrl.text) = 0 Then
                                     myctrl.text = "1"
                                 End If
                                 Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti85 = CInt(myctrl.text)
                             End If
                             If myctrl.name = "txt86" Then
-                                If CInt(myctrl.text) = 0 Then
+                                If Not IsNumeric(myctrl.text) OrElse CInt(myctrl.text) = 0 Then
                                     myctrl.text = "1"
                                 End If
                                 Lavoro.parcelle(Lavoro.parcella_attiva).num_addetti86 = CInt(myctrl.text)
@@ -591,6 +591,9 @@ Public Class frmZ2_Prest_Gara
         ' With everything checked, filtering would hide nothing, so the filter is not offered.
         If n = FlowLayoutPanel1.Controls.Count Then
             CheckBox1.Visible = False
+        End If
+        If CheckBox1.Checked Then
+            CheckBox1_CheckedChanged(CheckBox1, EventArgs.Empty)
         End If
 
     End Sub
