@@ -55,9 +55,8 @@ Friend Class frmMagg494
 		End If
 		sessione_modificata = True
 		sessione_autosalvata = False
-		' This runs after the empty branch has cleared inserito, so with Auto_insert on even an
-		' empty topic ends up inserted.
-		If Auto_insert = True Then
+		' This runs after the empty branch; with Auto_insert only a non-empty topic is inserted.
+		If Auto_insert = True AndAlso Mod_magg > 0 Then
 			Lavoro.parcelle.Item(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito = True
 		End If
 		If Lavoro.parcelle.Item(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo).inserito Then

@@ -138,7 +138,7 @@ ContinuaInElaborazione:
 
    ''' <summary>
    ''' Ends a row dialog opened by T_Apri_form: the active row is full, or empty and off the sheet;
-   ''' it is inserted when Auto_insert is on; the sheet and the list are redrawn.
+   ''' a full row is inserted when Auto_insert is on; the sheet and the list are redrawn.
    ''' </summary>
    Public Sub T_Chiudi_form(ByVal pieno As Boolean)
       With Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo)
@@ -146,7 +146,7 @@ ContinuaInElaborazione:
          If Not pieno Then .inserito = False
          sessione_modificata = True
          sessione_autosalvata = False
-         If Auto_insert Then .inserito = True
+         If Auto_insert And pieno Then .inserito = True
          If .inserito Then Esegui_macro(".mostra parcella attiva")
       End With
       Esegui_macro(".mostra lista")
