@@ -90,8 +90,8 @@ Partial Public Class frmTarifa
 
         End Try
 
-        ' Cleared on release of any key, not only Ctrl.
-        CTRL_premuto = False
+        ' The flag follows the Ctrl modifier still held after the released key.
+        CTRL_premuto = e.Control
 
     End Sub
 
