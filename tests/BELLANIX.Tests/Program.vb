@@ -12,6 +12,8 @@ Public Module Program
     Private ReadOnly handled As New HashSet(Of Form)
     ''' <summary>Text of every message box (frmMsg, frmSiNo) closed without an answer queued.</summary>
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Exceptions thrown by what Later ran.</summary>
+    Private ReadOnly errors As New List(Of Exception)
 
     ''' <summary>The program's main window (default instances belong to the UI thread, so it is kept here).</summary>
     Public Main As frmTarifa
@@ -72,6 +74,7 @@ Public Module Program
             Main.Invoke(New MethodInvoker(Sub() aperto = Application.OpenForms.Cast(Of Form).Any(Function(f) f.Visible AndAlso f.Modal)))
             If aperto Then Thread.Sleep(20)
         Loop
+        If failure Is Nothing AndAlso errors.Count > 0 Then failure = errors(0) : errors.Clear()
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -97,6 +100,22 @@ Public Module Program
                                                                      CType(campo("openSaveButton"), Button).PerformClick()
                                                                  End Sub))
         End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' Runs action on the dialog's thread after this tick (once the dialog is shown). An exception
+    ''' it throws closes the dialog and fails the test, where the dialog would stay open.
+    ''' </summary>
+    Public Sub Later(ByVal dialog As Form, ByVal action As Action)
+        dialog.BeginInvoke(New MethodInvoker(
+            Sub()
+                Try
+                    action()
+                Catch ex As Exception
+                    errors.Add(ex)
+                    dialog.Close()
+                End Try
+            End Sub))
     End Sub
 
     ''' <summary>Clicks a control as the user does (its Click event).</summary>

@@ -68,14 +68,14 @@ Public Module Sheet
         Program.Answer(Of T)(Sub(f)
                                  fill(f)
                                  ' Confirmed after the answer returns, so the notices OK opens are answered too.
-                                 f.BeginInvoke(New MethodInvoker(
+                                 Program.Later(f,
                                      Sub()
                                          If ctrlEnter Then
                                              GetType(Control).GetMethod("OnKeyDown", Private_).Invoke(f, {New KeyEventArgs(Keys.Enter Or Keys.Control)})
                                          Else
                                              Program.Click(CObj(f).Label3)
                                          End If
-                                     End Sub))
+                                     End Sub)
                              End Sub)
         Apri(chiave)
     End Sub
