@@ -49,6 +49,11 @@ Public Class GaraTest
         Assert.DoesNotContain(Program.Messages, Function(m) m.Contains("non sono compatibili"))
         Assert.True(p.argomenti("GAR_PREST06").inserito)
         Assert.Equal(1325D, p.eimponibile)
+
+        ' A hydraulic class (D.02, G = 0.45) has its column of shares: QbI.01 0.07 + QbI.02 0.01 +
+        ' QcI.05 0.01 x 2 = 0.10; 100,000 x 13 % x 0.45 x 0.10 = 585.00, + 155.
+        Categoria(225)
+        Assert.Equal(740D, p.eimponibile)
     End Sub
 
     ''' <summary>J21: the CNI summary lists every statement of a job, GARA or not.</summary>

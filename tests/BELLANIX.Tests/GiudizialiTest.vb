@@ -94,6 +94,10 @@ Public Class GiudizialiTest
         Assert.False(p.prestazioni_giudiziali(7))
         Assert.False(p.argomenti("GIU_PREST03").inserito)
         Assert.Equal(7785.85D + 216D, p.eimponibile)
+
+        ' An emptied staff count counts as one.
+        Riga(Of frmPrestDorberel)("GIU_PREST10", Sub(f) f.FlowLayoutPanel1.Controls("txt85").Text = "")
+        Assert.Equal(1, p.num_addetti85)
     End Sub
 
 End Class

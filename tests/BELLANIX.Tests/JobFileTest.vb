@@ -144,6 +144,10 @@ Public Class JobFileTest
                        Assert.Equal("la copia", Lavoro.parcelle(2).oggetto)
                        Assert.Equal(5000D, Lavoro.parcelle(2).eimponibile)
                    End Sub)
+        ' A statement that does not exist stops its save, and the next save still writes.
+        Program.Macro("salva parcella 9 """ & g & """")
+        Program.Macro("salva tutto """ & f & """")
+        Assert.Equal(1, Conta(f))
     End Sub
 
     ''' <summary>Each command leaves autosave.tp6; the next start offers it, and deletes it whatever the answer.</summary>

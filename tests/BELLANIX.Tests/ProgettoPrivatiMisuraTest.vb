@@ -97,6 +97,15 @@ Public Class ProgettoPrivatiMisuraTest
         Assert.Equal(0.0, p.Percentuale_Importo_Linkato)
         Assert.NotEqual(0D, p.eImporto_delle_opere)
         Assert.True(p.eimponibile > 0)
+        ' Enter on a typed expression works it out, keeps the expression for f() and confirms.
+        Program.Answer(Of frmImporto)(Sub(f)
+                                          f.text2.BackColor = f.BackColor
+                                          f.Text1.BackColor = Color.White
+                                          f.Text1.Text = "500+500"
+                                          Program.Later(f, Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyPressEventArgs(ChrW(13))}))
+                                      End Sub)
+        Apri("MIS_IMPORTO_DELLE_OPERE")
+        Assert.Equal("500+500", p.Formula_delle_opere)
     End Sub
 
     <Fact>

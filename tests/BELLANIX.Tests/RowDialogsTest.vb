@@ -66,7 +66,6 @@ Public Class RowDialogsTest
     <Fact>
     Public Sub PartialAmountIsRandomInDemoAndDocumentedExpensesAreNot()
         Nuova("OPE_PUBBLICO")
-        Program.Do(Sub() P().eImporto_delle_opere = 3000000D)
         Program.Messages.Clear()
         Riga(Of frmImpSAL)("PRO_IMPORTO_PARZIALE", Sub(f)
                                                         f.Text1.Text = "100000"
@@ -75,6 +74,9 @@ Public Class RowDialogsTest
         Assert.Equal(1, P().motivo_importo_parziale)
         Assert.InRange(CDec(P().eImporto_parziale), 0.01D, 2500000D)
         Assert.Contains(Program.Messages, Function(m) m.Contains("DEMO"))
+        ' Entered before the works amount, it is drawn all the same.
+        Assert.Contains("Importo delle opere progettate e non eseguite", Foglio())
+        Program.Do(Sub() P().eImporto_delle_opere = 3000000D)
         Assert.Contains("Importo delle opere progettate e non eseguite", Foglio())
 
         Riga(Of frmSpeDoc)("PRO_SPESE_DOC", Sub(f) f.Text1.Text = "1500")
@@ -129,5 +131,22 @@ Public Class RowDialogsTest
         Assert.Contains("Incremento per adeguamento del piano e del fascicolo", Foglio())
         Riga(Of frmIntegr494)("SIC_INCREMENTI", Sub(f) f.Check1(1).Checked = False)
         Assert.True(P().argomenti("SIC_INCREMENTI").vuoto)
+        Assert.False(P().argomenti("SIC_INCREMENTI").inserito)
+    End Sub
+
+    ''' <summary>With Auto_insert on (the default), a row confirmed with nothing ticked stays off the
+    ''' sheet; Cancel leaves the job as modified as it was.</summary>
+    <Fact>
+    Public Sub ARowLeftEmptyStaysOffAndCancelKeepsTheJobModified()
+        Nuova("OPE_PRIVATI")
+        Riga(Of frmParziali143)("PRI_ALIQUOTE_PARZIALI", Sub(f) Assert.True(Auto_insert))
+        Assert.True(P().argomenti("PRI_ALIQUOTE_PARZIALI").vuoto)
+        Assert.False(P().argomenti("PRI_ALIQUOTE_PARZIALI").inserito)
+
+        Nuova("OPE_PUBBLICO")
+        Riga(Of frmOggetto)("PRO_OGGETTO", Sub(f) f.Text1.Text = "Scuola")
+        Program.Answer(Of frmParzializzazioni)(Sub(f) Program.Later(f, Sub() Program.Click(f.Label6)))
+        Apri("PRO_ALIQUOTE_PARZIALI")
+        Assert.True(sessione_modificata)
     End Sub
 End Class

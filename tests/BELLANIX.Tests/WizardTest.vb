@@ -85,6 +85,8 @@ Public Class WizardTest
         Program.Do(Sub()
                        Assert.Contains("eliminate : 2", Global.BELLANIX.My.MyProject.Forms.frmMsg.Label1.Text)
                        Assert.True(Lavoro.parcelle(2).Parz_C = 1 And Lavoro.parcelle(2).Parz_F = 0)
+                       ' Its integrative service p) is kept with the final design, and marked.
+                       Assert.True(Lavoro.parcelle(2).Inte_P = 1 And Lavoro.parcelle(2).argomenti("PRO_ALIQUOTE_INTEGRATIVE").inserito)
                    End Sub)
     End Sub
 
