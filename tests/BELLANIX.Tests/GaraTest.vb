@@ -56,7 +56,7 @@ Public Class GaraTest
         Assert.Equal(740D, p.eimponibile)
     End Sub
 
-    ''' <summary>J21: the CNI summary lists every statement of a job, GARA or not.</summary>
+    ''' <summary>The CNI summary lists every statement of a job, GARA or not.</summary>
     <Fact>
     Public Sub CniSummaryListsTheStatements()
         Dim rtf = TempFile("cni.rtf")

@@ -1,4 +1,4 @@
-''' <summary>J11 save and open, J12 save the current statement alone, J13 autosave and recovery, the recent files.</summary>
+''' <summary>Save and open, save the current statement alone, autosave and recovery, the recent files.</summary>
 Public Class JobFileTest
 
     ''' <summary>The judicial statement with a two-line subject and its references (with an "&amp;").</summary>

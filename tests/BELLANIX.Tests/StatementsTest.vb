@@ -1,4 +1,4 @@
-''' <summary>J2 new job, J9 duplicate, J10 delete, J18 exit: the menus and drops of the main window.</summary>
+''' <summary>New job, duplicate, delete, exit: the menus and drops of the main window.</summary>
 Public Class StatementsTest
     Friend Shared Sub Rispondi(ByVal si As Boolean)
         Program.Answer(Of frmSiNo)(Sub(f) Program.Click(If(si, f.Label2, f.Label3)))

@@ -1,4 +1,4 @@
-''' <summary>J20 integrated-design wizard, J22 extract by phase, J23 engagement letter.</summary>
+''' <summary>Integrated-design wizard, extract by phase, engagement letter.</summary>
 Public Class WizardTest
     Private Shared Function Tipi() As String
         Dim t As String = ""
