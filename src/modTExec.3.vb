@@ -123,7 +123,7 @@ Partial Module modTExec
                Exit Sub
             ' These keys open nothing here. The jump skips the Exit Sub but lands at the end of
             ' the Try, so the sub still ends.
-            Case "PRO_4", "PRO_INARCASSA", "PRO_IVA", "PRO_RITENUTA", "PRO_SPESE_DM2001", "PRO_URGENZA", "PRO_SOSPENSIONE_INCARICO", "PRO_STRALCIO", "PRI_4", "PRI_INARCASSA", "PRI_IVA", "PRI_RITENUTA", "PRI_URGENZA", "PRI_SPESE_L143", "PRI_SOSPENSIONE_INCARICO", "PRi_STRALCIO", "GIU_4", "GIU_INARCASSA", "GIU_IVA", "GIU_RITENUTA"
+            Case "PRO_4", "PRO_INARCASSA", "PRO_IVA", "PRO_RITENUTA", "PRO_SPESE_DM2001", "PRO_URGENZA", "PRO_SOSPENSIONE_INCARICO", "PRO_STRALCIO", "PRI_4", "PRI_INARCASSA", "PRI_IVA", "PRI_RITENUTA", "PRI_URGENZA", "PRI_SPESE_L143", "PRI_SOSPENSIONE_INCARICO", "PRI_STRALCIO", "GIU_4", "GIU_INARCASSA", "GIU_IVA", "GIU_RITENUTA"
                GoTo ContinuaInElaborazione
             Case Else
                ' The text is set before the modal show so the shared message form displays it.
@@ -138,7 +138,7 @@ ContinuaInElaborazione:
 
    ''' <summary>
    ''' Ends a row dialog opened by T_Apri_form: the active row is full, or empty and off the sheet;
-   ''' it is inserted when Auto_insert is on; the sheet and the list are redrawn.
+   ''' a full row is inserted when Auto_insert is on; the sheet and the list are redrawn.
    ''' </summary>
    Public Sub T_Chiudi_form(ByVal pieno As Boolean)
       With Lavoro.parcelle(Lavoro.parcella_attiva).argomenti(Lavoro.argomento_attivo)
@@ -146,7 +146,7 @@ ContinuaInElaborazione:
          If Not pieno Then .inserito = False
          sessione_modificata = True
          sessione_autosalvata = False
-         If Auto_insert Then .inserito = True
+         If Auto_insert And pieno Then .inserito = True
          If .inserito Then Esegui_macro(".mostra parcella attiva")
       End With
       Esegui_macro(".mostra lista")
