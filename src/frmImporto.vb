@@ -24,7 +24,9 @@ Friend Class frmImporto
         Text1.SelectAll()
     End Sub
     Private Sub frmImporto_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If System.Drawing.ColorTranslator.ToOle(Text1.BackColor) = RGB(255, 255, 255) Then
+        ' A white amount field means amount mode, where the typed expression is the formula.
+        Dim in_euro As Boolean = System.Drawing.ColorTranslator.ToOle(Text1.BackColor) = RGB(255, 255, 255)
+        If in_euro Then
             If (eventArgs.KeyChar = Chr(Keys.Return)) Or (eventArgs.KeyChar = Chr(Keys.LineFeed)) Then
                 ' The raw expression is saved before it is evaluated, so the f() button can put it
                 ' back.
@@ -73,7 +75,7 @@ Friend Class frmImporto
                     End If
                 End If
 
-                    If System.Drawing.ColorTranslator.ToOle(Text1.BackColor) <> RGB(255, 255, 255) Then Lavoro.parcelle(Lavoro.parcella_attiva).Formula_delle_opere = Text1.Text
+                    If Not in_euro Then Lavoro.parcelle(Lavoro.parcella_attiva).Formula_delle_opere = Text1.Text
                     ' Label3_Click saves the values and closes the form when its checks pass; the
                     ' macro below runs afterwards.
                     Label3_Click(Me, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
@@ -93,7 +95,7 @@ Friend Class frmImporto
                         Exit Sub
                     End If
                 End If
-                    If System.Drawing.ColorTranslator.ToOle(Text1.BackColor) <> RGB(255, 255, 255) Then Lavoro.parcelle(Lavoro.parcella_attiva).Formula_delle_opere = Text1.Text
+                    If Not in_euro Then Lavoro.parcelle(Lavoro.parcella_attiva).Formula_delle_opere = Text1.Text
                     Label3_Click(Me, New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)))
                     Esegui_macro("inserisci argomento """ & Lavoro.argomento_attivo & """ ")
                     Me.Close()
