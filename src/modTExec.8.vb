@@ -163,7 +163,7 @@ Partial Module modTExec
 
         ' The document is closed before the modal dialog, which blocks until the user closes it.
         CloseDoc(dove)
-        frmPrint.ShowDialog()
+        If dove = 2 Then frmPrint.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -204,6 +204,7 @@ Partial Module modTExec
             .Cells(1, 2).Text = "PROVA"
 
         End With
+        fm.RenderBlock(TT0)
 
         CloseDoc(2)
         frmPrint.ShowDialog()

@@ -1,5 +1,6 @@
 Public Class PrintTest
-    ''' <summary>Stampa/Esporta shows every statement in frmPrint, whose PDF and Word buttons export them to the file named.</summary>
+    ''' <summary>Stampa/Esporta shows every statement in frmPrint, whose PDF and Word buttons export them to the file named;
+    ''' "dividi per fasi" shows its table there too.</summary>
     <Fact>
     Public Sub PrintingShowsTheStatementsAndExportsThem()
         Dim pdf = TempFile("stampa.pdf"), rtf = TempFile("stampa.rtf")
@@ -29,5 +30,13 @@ Public Class PrintTest
         Dim text = File.ReadAllText(rtf)
         Assert.Contains("RIEPILOGO DEGLI ONORARI", text)
         Assert.Contains("Importo delle opere utilizzato per il calcolo", text)
+
+        ' "dividi per fasi" shows its own table in frmPrint.
+        Program.Answer(Of frmPrint)(Sub(f)
+                                        f.foglio.Export(rtf, Export.ExportProviders.RtfExportProvider, OutputRange.All, False)
+                                        f.tsbChiudi.PerformClick()
+                                    End Sub)
+        Program.Macro("dividi per fasi")
+        Assert.Contains("PROVA", File.ReadAllText(rtf))
     End Sub
 End Class
