@@ -192,7 +192,7 @@ Module modC1
     End Sub
 
     Public Sub ExportThis2Xls(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal pagenum As Integer, ByVal fn As String)
-        Dim rng As New C1.C1Preview.OutputRange("2,2")
+        Dim rng As New C1.C1Preview.OutputRange(pagenum, pagenum)
         doc.Export(fn, C1.C1Preview.Export.ExportProviders.XlsExportProvider, rng, True)
         Process.Start(fn)
     End Sub
@@ -367,9 +367,9 @@ Module modC1
                         .Rows.Count = 1
                         .Cols.Count = 5
                         .Cols(1).Width = CType("25.4mm", C1.C1Preview.Unit)
-                        ' The 40 subtracted equals the 5 + 30 + 5 width of columns 3 to 5, so the
-                        ' text column takes what is left of the page.
-                        .Cols(2).Width = CType(sb.PageLayout.PageSettings.Width.Value - CSng(margine_sinistro) - sb.PageLayout.PageSettings.LeftMargin.Value - sb.PageLayout.PageSettings.RightMargin.Value - 40, C1.C1Preview.Unit)
+                        ' The 25.4 subtracted is column 1 and the 40 the 5 + 30 + 5 width of
+                        ' columns 3 to 5, so the text column takes what is left of the page.
+                        .Cols(2).Width = CType(sb.PageLayout.PageSettings.Width.Value - CSng(margine_sinistro) - sb.PageLayout.PageSettings.LeftMargin.Value - sb.PageLayout.PageSettings.RightMargin.Value - 25.4 - 40, C1.C1Preview.Unit)
                         .Cols(2).Style.TextAlignVert = C1.C1Preview.AlignVertEnum.Top
                         .Cols(2).Style.TextAlignHorz = C1.C1Preview.AlignHorzEnum.Left
                         .Cols(2).Style.WordWrap = True
