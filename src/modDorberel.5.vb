@@ -410,52 +410,52 @@ Partial Module modDorberel
         Z2_gara(i).sigla = "QeI.02"
 
         'categoria .0
-        For i = 1 To 11
+        For i = 1 To 15
             Z2_gara(i).categoria = "a.0) PIANIFICAZIONE E PROGRAMMAZIONE L.17.08.42 n 1150"
         Next
 
         'categoria I
-        For i = 12 To 14
+        For i = 16 To 18
             Z2_gara(i).categoria = "a.I) STUDI DI FATTIBILITA’"
         Next
         'Categoria II
-        For i = 15 To 17
+        For i = 19 To 21
             Z2_gara(i).categoria = "a.II) STIME E VALUTAZIONI"
         Next
         'Categoria III
-        For i = 18 To 20
+        For i = 22 To 24
             Z2_gara(i).categoria = "a.III) RILIEVI STUDI ED ANALISI"
         Next
         'Categoria IV
-        For i = 21 To 21
+        For i = 25 To 25
             Z2_gara(i).categoria = "a.IV) PIANI ECONOMICI"
         Next
         'Categoria b.I
-        For i = 22 To 41
+        For i = 26 To 54
             Z2_gara(i).categoria = "b.I) PROGETTAZIONE PRELIMINARE"
         Next
         'catgeoria b.II
-        For i = 42 To 68
+        For i = 55 To 90
             Z2_gara(i).categoria = "b.II) PROGETTAZIONE DEFINITIVA"
         Next
         'categoria b.III
-        For i = 69 To 79
+        For i = 91 To 101
             Z2_gara(i).categoria = "b.III) PROGETTAZIONE ESECUTIVA"
         Next
         'categoria c.I
-        For i = 80 To 93
+        For i = 102 To 122
             Z2_gara(i).categoria = "c.I) ESECUZIONE DEI LAVORI"
         Next
-        For i = 94 To 98
+        For i = 123 To 127
             Z2_gara(i).categoria = "d.I) VERIFICHE E COLLAUDI"
         Next
         'categoria e.I
-        For i = 99 To 100
+        For i = 128 To 129
             Z2_gara(i).categoria = "e.I) MONITORAGGI"
         Next
 
-        ' The reset is required. When the For i = 99 To 100 loop exits, i is 101, so without it
-        ' the descriptions would start writing at row 101.
+        ' The reset is required. When the For i = 128 To 129 loop exits, i is 130, so without it
+        ' the descriptions would start writing at row 130.
         i = 1
         'QA.0
         Z2_gara(i).descrizione = "Pianificazione urbanistica generale (sino a 15.000 abitanti)"
